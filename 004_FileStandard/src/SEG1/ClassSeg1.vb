@@ -1,0 +1,232 @@
+Imports FileStandard.SEG2
+Imports System.IO
+
+Namespace SEG1
+	<Serializable> _
+	Public Class ClassSeg1
+		Private FileNumber As String
+		Private JobNumber As String
+		Private DateS As String
+		Private DateD As Date
+		Private OperatorNome As String
+		Private ManufacturerCode As String
+		Private Recordname As String
+		Private HeaderType As String
+		Private DataFormat As String
+		Private InstrumentModel As String
+		Private InstrumentSoftware As String
+		Private InstrumentDigitalProcessingHistory As String
+		Private Operation1 As String
+		Private Operation2 As String
+		Private Operation3 As String
+		Private Operation4 As String
+		Private NumberOcChannels As Integer
+		Private NormalReverse As Boolean
+		Private NumberOfSamples As Integer
+		Private SampleRate As Single
+		Private DelayTime As Single
+		Private HiPassAnalog As String
+		Private LowPassAnalog As String
+		Private AnalogNotchFilter As String
+		Private ShotLocation As String
+		Private ShotOffset As String
+		Private GeophoneArraynote As String
+		Public Tracce As New List(Of ClassTracciaSeg2)
+		''' <summary>
+		''' Records are read strictly in file order, so adding or dropping a ReadRecord call shifts
+		''' every field read after it.
+		''' </summary>
+		Public Sub Estrai(ByVal fname As String)
+			Dim reader As New BinaryReader(File.Open(fname, FileMode.Open, FileAccess.Read))
+			Dim imonth As Integer = 0
+			Dim iday As Integer = 0
+			Dim iyear As Integer = 0
+			Dim ihr As Integer = 0
+			Dim imin As Integer = 0
+			Dim ii As Integer
+			Dim i As Integer
+			Dim J As Short
+			FileNumber = ReadRecord(reader)
+			JobNumber = ReadRecord(reader)
+			DateS = ReadRecord(reader)
+			' The first ten characters of the date record are MMDDYYHHmm. For example "0315981430"
+			' gives month 3, day 15, 14:30. A shorter record or an out-of-range value throws.
+			imonth = CInt(DateS(0) & DateS(1))
+			iday = CInt(DateS(2) & DateS(3))
+			iyear = CInt(DateS(4) & DateS(5))
+			ihr = CInt(DateS(6) & DateS(7))
+			imin = CInt(DateS(8) & DateS(9))
+			DateD = New Date(iyear, imonth, iday, ihr, imin, 0)
+			OperatorNome = ReadRecord(reader)
+			ManufacturerCode = ReadRecord(reader)
+			Recordname = ReadRecord(reader)
+			HeaderType = ReadRecord(reader)
+			DataFormat = ReadRecord(reader)
+			InstrumentModel = ReadRecord(reader)
+			InstrumentSoftware = ReadRecord(reader)
+			Operation1 = ReadRecord(reader)
+			Operation2 = ReadRecord(reader)
+			Operation3 = ReadRecord(reader)
+			Operation4 = ReadRecord(reader)
+			NumberOcChannels = CInt(ReadRecord(reader))
+			' NormalReverse is True only when this record, trimmed and with "#" removed, equals
+			' resource string 24027.
+			If ReadRecord(reader).Trim.Replace("#", "") = ResourceStrings.GetString(24027) Then
+				NormalReverse = True
+			Else
+				NormalReverse = False
+			End If
+			' Implicit String-to-Integer conversion, which throws on a non-numeric record.
+			NumberOfSamples = ReadRecord(reader)
+			SampleRate = ConvertFloat(ReadRecord(reader))
+			DelayTime = ConvertFloat(ReadRecord(reader))
+			HiPassAnalog = ReadRecord(reader)
+			LowPassAnalog = ReadRecord(reader)
+			AnalogNotchFilter = ReadRecord(reader)
+			ShotLocation = ReadRecord(reader)
+			ShotOffset = ReadRecord(reader)
+			GeophoneArraynote = ReadRecord(reader)
+			' Each channel has seven header records. They are read only to move past them and are
+			' overwritten on every pass.
+			Dim ff(6) As String
+			For ii = 1 To NumberOcChannels
+				ff(0) = ReadRecord(reader)
+				ff(1) = ReadRecord(reader)
+				ff(2) = ReadRecord(reader)
+				ff(3) = ReadRecord(reader)
+				ff(4) = ReadRecord(reader)
+				ff(5) = ReadRecord(reader)
+				ff(6) = ReadRecord(reader)
+			Next
+			' Sample data starts right after the first pair of consecutive &H3 bytes. The loop
+			' bound only caps the number of iterations.
+			For pos As Integer = CInt(reader.BaseStream.Position) To CInt(reader.BaseStream.Length - 1)
+				If reader.ReadByte = &H3 Then
+					If reader.ReadByte = &H3 Then Exit For
+				End If
+			Next
+			For J = 1 To NumberOcChannels
+				Dim ts As New ClassTracciaSeg2
+				' SampleRate goes back through ConvertFloat and is divided by 1000, so 500 becomes
+				' 0.5.
+				ts.SAMPLE_INTERVAL = ConvertFloat(SampleRate) / 1000
+				ReDim ts.Samples(NumberOfSamples - 1)
+				' Samples come in groups of four, so NumberOfSamples must be a multiple of 4, or
+				' the last group indexes past the array.
+				For i = 0 To NumberOfSamples - 1 Step 4
+					ConvertSamples4(reader, ts.Samples(i), ts.Samples(i + 1), ts.Samples(i + 2), ts.Samples(i + 3))
+				Next
+				Tracce.Add(ts)
+			Next
+			reader.Close()
+		End Sub
+
+		''' <summary>
+		''' Decodes one 10-byte group: four Int16 mantissas, then two bytes of 4-bit exponents.
+		''' Results come back through the ByRef arguments, and the return value is always 0.
+		''' </summary>
+		Private Function ConvertSamples4(ByVal Reader As BinaryReader, ByRef b As Single, ByRef b2 As Single, ByRef b3 As Single, ByRef b4 As Single) As Single
+			Dim integer16 As Short = Reader.ReadInt16
+			Dim integer7 As Short
+			Dim integer8 As Short
+			Dim integer9 As Short
+
+			Dim bitsLittleEndian As System.Collections.BitArray
+			Dim bitsLittleEndian2 As System.Collections.BitArray
+
+			Dim integer10 As Byte
+			Dim integer1 As Byte
+
+			Dim integer13 As Double
+			Dim integer14 As Double
+			Dim integer15 As Double
+			Dim integer5 As Double
+
+			integer7 = Reader.ReadInt16
+			integer8 = Reader.ReadInt16
+			integer9 = Reader.ReadInt16
+			integer10 = Reader.ReadByte
+			integer1 = Reader.ReadByte
+			' The ninth byte holds the exponents of the fourth sample (high nibble) and third
+			' sample (low nibble). The tenth byte holds those of the second and first.
+			bitsLittleEndian2 = New System.Collections.BitArray(New Byte() {integer10})
+			bitsLittleEndian = New System.Collections.BitArray(New Byte() {integer1})
+
+			' In VB True converts to -1, so each power is 2 raised to minus the nibble value.
+			' Nibble 3 gives 0.125.
+			integer5 = Math.Pow(2, ((True = bitsLittleEndian2(7)) * 8) + ((True = bitsLittleEndian2(6)) * 4) + ((True = bitsLittleEndian2(5)) * 2) _
+			+ ((True = bitsLittleEndian2(4)) * 1))
+			integer15 = Math.Pow(2, ((True = bitsLittleEndian2(3)) * 8) + ((True = bitsLittleEndian2(2)) * 4) + ((True = bitsLittleEndian2(1)) * 2) _
+			 + ((True = bitsLittleEndian2(0)) * 1))
+			integer14 = Math.Pow(2, ((True = bitsLittleEndian(7)) * 8) + ((True = bitsLittleEndian(6)) * 4) + ((True = bitsLittleEndian(5)) * 2) _
+			 + ((True = bitsLittleEndian(4)) * 1))
+			integer13 = Math.Pow(2, ((True = bitsLittleEndian(3)) * 8) + ((True = bitsLittleEndian(2)) * 4) + ((True = bitsLittleEndian(1)) * 2) _
+					  + ((True = bitsLittleEndian(0)) * 1))
+
+			' A nibble of 15 is forced to a factor of 1, the same as nibble 0.
+			If True = bitsLittleEndian(3) And True = bitsLittleEndian(2) And True = bitsLittleEndian(1) And True = bitsLittleEndian(0) Then
+				integer13 = 1
+			End If
+
+			If True = bitsLittleEndian(7) And True = bitsLittleEndian(6) And True = bitsLittleEndian(5) And True = bitsLittleEndian(4) Then
+				integer14 = 1
+			End If
+
+			If True = bitsLittleEndian2(3) And True = bitsLittleEndian2(2) And True = bitsLittleEndian2(1) And True = bitsLittleEndian2(0) Then
+				integer15 = 1
+			End If
+
+			If True = bitsLittleEndian2(7) And True = bitsLittleEndian2(6) And True = bitsLittleEndian2(5) And True = bitsLittleEndian2(4) Then
+				integer5 = 1
+			End If
+
+			' Mantissa 1000 with nibble 2 gives 1000 × 0.25 × 2 = 500.
+			b = integer16 * integer13 * 2
+			b2 = integer7 * integer14 * 2
+			b3 = integer8 * integer15 * 2
+			b4 = integer9 * integer5 * 2
+			Return Nothing
+		End Function
+
+		''' <summary>
+		''' CopyTo fills a two-byte array, so a BitArray longer than 16 bits throws.
+		''' </summary>
+		Public Function ConvertToByte(ByVal bits As BitArray) As Byte()
+			Dim ret(1) As Byte
+			bits.CopyTo(ret, 0)
+			Return ret
+		End Function
+		Private Function ReadRecord(ByVal Reader As BinaryReader) As String
+			Dim ret As String = ""
+			Dim c As String = ""
+			Dim i As Int64
+			For i = Reader.BaseStream.Position To Reader.BaseStream.Length - 1
+				c = Reader.ReadChar
+				If c = "$" Then
+					c = Reader.ReadChar
+					If c = "$" Then Exit For
+				Else
+					ret = ret & c
+				End If
+			Next
+			Return ret.Trim
+
+		End Function
+
+		''' <summary>
+		''' Every "E" is rewritten as "e-", so exponents are always read as negative: "2E3" gives
+		''' 0.002. Val stops at the first character it cannot parse and gives 0 for text with no
+		''' leading number.
+		''' </summary>
+		Private Function ConvertFloat(ByVal Value As String) As Single
+			Try
+				Dim t As Double = CDbl(Val(Value.Replace("E", "e-")))
+				Return CType(t, Single)
+			Catch ex As Exception
+				Return CType(0, Single)
+			End Try
+
+		End Function
+
+	End Class
+End Namespace

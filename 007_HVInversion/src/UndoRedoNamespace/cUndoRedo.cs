@@ -1,0 +1,95 @@
+using System.Collections.Generic;
+
+namespace UndoRedoNamespace
+{
+    /// <summary>
+    /// Holds one shared history for the whole application: each change is a pair of an object and
+    /// its clone, kept at the same index in parallel lists.
+    /// </summary>
+    public class cUndoRedo
+    {
+        /// <summary>
+        /// Lista di oggetti clonati nella posizione di undo
+        /// </summary>
+        private static List<object> UndoOggettiClonati;
+        /// <summary>
+        /// Lista di oggetti clonati nella posizione di redo
+        /// </summary>
+        private static List<object> RedoOggettiClonati;
+        /// <summary>
+        /// Lista di oggetti riferimento nella posizione di undo
+        /// </summary>
+        private static List<object> UndoOggettiRiferimento;
+        /// <summary>
+        /// Lista di oggetti riferimento nella posizione di redo
+        /// </summary>
+        private static List<object> RedoOggettiRiferimento;
+        /// <summary>
+        /// Aggiunge una modifica, puntando l'oggetto riferimento al clone
+        /// </summary>
+        /// <param name="Oggetto">Oggetto riferimento</param>
+        /// <param name="Clone">Clone dell'oggetto</param>
+        public static void AggiungiModifica(object Oggetto, object Clone)
+        {
+            // All four lists are created only here, so Undo, Redo, the properties and
+            // AzzeraModifiche throw NullReferenceException if called before the first change.
+            if (UndoOggettiClonati == null)
+            {
+                UndoOggettiClonati = new List<object>();
+                UndoOggettiRiferimento = new List<object>();
+                RedoOggettiClonati = new List<object>();
+                RedoOggettiRiferimento = new List<object>();
+            }
+            // Both lists must grow together so a clone and its object keep the same index.
+            UndoOggettiClonati.Add(Clone);
+            UndoOggettiRiferimento.Add(Oggetto);
+            // Any new change discards the redo history, since redo only makes sense straight after
+            // undo.
+            if (RedoOggettiClonati.Count > 0)
+            {
+                RedoOggettiClonati.Clear();
+                RedoOggettiRiferimento.Clear();
+            }
+        }
+        public static void Undo()
+        {
+            // With an empty history n is -1 and nothing happens.
+            int n = UndoOggettiRiferimento.Count - 1;
+            if (n < 0)
+                return;
+            // The newest pair moves to the redo lists, so undo and redo behave as two stacks.
+            RedoOggettiClonati.Add(UndoOggettiClonati[n]);
+            RedoOggettiRiferimento.Add(UndoOggettiRiferimento[n]);
+            UndoOggettiRiferimento[n] = UndoOggettiClonati[n];
+            UndoOggettiClonati.RemoveAt(n);
+            UndoOggettiRiferimento.RemoveAt(n);
+        }
+        public static void Redo()
+        {
+            int n = RedoOggettiRiferimento.Count - 1;
+            if (n < 0)
+                return;
+            UndoOggettiClonati.Add(RedoOggettiClonati[n]);
+            UndoOggettiRiferimento.Add(RedoOggettiRiferimento[n]);
+            RedoOggettiRiferimento[n] = RedoOggettiClonati[n];
+            RedoOggettiClonati.RemoveAt(n);
+            RedoOggettiRiferimento.RemoveAt(n);
+        }
+        public static bool UndoPossibile
+        {
+            // Checks only the clone list, which always has the same count as the object list.
+            get { return UndoOggettiClonati.Count > 0; }
+        }
+        public static bool RedoPossibile
+        {
+            get { return RedoOggettiClonati.Count > 0; }
+        }
+        public static void AzzeraModifiche()
+        {
+            UndoOggettiClonati.Clear();
+            UndoOggettiRiferimento.Clear();
+            RedoOggettiClonati.Clear();
+            RedoOggettiRiferimento.Clear();
+        }
+    }
+}
