@@ -166,7 +166,7 @@ Public Class ClassDRMSara
 
             For i = 0 To Tracce.Count() - 1
 
-                For j = 0 To Tracce(i).NumberOfSamples() - 1
+                For j = 0 To Tracce(i).NumberOfSamples - 1
                     Tracce(i).Samples(j) = b.ReadInt32()
                 Next
 
