@@ -265,10 +265,8 @@ namespace C1.Win.Ribbon
         public bool Pressed
         {
             get { return _pressed; }
-            set { if (_pressed == value) return; _pressed = value; UpdateViews(); PressedChanged?.Invoke(this, EventArgs.Empty); }
+            set { _pressed = value; UpdateViews(); }
         }
-
-        public event EventHandler PressedChanged;
 
         protected override void OnClick(EventArgs e)
         {
@@ -363,23 +361,17 @@ namespace C1.Win.Ribbon
         }
     }
 
-    /// <summary>A progress bar (Minimum..Maximum, advanced by Step).</summary>
+    /// <summary>A progress bar (0..Maximum, advanced by Step).</summary>
     public class RibbonProgressBar : RibbonItem
     {
-        private int _minimum;
+        private readonly int _minimum = 0;
         private int _maximum = 100;
         private int _value;
-
-        public int Minimum
-        {
-            get { return _minimum; }
-            set { _minimum = value; if (_maximum < value) _maximum = value; Value = _value; UpdateViews(); }
-        }
 
         public int Maximum
         {
             get { return _maximum; }
-            set { _maximum = value; if (_minimum > value) _minimum = value; Value = _value; UpdateViews(); }
+            set { _maximum = Math.Max(_minimum, value); Value = _value; UpdateViews(); }
         }
 
         public int Step { get; set; } = 10;
