@@ -16,6 +16,7 @@ namespace C1.Win.InputPanel
         private const int Gap = 4;
         private int _initCount;
         private bool _arranging;
+        private bool _arrangeAgain;
         private readonly ToolTip _toolTip = new ToolTip();
 
         public C1InputPanel()
@@ -62,7 +63,8 @@ namespace C1.Win.InputPanel
 
         internal void RequestLayout()
         {
-            if (_initCount == 0 && !_arranging) PerformLayout();
+            if (_arranging) _arrangeAgain = true;
+            else if (_initCount == 0) PerformLayout();
         }
 
         protected override void OnLayout(LayoutEventArgs levent)
@@ -70,7 +72,16 @@ namespace C1.Win.InputPanel
             base.OnLayout(levent);
             if (_initCount > 0 || _arranging) return;
             _arranging = true;
-            try { Arrange(); }
+            try
+            {
+                // Items changed while being placed (e.g. by a Resize handler) are placed again.
+                for (int pass = 0; pass < 3; pass++)
+                {
+                    _arrangeAgain = false;
+                    Arrange();
+                    if (!_arrangeAgain) break;
+                }
+            }
             finally { _arranging = false; }
         }
 

@@ -134,6 +134,7 @@ namespace C1.Win.Ribbon
                 ((System.Collections.ICollection)_tabControl.TabPages).CopyTo(oldPages, 0);
                 _strip.Items.Clear();
                 _tabControl.TabPages.Clear();
+                _strip.Font = Font;
                 foreach (ToolStripItem i in oldItems) i.Dispose();
                 foreach (TabPage p in oldPages) p.Dispose();
 
@@ -202,6 +203,7 @@ namespace C1.Win.Ribbon
                 CanOverflow = false,
                 LayoutStyle = ToolStripLayoutStyle.HorizontalStackWithOverflow,
                 ImageScalingSize = new Size(32, 32),
+                Font = Font,
                 BackColor = SystemColors.Control
             };
             foreach (RibbonItem item in group.Items)
@@ -210,14 +212,20 @@ namespace C1.Win.Ribbon
             Label caption = new Label { Dock = DockStyle.Bottom, Height = 16, TextAlign = ContentAlignment.MiddleCenter, Text = group.Text };
             panel.Controls.Add(strip);
             panel.Controls.Add(caption);
-            int width = 8;
-            foreach (ToolStripItem v in strip.Items)
-                if (v.Available) width += v.GetPreferredSize(Size.Empty).Width + v.Margin.Horizontal;
-            panel.Width = Math.Max(width, TextRenderer.MeasureText(group.Text, Font).Width + 12);
+            FitGroup(panel, strip, group);
+            // Texts and images change later (translation, state): the group follows its commands' width.
+            strip.LayoutCompleted += (s, e) => FitGroup(panel, strip, group);
             group.Panels.Add(panel);
             panel.Visible = group.Visible;
             panel.Enabled = group.Enabled;
             return panel;
+        }
+
+        private void FitGroup(Panel panel, ToolStrip strip, RibbonGroup group)
+        {
+            int width = strip.GetPreferredSize(Size.Empty).Width + 4;
+            width = Math.Max(width, TextRenderer.MeasureText(group.Text, Font).Width + 12);
+            if (panel.Width != width) panel.Width = width;
         }
 
         protected override void Dispose(bool disposing)

@@ -38,7 +38,7 @@ namespace C1.Win.Ribbon
         public virtual string Text
         {
             get { return _text; }
-            set { _text = value ?? ""; UpdateViews(); }
+            set { if (_text == (value ?? "")) return; _text = value ?? ""; UpdateViews(); }
         }
 
         public bool Visible
@@ -50,13 +50,13 @@ namespace C1.Win.Ribbon
         public bool Enabled
         {
             get { return _enabled; }
-            set { _enabled = value; UpdateViews(); }
+            set { if (_enabled == value) return; _enabled = value; UpdateViews(); }
         }
 
         public string ToolTip
         {
             get { return _toolTip; }
-            set { _toolTip = value; UpdateViews(); }
+            set { if (_toolTip == value) return; _toolTip = value; UpdateViews(); }
         }
 
         public event EventHandler Click;
@@ -107,10 +107,10 @@ namespace C1.Win.Ribbon
         /// <summary>Copies the item's state onto one of its views.</summary>
         protected virtual void ApplyState(ToolStripItem view)
         {
-            view.Text = Text;
-            view.Available = Visible;
-            view.Enabled = Enabled;
-            view.ToolTipText = ToolTip;
+            if (view.Text != Text) view.Text = Text;
+            if (view.Available != Visible) view.Available = Visible;
+            if (view.Enabled != Enabled) view.Enabled = Enabled;
+            if (view.ToolTipText != ToolTip) view.ToolTipText = ToolTip;
         }
 
         protected virtual void UpdateViews()
@@ -204,13 +204,13 @@ namespace C1.Win.Ribbon
         public Image SmallImage
         {
             get { return _smallImage ?? IconSet.GetImage(new Size(16, 16)); }
-            set { _smallImage = value; UpdateViews(); }
+            set { if (_smallImage == value) return; _smallImage = value; UpdateViews(); }
         }
 
         public Image LargeImage
         {
             get { return _largeImage ?? IconSet.GetImage(new Size(32, 32)); }
-            set { _largeImage = value; UpdateViews(); }
+            set { if (_largeImage == value) return; _largeImage = value; UpdateViews(); }
         }
 
         internal Image ImageFor(ToolStripItem view)
@@ -223,7 +223,8 @@ namespace C1.Win.Ribbon
             base.ApplyState(view);
             if (!(view is ToolStripControlHost) && !(view is ToolStripSeparator))
             {
-                view.Image = ImageFor(view);
+                Image image = ImageFor(view);
+                if (view.Image != image) view.Image = image;
                 view.ImageScaling = view.TextImageRelation == TextImageRelation.ImageAboveText ? ToolStripItemImageScaling.None : ToolStripItemImageScaling.SizeToFit;
             }
         }
@@ -265,7 +266,7 @@ namespace C1.Win.Ribbon
         public bool Pressed
         {
             get { return _pressed; }
-            set { _pressed = value; UpdateViews(); }
+            set { if (_pressed == value) return; _pressed = value; UpdateViews(); }
         }
 
         protected override void OnClick(EventArgs e)
