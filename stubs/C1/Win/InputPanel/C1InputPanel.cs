@@ -125,8 +125,9 @@ namespace C1.Win.InputPanel
                 colLeft = colRight = x = left;
             };
 
-            foreach (InputComponent item in Items)
+            for (int index = 0; index < Items.Count; index++)
             {
+                InputComponent item = Items[index];
                 InputGroupHeader header = item as InputGroupHeader;
                 if (header != null)
                 {
@@ -154,7 +155,15 @@ namespace C1.Win.InputPanel
                 {
                     int w = item.LayoutWidth(avail);
                     int h = item.LayoutHeight;
-                    if (colLeft == left && x > colLeft && x + w > left + avail) newRow();
+                    // A row too long for the panel goes on below; an item kept on one line with the
+                    // next (Break None, e.g. a label and its box) goes down together with it.
+                    int chunk = w;
+                    if (item.Break == BreakType.None)
+                    {
+                        InputComponent next = NextShown(index);
+                        if (next != null) chunk += Gap + next.LayoutWidth(avail);
+                    }
+                    if (colLeft == left && x > colLeft && x + chunk > left + avail) newRow();
                     row.Add(new KeyValuePair<InputComponent, Rectangle>(item, new Rectangle(x, 0, w, h)));
                     item.View.Visible = item.Visibility == Visibility.Visible;
                     x += w + Gap;
@@ -182,6 +191,16 @@ namespace C1.Win.InputPanel
             newRow();
             Size min = new Size(contentRight + Padding.Right, Math.Max(groupBottom, y) + Padding.Bottom);
             if (AutoScrollMinSize != min) AutoScrollMinSize = min;
+        }
+
+        private InputComponent NextShown(int index)
+        {
+            for (int i = index + 1; i < Items.Count; i++)
+            {
+                if (Items[i] is InputGroupHeader) return null;
+                if (Items[i].Visibility != Visibility.Collapsed) return Items[i];
+            }
+            return null;
         }
 
         protected override void Dispose(bool disposing)

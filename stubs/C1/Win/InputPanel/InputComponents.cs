@@ -318,7 +318,7 @@ namespace C1.Win.InputPanel
 
     public class InputTextBox : InputComponent
     {
-        public InputTextBox() : base(new TextBox(), BreakType.Row)
+        public InputTextBox() : base(new TextBox(), BreakType.None)
         {
             View.TextChanged += (s, e) => TextChanged?.Invoke(this, e);
         }

@@ -501,47 +501,114 @@ namespace C1.Win.Ribbon
 
         internal override IEnumerable<ToolStripItem> CreateViewItems(ViewKind kind)
         {
-            ToolStrip row = new ToolStrip();
-            row.GripStyle = ToolStripGripStyle.Hidden;
-            row.Dock = DockStyle.None;
-            row.AutoSize = true;
-            row.BackColor = Color.Transparent;
-            row.RenderMode = ToolStripRenderMode.System;
-            row.ShowItemToolTips = true;
-            foreach (RibbonItem item in Items)
-            {
-                foreach (ToolStripItem v in item.CreateViews(ViewKind.Small))
-                {
-                    if (!(item is RibbonToggleButton) && !(item is RibbonButton))
-                    {
-                        v.Click += (s, e) =>
-                        {
-                            if (!AllowSelection) return;
-                            FindOwnerDropDown(row)?.Close();
-                            OnClick(e);
-                        };
-                    }
-                    row.Items.Add(v);
-                }
-            }
-            ToolStripControlHost host = new ToolStripControlHost(row);
+            ToolStripControlHost host = new ToolStripControlHost(new RowView(this));
             host.AutoSize = true;
             yield return host;
-        }
-
-        private static ToolStripDropDown FindOwnerDropDown(Control c)
-        {
-            while (c != null && !(c is ToolStripDropDown)) c = c.Parent;
-            return c as ToolStripDropDown;
         }
 
         protected override void ApplyState(ToolStripItem view)
         {
             view.Available = Visible;
             view.Enabled = Enabled;
-            ToolStrip row = (view as ToolStripControlHost)?.Control as ToolStrip;
-            if (row != null)
-                foreach (ToolStripItem v in row.Items) v.ToolTipText = ToolTip ?? v.ToolTipText;
+            view.ToolTipText = ToolTip;
+            ((ToolStripControlHost)view).Control.Invalidate();
+        }
+
+        /// <summary>
+        /// Draws the row's labels (a separator as a line) and, at the right end, the image of a
+        /// button in it (e.g. a pin); a click on that image clicks the button, elsewhere the row.
+        /// </summary>
+        private sealed class RowView : Control
+        {
+            private readonly RibbonListItem _item;
+            private bool _hot;
+
+            public RowView(RibbonListItem item)
+            {
+                _item = item;
+                SetStyle(ControlStyles.ResizeRedraw, true);
+                Font = SystemFonts.MenuFont;
+                BackColor = SystemColors.Window;
+                Size = PreferredRowSize();
+            }
+
+            private bool IsSeparator
+            {
+                get { foreach (RibbonItem i in _item.Items) if (!(i is RibbonSeparator)) return false; return _item.Items.Count > 0; }
+            }
+
+            private RibbonIconItem Button
+            {
+                get { foreach (RibbonItem i in _item.Items) if (i is RibbonButton b && b.Visible) return b; return null; }
+            }
+
+            private string Caption
+            {
+                get
+                {
+                    string text = "";
+                    foreach (RibbonItem i in _item.Items)
+                        if (i is RibbonLabel && i.Visible) text += (text.Length > 0 ? "  " : "") + i.Text;
+                    return text;
+                }
+            }
+
+            private Size PreferredRowSize()
+            {
+                if (IsSeparator) return new Size(200, 7);
+                int width = TextRenderer.MeasureText(Caption, Font).Width + 40;
+                return new Size(Math.Max(200, width), 24);
+            }
+
+            private Rectangle ButtonArea
+            {
+                get { return new Rectangle(Width - 24, 2, 20, Height - 4); }
+            }
+
+            protected override void OnPaint(PaintEventArgs e)
+            {
+                base.OnPaint(e);
+                Graphics g = e.Graphics;
+                if (IsSeparator)
+                {
+                    g.DrawLine(SystemPens.ControlDark, 4, Height / 2, Width - 4, Height / 2);
+                    return;
+                }
+                if (_hot && _item.AllowSelection) g.FillRectangle(SystemBrushes.ControlLight, ClientRectangle);
+                using (Font f = _item.AllowSelection ? null : new Font(Font, FontStyle.Bold))
+                    TextRenderer.DrawText(g, Caption, f ?? Font, new Rectangle(6, 0, Width - 34, Height), ForeColor,
+                        TextFormatFlags.VerticalCenter | TextFormatFlags.Left | TextFormatFlags.EndEllipsis);
+                RibbonIconItem button = Button;
+                if (button != null)
+                {
+                    Rectangle r = ButtonArea;
+                    Image image = button.SmallImage;
+                    if (image != null) g.DrawImage(image, new Rectangle(r.X + (r.Width - 16) / 2, r.Y + (r.Height - 16) / 2, 16, 16));
+                    if ((button as RibbonToggleButton)?.Pressed == true) g.DrawRectangle(SystemPens.Highlight, r.X, r.Y, r.Width - 1, r.Height - 1);
+                }
+            }
+
+            protected override void OnMouseEnter(EventArgs e) { base.OnMouseEnter(e); _hot = true; Invalidate(); }
+
+            protected override void OnMouseLeave(EventArgs e) { base.OnMouseLeave(e); _hot = false; Invalidate(); }
+
+            protected override void OnMouseClick(MouseEventArgs e)
+            {
+                base.OnMouseClick(e);
+                if (e.Button != MouseButtons.Left || IsSeparator) return;
+                RibbonIconItem button = Button;
+                if (button != null && ButtonArea.Contains(e.Location))
+                {
+                    button.RaiseClick();
+                    Invalidate();
+                    return;
+                }
+                if (!_item.AllowSelection) return;
+                Control c = Parent;
+                while (c != null && !(c is ToolStripDropDown)) c = c.Parent;
+                (c as ToolStripDropDown)?.Close();
+                _item.RaiseClick();
+            }
         }
     }
 

@@ -19,11 +19,15 @@ namespace C1.Win.Ribbon
             _views.Add(new KeyValuePair<RibbonItem, ToolStripItem>(item, view));
         }
 
-        /// <summary>Detaches every recorded view from its item.</summary>
+        /// <summary>Detaches every recorded view from its item and disposes it (with any control it hosts).</summary>
         internal void Release()
         {
             foreach (KeyValuePair<RibbonItem, ToolStripItem> p in _views)
+            {
                 p.Key.Views.Remove(p.Value);
+                (p.Value as ToolStripControlHost)?.Control.Dispose();
+                p.Value.Dispose();
+            }
             _views.Clear();
         }
 
