@@ -470,9 +470,9 @@ namespace Easy_HVSR
                 {
                     this.Cursor = Cursors.WaitCursor;
                     Application.DoEvents();
-                    if (Easy_HVSR.Classi.cProgetto.Apri(this.ofdProgetto.FileName) == true)
+                    if (cProgetto.Apri(this.ofdProgetto.FileName) == true)
                     {
-                        xp = Easy_HVSR.Classi.cProgetto.getIstance();
+                        xp = cProgetto.getIstance();
                         xp.Aggiornato();
                         xp.NomeFile = this.ofdProgetto.FileName;
                         // The progress object is attached before Buffer is cloned from xp.HV, so
@@ -505,9 +505,9 @@ namespace Easy_HVSR
             {
                 this.Cursor = Cursors.WaitCursor;
                 Application.DoEvents();
-                if (Easy_HVSR.Classi.cProgetto.Apri(FileName) == true)
+                if (cProgetto.Apri(FileName) == true)
                 {
-                    xp = Easy_HVSR.Classi.cProgetto.getIstance();
+                    xp = cProgetto.getIstance();
                     xp.Aggiornato();
                     xp.NomeFile = FileName;
                     xp.HV.av = cAvanzamento.avc;
@@ -556,7 +556,7 @@ namespace Easy_HVSR
         {
             // When the function is not enabled, the method returns true, so callers go on as if
             // the save had succeeded even though nothing was written.
-            if (Dormeto.License.ClassRegistrazione.FunzioneAbilitata(-1) == false)
+            if (ClassRegistrazione.FunzioneAbilitata(-1) == false)
             {
                 return true;
             }
@@ -574,7 +574,7 @@ namespace Easy_HVSR
                 // Snapshots of the charts are taken at save time and stored with the project. If
                 // the result is null, no chart is saved.
                 xp.ImmaginiDerivate = CatturaImmaginiDerivate();
-                if (Easy_HVSR.Classi.cProgetto.Salva(FileName) == false)
+                if (cProgetto.Salva(FileName) == false)
                 {
                     this.Cursor = Cursors.Default;
                     FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5208, "Impossibile salvare il progetto!"), ClassTranslate.Translate().Lr(5165, "Messaggio di Errore"), MessageBoxButtons.OK);
@@ -592,7 +592,7 @@ namespace Easy_HVSR
         }
         private bool SalvaProgettoConNome(String FileName = "")
         {
-            if (Dormeto.License.ClassRegistrazione.FunzioneAbilitata(-1) == false)
+            if (ClassRegistrazione.FunzioneAbilitata(-1) == false)
             {
                 return true;
             }
@@ -603,7 +603,7 @@ namespace Easy_HVSR
                 Application.DoEvents();
                 SincronizzaBufferSuProgetto();
                 xp.ImmaginiDerivate = CatturaImmaginiDerivate();
-                if (Easy_HVSR.Classi.cProgetto.Salva(this.sfdProgetto.FileName) == false)
+                if (cProgetto.Salva(this.sfdProgetto.FileName) == false)
                 {
                     this.Cursor = Cursors.Default;
                     FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5208, "Impossibile salvare il progetto!"), ClassTranslate.Translate().Lr(5165, "Messaggio di Errore"), MessageBoxButtons.OK);

@@ -229,16 +229,15 @@ namespace Easy_HVSR
 
             txtAssemblyDir = Path.GetDirectoryName(Application.ExecutablePath);
             // The last folder is cut from the executable directory, so Comm.NET is looked for next
-            // to the program folder, not inside it. A path with no backslash would make
-            // LastIndexOf return -1 and Substring throw.
-            txtAssemblyDir = txtAssemblyDir.Substring(0, txtAssemblyDir.LastIndexOf("\\"));
+            // to the program folder, not inside it.
+            txtAssemblyDir = Path.GetDirectoryName(txtAssemblyDir);
             txtAssemblyDir += "\\Comm.NET\\";
 
             ofdProgetto.InitialDirectory = Path.GetDirectoryName(Application.StartupPath) + "\\Examples\\";
             //Gestione Barra Navigazione
-            Easy_HVSR.BarraNavigazione.ClassBarraNavigazione.Setup(this, Program.HelpFile);
-            ribbonTextBox1.TextChanged += Easy_HVSR.BarraNavigazione.ClassBarraNavigazione.textBox_TextChanged;
-            ribbonTextBox1.KeyPress += Easy_HVSR.BarraNavigazione.ClassBarraNavigazione.textBox_KeyPress;
+            ClassBarraNavigazione.Setup(this, Program.HelpFile);
+            ribbonTextBox1.TextChanged += ClassBarraNavigazione.textBox_TextChanged;
+            ribbonTextBox1.KeyPress += ClassBarraNavigazione.textBox_KeyPress;
             RibbonLabelVersione.Text = "Contoso " + Application.ProductName + " " + Application.ProductVersion;
             ribbonTextBox1.Text = Dormeto.Translation.ClassTranslate.Translate().Lr(5510, "Questa barra può essere utilizzata...");
             cAvanzamento.ImpostaBarra(ribbonProgressBar1);
@@ -377,8 +376,8 @@ namespace Easy_HVSR
         /// </summary>
         private void Chart_SizeChanged(object sender, EventArgs e)
         {
-            ((C1.Win.Chart.Chart2D)sender).ChartArea.Size = ((C1.Win.Chart.Chart2D)sender).Size;
-            ((C1.Win.Chart.Chart2D)sender).Legend.Location = new System.Drawing.Point(((C1.Win.Chart.Chart2D)sender).Size.Width - ((C1.Win.Chart.Chart2D)sender).Legend.Size.Width - 20, 20);
+            ((Chart2D)sender).ChartArea.Size = ((Chart2D)sender).Size;
+            ((Chart2D)sender).Legend.Location = new System.Drawing.Point(((Chart2D)sender).Size.Width - ((Chart2D)sender).Legend.Size.Width - 20, 20);
         }
 
         private void ChartMappa_SizeChanged(object sender, EventArgs e)

@@ -339,7 +339,7 @@ namespace Easy_HVSR
             return true;
         }
 
-        public bool ConvalidaTabHV(bool messaggi)
+        public bool ConvalidaTabHV(bool messaggi = false)
         {
             if (Buffer.Stratigrafia == null || Buffer.Stratigrafia.Strati == null || Buffer.Stratigrafia.Strati.Length == 0)
             {

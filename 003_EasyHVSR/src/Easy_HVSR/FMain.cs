@@ -42,11 +42,16 @@ namespace Easy_HVSR
 	public partial class FMain : C1.Win.Ribbon.C1RibbonForm
 	{
 		/// <summary>
-		/// Win32 SendMessage import. Window messages such as WM_SETREDRAW below are sent through it
-		/// to a control's handle.
+		/// Managed counterpart of Win32 SendMessage (user32.dll is not there under Mono). Window
+		/// messages such as WM_SETREDRAW below are sent through it to a control's handle: turning
+		/// redraw back on repaints the control.
 		/// </summary>
-		[DllImport("user32.dll", EntryPoint = "SendMessage")]
-		public static extern int SendMessage(int hWnd, uint Msg, long wParam, long lParam);
+		public static int SendMessage(int hWnd, uint Msg, long wParam, long lParam)
+		{
+			Control c = Control.FromHandle(new IntPtr(hWnd));
+			if (c != null && Msg == WM_SETREDRAW && wParam != 0) c.Refresh();
+			return 0;
+		}
 
 		/// <summary>
 		/// WM_SETREDRAW is the standard Win32 message number 11. Sending it with wParam 0 stops a

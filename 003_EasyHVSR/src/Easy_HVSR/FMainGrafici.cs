@@ -316,32 +316,32 @@ public partial class FMain : C1RibbonForm
                 switch (DockTabGlobale.SelectedIndex)
                 {
                     case 0:
-                        if (!ConvalidaTabGenerale(convalida: true))
+                        if (!ConvalidaTabGenerale(true))
                         {
                             return;
                         }
                         break;
                     case 1:
-                        if (!ConvalidaTabTracce(convalida: true))
+                        if (!ConvalidaTabTracce(true))
                         {
                             return;
                         }
                         break;
                     case 2:
-                        if (!ConvalidaTabSelezione(convalida: true))
+                        if (!ConvalidaTabSelezione(true))
                         {
                             return;
                         }
                         break;
                     case 3:
-                        if (!ConvalidaTabSpettrale(convalida: true))
+                        if (!ConvalidaTabSpettrale(true))
                         {
                             return;
                         }
                         break;
                     // Tab 4 is validated with the same routine as tab 3.
                     case 4:
-                        if (!ConvalidaTabSpettrale(convalida: true))
+                        if (!ConvalidaTabSpettrale(true))
                         {
                             return;
                         }
