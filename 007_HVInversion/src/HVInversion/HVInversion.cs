@@ -46,10 +46,10 @@ namespace HVInversion
     }
     public enum eTipoFileRegistrazioni { none = 0, Testo = 1, TestoGrilla = 2 }
     public enum eTipoSommaDirezionale { NS = 0, EO = 1, Aritmetica = 2, Geometrica = 3, Quadratica = 4 }
-    public enum eTipoParametroStrato { H = 0, Vs = 1, Rho = 2, v = 3 }
-    public enum eTipoLisciamento { Konno = 0, Media_Mobile = 1, Lineare = 2, Triangolare = 3 }
+    public enum eTipoParametroStrato { H = 0, Vs = 1, Rho = 2, v = 3, Spessore = H, SPESSORE = H, spessore = H, VELOCITA_ONDE_S = Vs, ModuloTaglio = Vs, Vp = v }
+    public enum eTipoLisciamento { Konno = 0, Media_Mobile = 1, Lineare = 2, Triangolare = 3, Konno_Ohmachi = Konno }
     public enum eTipoHV { HVA = 0, NSV, EOV }
-    public enum eDirezioniTracce { none = 0, NS = 1, EO = 2, V = 3 };
+    public enum eDirezioniTracce { none = 0, NS = 1, EO = 2, V = 3, Nord = NS, NordSud = NS, Est = EO, EstOvest = EO, UD = V, UpDown = V, Verticale = V };
     public delegate double[] TipoLisciamento(ref sTraccia Traccia, double Lisciamento, double f_max, double f_min, double f_delta, double konno = 0, double taper = 0);
     delegate double TipoMedia(double h1, double h2, double v);
 
