@@ -807,7 +807,7 @@ namespace Fourier
             trasf.n_t = trasf.e_FT.Length;
 
             trasf.d_f = df;
-            trasf.d_t = 1 / (trasf.d_t * trasf.n_t);
+            trasf.d_t = 1 / (trasf.d_f * trasf.n_t);
             trasf.d_w = 2 * Math.PI * trasf.d_f;
 
             FFT(ref trasf, VersoFFT.Inversa, SegnoEsponenziale.Negativo);
@@ -827,7 +827,7 @@ namespace Fourier
             trasf.n_t = trasf.e_FT.Length;
 
             trasf.d_f = df;
-            trasf.d_t = 1 / (trasf.d_t * trasf.n_t);
+            trasf.d_t = 1 / (trasf.d_f * trasf.n_t);
             trasf.d_w = 2 * Math.PI * trasf.d_f;
 
             FFT(ref trasf, VersoFFT.Inversa, SegnoEsponenziale.Negativo);
@@ -859,7 +859,7 @@ namespace Fourier
             }
 
             trasf.d_f = df;
-            trasf.d_t = 1 / (trasf.d_t * trasf.n_t);
+            trasf.d_t = 1 / (trasf.d_f * trasf.n_t);
             trasf.d_w = 2 * Math.PI * trasf.d_f;
 
             // Tempo weighting scales each output sample i by |W[i]| after the transform. The other
@@ -968,7 +968,7 @@ namespace Fourier
             }
 
             trasf.d_f = df;
-            trasf.d_t = 1 / (trasf.d_t * trasf.n_t);
+            trasf.d_t = 1 / (trasf.d_f * trasf.n_t);
             trasf.d_w = 2 * Math.PI * trasf.d_f;
 
             if (tipo == TipoPeso.Tempo)

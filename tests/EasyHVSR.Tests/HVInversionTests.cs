@@ -86,15 +86,14 @@ namespace EasyHVSR.Tests
         public void SesameChecksScanTheBandAroundF0()
         {
             cHV hv = new cHV();
-            hv.f0 = 2;
+            hv.f0 = 1;
             hv.MaxHV = 4;
-            hv.MaxHVIndex = 10;
-            // Grid 0.5 + 0.15·j: index 2 is 0.8 Hz, 5 is 1.25 Hz, 12 is 2.3 Hz.
+            // Grid 0.5 + 0.15·j: index 2 is 0.8 Hz (in f0/4..f0 and f0/2..2f0), 5 is 1.25 Hz (in f0..4f0).
             hv._HVA = Curva(2, 4, 1);
             Assert.True(hv.VerCrit1());
-            hv._HVA = Curva(12, 4, 1);
+            hv._HVA = Curva(5, 4, 1);
             Assert.True(hv.VerCrit2());
-            hv._StdDev = Curva(5, 0.1, 3);
+            hv._StdDev = Curva(2, 0.1, 3);
             Assert.False(hv.VerSigma());
         }
 

@@ -98,7 +98,7 @@ namespace HVInversion
                 double val;
                 // Parsing uses the current culture. If TryParse fails, val is 0, so unparsable
                 // text returns 0 with no error recorded.
-                double.TryParse(str, out val);
+                double.TryParse(s1, out val);
                 return val;
             }
             catch (Exception e)

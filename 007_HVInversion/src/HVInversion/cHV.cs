@@ -213,7 +213,7 @@ namespace HVInversion
 			// Shared samples between consecutive windows. For example, 0.5 × 2048 = 1024, so each
 			// window advances by 1024 samples.
 			int _sovrapposizione = (int)(Overlap * _nCampioni);
-			int _inizio = (int)(t_inziale / _fc);
+			int _inizio = (int)(t_inziale * _fc);
 			double _tempo = t_inziale;
 			// Last admissible start time: the end time minus one window advance, in seconds.
 			double _tempoMax = t_finale - _nCampioni / _fc * (1 - Overlap);
@@ -224,7 +224,7 @@ namespace HVInversion
 			av.ImpostaValore(0);
 			// The loop stops at whichever comes first: running out of samples in the vertical
 			// trace, or reaching the last admissible start time.
-			while (_inizio + _nCampioni - _sovrapposizione < _TracceInput[eDirezioniTracce.V].Traccia.Length && _tempo < _tempoMax)
+			while (_inizio + _nCampioni <= _TracceInput[eDirezioniTracce.V].Traccia.Length && _tempo < _tempoMax)
 			{
 				// On interruption all windows are discarded and the derived results are reset, so
 				// a partial window set is never left behind.
@@ -678,10 +678,9 @@ namespace HVInversion
 		/// <returns></returns>
 		public bool VerNc()
 		{
-			// The product of window duration, sample count of the first window and f0 must exceed
-			// 200.
+			// The product of window duration, number of selected windows and f0 must exceed 200.
 			double _t0 = _Windows[0]._Registrazioni[0].TempoRegistrazione;
-			double _n = _Windows[0]._Registrazioni[0].Traccia.Length;
+			double _n = nFinestreAttive;
 			return _t0 * _n * f0 > 200;
 		}
 		/// <summary>
@@ -696,8 +695,9 @@ namespace HVInversion
 			double _j;
 			_j = _i;
 			// Frequency-to-index conversion on the f_min/f_delta grid. For example, f_min 0.5,
-			// f_delta 0.15 and f0 2 give a start index of (0.5 + 1) / 0.15 = 10.
-			int j = (int)((StatoOggetto.f_min + _i) / StatoOggetto.f_delta);
+			// f_delta 0.15 and f0 2 give a start index of (1 - 0.5) / 0.15 = 3.
+			int j = (int)((_i - StatoOggetto.f_min) / StatoOggetto.f_delta);
+			if (_i < StatoOggetto.f_min) { j = 0; _j = StatoOggetto.f_min; }
 			if (f0 > 0.5)
 			{
 				while (_j <= _f & j < _StdDev.Length)
@@ -737,7 +737,8 @@ namespace HVInversion
 			double _f = f0;
 			_y = MaxHV / 2;
 			double _x = _i;
-			int j = (int)((StatoOggetto.f_min + _i) / StatoOggetto.f_delta);
+			int j = (int)((_i - StatoOggetto.f_min) / StatoOggetto.f_delta);
+			if (_i < StatoOggetto.f_min) { j = 0; _x = StatoOggetto.f_min; }
 			while (_x <= _f & j < _HVA.Length)
 			{
 				if (_HVA[j] < _y) return true;
@@ -760,7 +761,7 @@ namespace HVInversion
 			double _f = 4 * f0;
 			_y = MaxHV / 2;
 			double _x = _i;
-			int j = (int)((StatoOggetto.f_min + _i) / StatoOggetto.f_delta);
+			int j = (int)((_i - StatoOggetto.f_min) / StatoOggetto.f_delta);
 			while (_x <= _f & j < _HVA.Length)
 			{
 				if (_HVA[j] < _y) return true;
