@@ -8,7 +8,6 @@ using System.Linq;
 using System.Net;
 
 //ClassWAV continene anche MathFunctions e FFT
-using libJaApi;
 using SimplessoNameSpace;
 using C1.Win.FlexChart;
 using C1.Win.Chart;
@@ -17,7 +16,6 @@ using C1.Win.InputPanel;
 using System.Drawing.Drawing2D;
 using System.Resources;
 using FinestraMessaggi;
-using FinestraMessaggi.Resources;
 using Dormeto.Translation;
 using System.Runtime.ExceptionServices;
 using System.Diagnostics.CodeAnalysis;

@@ -1,6 +1,5 @@
 using C1.Win.Input.Base;
 using C1.Win.Ribbon;
-using Complesso;
 using Easy_HVSR.Update;
 using System;
 using System.Data;

@@ -1,12 +1,8 @@
-using Complesso;
-using Easy_HVSR.My.Resources;
 using FileStandard;
 using Dormeto.Geophysics;
-using Dormeto.Geophysics.UI.I18n;
 using Dormeto.Report;
 using Dormeto.Translation;
 using HVInversion;
-using HVSR_Sizing;
 using ProgressForm;
 using System;
 using System.Collections.Generic;
@@ -16,20 +12,14 @@ using System.Linq;
 using System.Threading;
 using System.Windows.Forms;
 using Timer = System.Windows.Forms.Timer;
-using GEOWeb;
 using System.Text.Json;
 using System.Reflection.Emit;
 using System.Security.Principal;
-using DormetoEngine;
 using System.Numerics;
-using Standard_Licenze;
 using Dormeto.Updater;
-using Dormeto.LicenseT;
 using System.ComponentModel;
 using C1.Win.FlexChart;
 using C1.Win.InputPanel;
-using TXTextControl.DocumentServer;
-using TXTextControl.DocumentServer.PDF;
 
 namespace Easy_HVSR
 {

@@ -3,24 +3,12 @@ using C1.Win.FlexChart;
 using C1.Win.FlexGrid;
 using C1.Win.Ribbon;
 using Dormeto;
-using Dormeto.Exceptions;
-using Dormeto.FileStandard;
-using Dormeto.FileStandard.ParametriGenerali;
 using Dormeto.Geophysics;
-using Dormeto.Helpers;
-using Dormeto.LetturaTracce;
-using Dormeto.Licence.Config;
-using Dormeto.Licence.Core.Firme;
-using Dormeto.Licence.Versioning;
 using Dormeto.Report;
 using Dormeto.Translation;
 using Dormeto.Updater;
-using Dormeto.Updater.Architecture;
 using Dormeto.WebBrowser;
-using Dormeto.Win;
 using HVInversion;
-using Microsoft.Web.WebView2.Core;
-using Microsoft.Web.WebView2.WinForms;
 using System;
 using System.ComponentModel;
 using System.Drawing;
@@ -31,7 +19,6 @@ using System.Security.Principal;
 using System.Security.Cryptography;
 using System.Net.Mail;
 using Microsoft.Win32;
-using ChartSpettri = Dormeto.Geophysics.ChartSpettri;
 
 namespace Easy_HVSR
 {

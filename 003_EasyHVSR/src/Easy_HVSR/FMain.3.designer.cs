@@ -6,8 +6,6 @@ using C1.Win.InputPanel;
 using C1.Win.Ribbon;
 using C1.Win.SuperTooltip;
 using C1.Win.Themes;
-using Complesso;
-using Easy_HVSR.UserControls;
 using System.ComponentModel;
 using System.Drawing;
 using System.IO;

@@ -1,6 +1,5 @@
 using C1.Win.Ribbon;
 using Dormeto.Geophysics;
-using Dormeto.LicenseT;
 using Dormeto.Translation;
 using HVInversion;
 using System;

@@ -1,4 +1,3 @@
-extern alias Complesso;
 using System;
 using System.IO;
 using System.Linq;
@@ -11,24 +10,16 @@ using C1.Win.FlexChart;
 using C1.Win.FlexGrid;
 using C1.Win.InputPanel;
 using Microsoft.VisualBasic;
-using Dormeto.WebBrowser.OSM;
 
-using Dormeto.License;
 using Dormeto.Updater;
-using Dormeto.Library;
 using System.Collections.Generic;
-using Dormeto.Maths;
 using System.Threading;
-using Dormeto.Math.LinearAlgebra;
-using Dormeto.Geophysics.Class;
 using Dormeto.Translation;
-using Dormeto.Log;
 
 using HVInversion;
 
 using TXTextControl;
 
-using Easy_HVSR.Classi;
 
 namespace Easy_HVSR
 {

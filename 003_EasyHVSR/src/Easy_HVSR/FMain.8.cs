@@ -3,7 +3,6 @@ using FileStandard;
 using FinestraMessaggi;
 using Dormeto.Geophysics;
 using Dormeto.Translation;
-using DormetoBars;
 using HVInversion;
 using System;
 using System.Collections.Generic;

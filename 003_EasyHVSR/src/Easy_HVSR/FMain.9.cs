@@ -3,7 +3,6 @@ using System.Drawing;
 using System.IO;
 using System.Windows.Forms;
 using C1.Win.Ribbon;
-using Dormeto.WebBrowser.OSM;
 using C1.Win.Input;
 using System.Linq;
 

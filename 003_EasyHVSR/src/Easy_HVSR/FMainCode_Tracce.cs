@@ -11,7 +11,6 @@ using System.Windows.Forms;
 using System.Xml.Serialization;
 using System.Linq;
 
-using HVInversion.cInversione;
 using System.Runtime.InteropServices.ComTypes;
 
 using System.Drawing.Imaging;
@@ -29,8 +28,6 @@ using FileStandard;
 using ProgressForm;
 using Microsoft.VisualBasic.Devices;
 using System.Runtime.Serialization.Formatters.Binary;
-using Dormeto.OSM;
-using System.Runtime.InteropServices.JavaScript;
 
 namespace Easy_HVSR
 {

@@ -7,7 +7,6 @@ using System.IO;
 using System.Windows.Forms;
 using C1.Win.Command;
 using C1.Win.Ribbon;
-using Complesso;
 using FinestraMessaggi;
 using Dormeto.Report;
 using Dormeto.Translation;

@@ -6,7 +6,6 @@ using Microsoft.Win32;
 using Easy_HVSR.Properties;
 using C1.Win.Input;
 using Dormeto.Translation;
-using static Easy_HVSR.CommonModule;
 
 namespace Easy_HVSR
 {

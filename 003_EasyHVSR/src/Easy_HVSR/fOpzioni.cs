@@ -6,8 +6,6 @@ using C1.Win.Input;
 using C1.Win.Ribbon;
 using Dormeto.Translation;
 using Dormeto.Updater;
-using Dormeto.WebBrowser.OSM;
-using Complesso;
 
 
 
