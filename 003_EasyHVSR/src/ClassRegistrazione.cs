@@ -234,10 +234,15 @@ public static class ClassRegistrazione
         long I = 0;
         {
             var f = lenght;
-            // Mid is 1-based, so the 0-based GetInt32 result is shifted by one. The output has
+            // Mid is 1-based, so the 0-based random index is shifted by one. The output has
             // exactly `lenght` characters from the 62 allowed.
-            for (I = 1L; I <= f; I++)
-                RandomPassword += Mid(AllChars, RandomNumberGenerator.GetInt32(AllChars.Length) + 1, 1);
+            byte[] b = new byte[4];
+            using (var rng = RandomNumberGenerator.Create())
+                for (I = 1L; I <= f; I++)
+                {
+                    rng.GetBytes(b);
+                    RandomPassword += Mid(AllChars, (int)(BitConverter.ToUInt32(b, 0) % (uint)AllChars.Length) + 1, 1);
+                }
         }
 
         return RandomPassword;

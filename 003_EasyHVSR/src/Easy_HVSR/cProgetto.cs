@@ -382,7 +382,8 @@ namespace Easy_HVSR
                         }
                     }
                 }
-                File.Move(tmp, FileName, true);
+                File.Copy(tmp, FileName, true);
+                File.Delete(tmp);
 
                 Istanza.ConfigurazioneProgetto.Salvato = true;
                 Istanza.NomeFile = FileName;
