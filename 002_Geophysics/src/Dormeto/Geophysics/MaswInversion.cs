@@ -245,7 +245,7 @@ public sealed class MaswInversion {
         double[] v;
         try {
             v = MaswEngine.RayleighSlowness(_nLayers, h, vp, vs, _rho,
-                                            _omega, _nModes, blnModeSel: false);
+                                            _omega, _nModes, groupSlowness: false);
         }
         catch {
             return 1000.0;
