@@ -1,5 +1,8 @@
 using System;
+using System.Globalization;
+using System.Threading;
 using Dormeto.Geophysics;
+using HVInversion;
 using Xunit;
 
 namespace EasyHVSR.Tests
@@ -59,6 +62,35 @@ namespace EasyHVSR.Tests
             for (int i = 1; i < omega.Length; i++) if (Math.Abs(r.Ellipticity[i]) > Math.Abs(r.Ellipticity[peak])) peak = i;
             Assert.InRange(omega[peak] / (2 * Math.PI), 2.2, 2.8);
             Assert.True(Math.Abs(r.Ellipticity[peak]) > 10);
+        }
+
+        [Fact]
+        public void SyntheticCurveOfSoftLayerPeaksAtTheQuarterWavelengthFrequency()
+        {
+            // The program's own number format (FMain_Load): Italian with a decimal point.
+            CultureInfo ci = (CultureInfo)new CultureInfo("it-IT").Clone();
+            ci.NumberFormat.NumberDecimalSeparator = ".";
+            ci.NumberFormat.NumberGroupSeparator = ",";
+            Thread.CurrentThread.CurrentCulture = ci;
+
+            cHV hv = new cHV();
+            hv.Stratigrafia.AggiungiStrato();
+            hv.Stratigrafia.AggiungiStrato();
+            cLayer[] s = hv.Stratigrafia.Strati;
+            s[0].H = 20; s[0].Vs = 200; s[0].v = 0.4; s[0].Rho = 1.8;
+            s[1].Vs = 1000; s[1].v = 0.25; s[1].Rho = 2.2;
+
+            // Phase velocities come from MaswEngine, the ellipticity from gpell.exe.
+            Assert.True(hv.Ellitticita());
+
+            int nf = hv.Stratigrafia._Ellitticita.GetLength(1), peak = 0;
+            for (int i = 1; i < nf; i++)
+            {
+                Assert.InRange(hv.Stratigrafia._Modi[0, i], 0.9 * 200, 1000);
+                if (hv.Stratigrafia._Ellitticita[0, i] > hv.Stratigrafia._Ellitticita[0, peak]) peak = i;
+            }
+
+            Assert.InRange(hv.StatoOggetto.f_min + peak * hv.StatoOggetto.f_delta, 2.2, 2.8);
         }
     }
 }

@@ -4,6 +4,7 @@ using System.Diagnostics;
 using System.IO;
 using System.Linq;
 using System.Runtime.InteropServices;
+using Dormeto.Geophysics;
 using NumeriComplessi;
 
 namespace HVInversion
@@ -1249,7 +1250,7 @@ namespace HVInversion
 			double[] _rho = new double[_ns];
 			for (_i = 0; _i < _ns; _i++)
 			{
-				// Density is scaled by 1000 before being passed to the native code.
+				// Density is scaled by 1000 before being passed to the Rayleigh engine.
 				_rho[_i] = Stratigrafia.Strati[_i].Rho * 1000;
 			}
 
@@ -1262,53 +1263,16 @@ namespace HVInversion
 				// Angular frequency 2πf on the same grid.
 				_w[_i] = (_i * StatoOggetto.f_delta + StatoOggetto.f_min) * 2 * Math.PI;
 			}
-			double[] _st = new double[Stratigrafia.nModi * Stratigrafia.nCampioni];
-			double[] _el = new double[_st.Length * Stratigrafia.nModi];
 			//variabili
 			int _gr = 0;
-			int _v = 0;
 			int _cnt = Stratigrafia.nCampioni;
 			int _md = Stratigrafia.nModi;
 			int _nlg = _ns;
-			unsafe
-			{
-				fixed (double* ptrH = _d)
-				{
-					fixed (double* ptrVp = _vp)
-					{
-						fixed (double* ptrVs = _vs)
-						{
-							fixed (double* ptrRho = _rho)
-							{
-								fixed (double* ptrW = _w)
-								{
-									fixed (double* ptrSt = _st)
-									{
-										fixed (double* ptrEL = _el)
-										{
-											// The native library is initialised once per process
-											// through a static flag shared by all instances.
-											if (!sStato.Inizializzato)
-											{
-												dispersion_curve_init_(&_v);
-												sStato.Inizializzato = true;
-											}
-											// The pinned arrays must stay fixed for the whole
-											// native call, which writes slowness into _st and
-											// ellipticity into _el.
-											dispersion_curve_rayleigh_el(
-												&_nlg, ptrH, ptrVp,
-												ptrVs, ptrRho, &_cnt,
-												ptrW, &_md, ptrSt,
-												&_gr, ptrEL);
-										}
-									}
-								}
-							}
-						}
-					}
-				}
-			}
+			// Slowness and ellipticity from the managed Rayleigh engine, which takes the argument
+			// list of the native dispersion_curve_rayleigh_el.
+			var _rayleigh = MaswEngine.RayleighSlownessAndEllipticity(_nlg, _d, _vp, _vs, _rho, _w, _md, _gr != 0);
+			double[] _st = _rayleigh.Slowness;
+			double[] _el = _rayleigh.Ellipticity;
 			for (_i = 0; _i < _el.Length; _i++)
 			{
 				_el[_i] = Math.Abs(_el[_i]);
@@ -1319,7 +1283,7 @@ namespace HVInversion
 			Stratigrafia._Modi = new double[_md, _cnt];
 			Stratigrafia._Ellitticita = new double[_md, _cnt];
 
-			// The stored ellipticity is the one returned by gpell. The native call supplies the
+			// The stored ellipticity is the one returned by gpell. The Rayleigh engine supplies the
 			// slowness used for _Modi.
 			_el = getEllipticity(StatoOggetto.f_min, StatoOggetto.f_max, _cnt, _md, _d, _vp, _vs, _rho);
 			//HV
