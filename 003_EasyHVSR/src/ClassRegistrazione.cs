@@ -31,7 +31,9 @@ public static class ClassRegistrazione
 
     }
 
-    public static string URLPATH = "http://www.vendor.example";
+    // The environment variable EASYHVSR_LICENSE_URL points the licence server elsewhere (the
+    // local stand-in for runs and tests).
+    public static string URLPATH = Environment.GetEnvironmentVariable("EASYHVSR_LICENSE_URL") ?? "http://www.vendor.example";
 
     public static void MostraAbout()
     {
