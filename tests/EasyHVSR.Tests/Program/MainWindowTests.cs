@@ -1,0 +1,44 @@
+using System.Linq;
+using System.Reflection;
+using System.Text.RegularExpressions;
+using System.Windows.Forms;
+using Easy_HVSR;
+using Xunit;
+
+namespace EasyHVSR.Tests
+{
+    public class MainWindowTests
+    {
+        private static T Campo<T>(FMain f, string nome)
+        {
+            return (T)typeof(FMain).GetField(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(f);
+        }
+
+        [Fact]
+        public void MainWindowHoldsTheChartAreaAndNoDesignerIds()
+        {
+            using (FMain f = new FMain(new string[0]))
+            {
+                TableLayoutPanel t = Campo<TableLayoutPanel>(f, "tableLayoutPanel1");
+                Assert.Equal(8, t.RowCount);
+                Assert.Equal(2, t.ColumnCount);
+                Assert.Same(Campo<Control>(f, "ChartNS").Parent, t.GetControlFromPosition(0, 0));
+                Assert.Same(Campo<Control>(f, "ChartEO").Parent, t.GetControlFromPosition(0, 1));
+                Assert.Same(Campo<Control>(f, "ChartUD").Parent, t.GetControlFromPosition(0, 2));
+                Assert.Same(Campo<Control>(f, "ChartHV").Parent, t.GetControlFromPosition(0, 4));
+                Assert.Same(Campo<Control>(f, "ChartMappaDirezione").Parent, t.GetControlFromPosition(1, 5));
+                Assert.Same(Campo<Control>(f, "WB"), t.GetControlFromPosition(0, 7));
+                Assert.True(Campo<Control>(f, "PannelloGrafici").Contains(t));
+
+                Regex id = new Regex(@"^\d{3,5}\D");
+                var testi = typeof(FMain).GetFields(BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public)
+                    .Where(c => typeof(C1.Win.Ribbon.RibbonItem).IsAssignableFrom(c.FieldType))
+                    .Select(c => (C1.Win.Ribbon.RibbonItem)c.GetValue(f))
+                    .Where(i => i != null && i.Text != null)
+                    .Select(i => i.Text).ToList();
+                Assert.NotEmpty(testi);
+                Assert.DoesNotContain(testi, s => id.IsMatch(s));
+            }
+        }
+    }
+}
