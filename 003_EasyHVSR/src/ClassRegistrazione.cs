@@ -31,7 +31,9 @@ public static class ClassRegistrazione
 
     }
 
-    public static string URLPATH = "http://www.vendor.example";
+    // The environment variable EASYHVSR_LICENSE_URL points the licence server elsewhere (the
+    // local stand-in for runs and tests).
+    public static string URLPATH = Environment.GetEnvironmentVariable("EASYHVSR_LICENSE_URL") ?? "http://www.vendor.example";
 
     public static void MostraAbout()
     {
@@ -234,10 +236,15 @@ public static class ClassRegistrazione
         long I = 0;
         {
             var f = lenght;
-            // Mid is 1-based, so the 0-based GetInt32 result is shifted by one. The output has
+            // Mid is 1-based, so the 0-based random index is shifted by one. The output has
             // exactly `lenght` characters from the 62 allowed.
-            for (I = 1L; I <= f; I++)
-                RandomPassword += Mid(AllChars, RandomNumberGenerator.GetInt32(AllChars.Length) + 1, 1);
+            byte[] b = new byte[4];
+            using (var rng = RandomNumberGenerator.Create())
+                for (I = 1L; I <= f; I++)
+                {
+                    rng.GetBytes(b);
+                    RandomPassword += Mid(AllChars, (int)(BitConverter.ToUInt32(b, 0) % (uint)AllChars.Length) + 1, 1);
+                }
         }
 
         return RandomPassword;
