@@ -44,7 +44,7 @@ namespace C1.Win.Ribbon
         public bool Visible
         {
             get { return _visible; }
-            set { if (_visible == value) return; _visible = value; UpdateViews(); OnLayoutChanged(); }
+            set { if (_visible == value) return; _visible = value; UpdateViews(); OnVisibleChanged(); }
         }
 
         public bool Enabled
@@ -79,6 +79,8 @@ namespace C1.Win.Ribbon
         }
 
         internal void RaiseClick() { OnClick(EventArgs.Empty); }
+
+        protected virtual void OnVisibleChanged() { }
 
         /// <summary>Asks the host to rebuild its view (the item's children or layout changed).</summary>
         protected void OnLayoutChanged()
@@ -650,6 +652,12 @@ namespace C1.Win.Ribbon
         public RibbonCollection<RibbonGroup> Groups { get; }
 
         internal TabPage Page;
+
+        /// <summary>A tab shown or hidden changes the ribbon's pages.</summary>
+        protected override void OnVisibleChanged()
+        {
+            OnLayoutChanged();
+        }
 
         protected override void UpdateViews()
         {
