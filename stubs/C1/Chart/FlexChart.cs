@@ -179,11 +179,12 @@ namespace C1.Win.Chart
             int w = Math.Max(ClientSize.Width, 10), h = Math.Max(ClientSize.Height, 10);
             float fontH = Font.GetHeight(g);
 
-            // data limits, then the axis ranges (with ticks for a first guess of the plot size)
+            // data limits, then the axis ranges and ticks
             DataRange(true, out double xMin, out double xMax);
             DataRange(false, out double yMin, out double yMax);
-            l.X = new AxisScale(AxisX, xMin, xMax, Math.Max(2, w / 90));
-            l.Y = new AxisScale(AxisY, yMin, yMax, Math.Max(2, h / 45));
+            // tick count from the plot size the margins usually leave
+            l.X = new AxisScale(AxisX, xMin, xMax, Math.Max(2, (w - 100) / 90));
+            l.Y = new AxisScale(AxisY, yMin, yMax, Math.Max(2, (h - 60) / 45));
 
             // header
             float top = 6;
@@ -238,10 +239,6 @@ namespace C1.Win.Chart
                 bottom = _plotMargin.Bottom;
             }
             l.Plot = new RectangleF(left, top, Math.Max(1, w - left - right), Math.Max(1, h - top - bottom));
-
-            // ticks again for the real plot size
-            l.X.MakeTicks(Math.Max(2, (int)(l.Plot.Width / 90)));
-            l.Y.MakeTicks(Math.Max(2, (int)(l.Plot.Height / 45)));
 
             l.YLabelW = yLabelW;
             l.XLabelH = xLabelH;
@@ -684,7 +681,7 @@ namespace C1.Win.Chart
                 return step * mag;
             }
 
-            public void MakeTicks(int targetTicks)
+            private void MakeTicks(int targetTicks)
             {
                 Major = new List<double>();
                 Minor = new List<double>();
