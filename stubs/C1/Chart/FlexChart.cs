@@ -525,7 +525,12 @@ namespace C1.Win.Chart
                 if (end != start) reduced.Add(run[end]);
                 start = end + 1;
             }
-            if (reduced.Count >= 2) g.DrawLines(pen, reduced.ToArray());
+            if (reduced.Count < 2) return;
+            // a dense trace is drawn without anti-aliasing, which costs many times more there
+            SmoothingMode mode = g.SmoothingMode;
+            g.SmoothingMode = SmoothingMode.None;
+            g.DrawLines(pen, reduced.ToArray());
+            g.SmoothingMode = mode;
         }
 
         private static void DrawSymbol(Graphics g, Brush fill, Pen outline, SymbolMarker marker, PointF p, int size)
