@@ -112,7 +112,7 @@ namespace C1.Win.Chart
         /// <summary>Numeric format of the labels, e.g. "0.######".</summary>
         public string Format { get => _format; set { _format = value; _owner.Changed(); } }
 
-        /// <summary>Distance between labels on a linear axis; NaN or zero chooses it from the size.</summary>
+        /// <summary>Distance between labels on a linear axis; NaN, zero or more than the range chooses it from the size.</summary>
         public double MajorUnit { get => _majorUnit; set { _majorUnit = value; _owner.Changed(); } }
 
         public bool MajorGrid { get => _majorGrid; set { _majorGrid = value; _owner.Changed(); } }

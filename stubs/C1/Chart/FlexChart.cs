@@ -27,6 +27,7 @@ namespace C1.Win.Chart
         private Color _plotBackColor = Color.Empty;
         private int _updating;
         private PlotLayout _layout;
+        private bool _layoutFromPaint;
 
         public FlexChart()
         {
@@ -129,12 +130,6 @@ namespace C1.Win.Chart
             if (_updating == 0) Invalidate();
         }
 
-        protected override void OnResize(EventArgs e)
-        {
-            _layout = null;
-            base.OnResize(e);
-        }
-
         protected override void OnFontChanged(EventArgs e)
         {
             _layout = null;
@@ -145,7 +140,9 @@ namespace C1.Win.Chart
         {
             base.OnPaint(e);
             Graphics g = e.Graphics;
-            PlotLayout l = GetLayout();
+            if (_layout == null || _layout.Size != ClientSize) _layout = ComputeLayout();
+            _layoutFromPaint = true;
+            PlotLayout l = _layout;
             GraphicsState state = g.Save();
             try
             {
@@ -162,15 +159,26 @@ namespace C1.Win.Chart
         // layout
         // ----------------------------------------------------------------------------------
 
+        /// <summary>
+        /// The layout of the last drawing, so that pixels map as drawn even after the control is
+        /// resized back from a bitmap export; recomputed when something changed or nothing was drawn
+        /// at this size yet.
+        /// </summary>
         private PlotLayout GetLayout()
         {
-            if (_layout != null && _layout.Size == ClientSize) return _layout;
-            using (var bmp = new Bitmap(1, 1))
-            using (Graphics g = Graphics.FromImage(bmp))
+            if (_layout == null || (!_layoutFromPaint && _layout.Size != ClientSize))
             {
-                _layout = ComputeLayout(g);
+                _layout = ComputeLayout();
+                _layoutFromPaint = false;
             }
             return _layout;
+        }
+
+        private PlotLayout ComputeLayout()
+        {
+            using (var bmp = new Bitmap(1, 1))
+            using (Graphics g = Graphics.FromImage(bmp))
+                return ComputeLayout(g);
         }
 
         private PlotLayout ComputeLayout(Graphics g)
@@ -672,7 +680,7 @@ namespace C1.Win.Chart
             private double Unit(double range, int targetTicks)
             {
                 double u = _axis.MajorUnit;
-                if (!double.IsNaN(u) && u > 0 && range / u <= 500) return u;
+                if (!double.IsNaN(u) && u > 0 && range / u <= 500 && range / u >= 1) return u;
                 return NiceUnit(range, targetTicks);
             }
 
