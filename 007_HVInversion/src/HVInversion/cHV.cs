@@ -4,6 +4,7 @@ using System.Diagnostics;
 using System.IO;
 using System.Linq;
 using System.Runtime.InteropServices;
+using Dormeto.Geophysics;
 using NumeriComplessi;
 
 namespace HVInversion
@@ -213,7 +214,7 @@ namespace HVInversion
 			// Shared samples between consecutive windows. For example, 0.5 × 2048 = 1024, so each
 			// window advances by 1024 samples.
 			int _sovrapposizione = (int)(Overlap * _nCampioni);
-			int _inizio = (int)(t_inziale / _fc);
+			int _inizio = (int)(t_inziale * _fc);
 			double _tempo = t_inziale;
 			// Last admissible start time: the end time minus one window advance, in seconds.
 			double _tempoMax = t_finale - _nCampioni / _fc * (1 - Overlap);
@@ -224,7 +225,7 @@ namespace HVInversion
 			av.ImpostaValore(0);
 			// The loop stops at whichever comes first: running out of samples in the vertical
 			// trace, or reaching the last admissible start time.
-			while (_inizio + _nCampioni - _sovrapposizione < _TracceInput[eDirezioniTracce.V].Traccia.Length && _tempo < _tempoMax)
+			while (_inizio + _nCampioni <= _TracceInput[eDirezioniTracce.V].Traccia.Length && _tempo < _tempoMax)
 			{
 				// On interruption all windows are discarded and the derived results are reset, so
 				// a partial window set is never left behind.
@@ -678,10 +679,9 @@ namespace HVInversion
 		/// <returns></returns>
 		public bool VerNc()
 		{
-			// The product of window duration, sample count of the first window and f0 must exceed
-			// 200.
+			// The product of window duration, number of selected windows and f0 must exceed 200.
 			double _t0 = _Windows[0]._Registrazioni[0].TempoRegistrazione;
-			double _n = _Windows[0]._Registrazioni[0].Traccia.Length;
+			double _n = nFinestreAttive;
 			return _t0 * _n * f0 > 200;
 		}
 		/// <summary>
@@ -696,8 +696,9 @@ namespace HVInversion
 			double _j;
 			_j = _i;
 			// Frequency-to-index conversion on the f_min/f_delta grid. For example, f_min 0.5,
-			// f_delta 0.15 and f0 2 give a start index of (0.5 + 1) / 0.15 = 10.
-			int j = (int)((StatoOggetto.f_min + _i) / StatoOggetto.f_delta);
+			// f_delta 0.15 and f0 2 give a start index of (1 - 0.5) / 0.15 = 3.
+			int j = (int)((_i - StatoOggetto.f_min) / StatoOggetto.f_delta);
+			if (_i < StatoOggetto.f_min) { j = 0; _j = StatoOggetto.f_min; }
 			if (f0 > 0.5)
 			{
 				while (_j <= _f & j < _StdDev.Length)
@@ -737,7 +738,8 @@ namespace HVInversion
 			double _f = f0;
 			_y = MaxHV / 2;
 			double _x = _i;
-			int j = (int)((StatoOggetto.f_min + _i) / StatoOggetto.f_delta);
+			int j = (int)((_i - StatoOggetto.f_min) / StatoOggetto.f_delta);
+			if (_i < StatoOggetto.f_min) { j = 0; _x = StatoOggetto.f_min; }
 			while (_x <= _f & j < _HVA.Length)
 			{
 				if (_HVA[j] < _y) return true;
@@ -760,7 +762,7 @@ namespace HVInversion
 			double _f = 4 * f0;
 			_y = MaxHV / 2;
 			double _x = _i;
-			int j = (int)((StatoOggetto.f_min + _i) / StatoOggetto.f_delta);
+			int j = (int)((_i - StatoOggetto.f_min) / StatoOggetto.f_delta);
 			while (_x <= _f & j < _HVA.Length)
 			{
 				if (_HVA[j] < _y) return true;
@@ -1248,7 +1250,7 @@ namespace HVInversion
 			double[] _rho = new double[_ns];
 			for (_i = 0; _i < _ns; _i++)
 			{
-				// Density is scaled by 1000 before being passed to the native code.
+				// Density is scaled by 1000 before being passed to the Rayleigh engine.
 				_rho[_i] = Stratigrafia.Strati[_i].Rho * 1000;
 			}
 
@@ -1261,53 +1263,16 @@ namespace HVInversion
 				// Angular frequency 2πf on the same grid.
 				_w[_i] = (_i * StatoOggetto.f_delta + StatoOggetto.f_min) * 2 * Math.PI;
 			}
-			double[] _st = new double[Stratigrafia.nModi * Stratigrafia.nCampioni];
-			double[] _el = new double[_st.Length * Stratigrafia.nModi];
 			//variabili
 			int _gr = 0;
-			int _v = 0;
 			int _cnt = Stratigrafia.nCampioni;
 			int _md = Stratigrafia.nModi;
 			int _nlg = _ns;
-			unsafe
-			{
-				fixed (double* ptrH = _d)
-				{
-					fixed (double* ptrVp = _vp)
-					{
-						fixed (double* ptrVs = _vs)
-						{
-							fixed (double* ptrRho = _rho)
-							{
-								fixed (double* ptrW = _w)
-								{
-									fixed (double* ptrSt = _st)
-									{
-										fixed (double* ptrEL = _el)
-										{
-											// The native library is initialised once per process
-											// through a static flag shared by all instances.
-											if (!sStato.Inizializzato)
-											{
-												dispersion_curve_init_(&_v);
-												sStato.Inizializzato = true;
-											}
-											// The pinned arrays must stay fixed for the whole
-											// native call, which writes slowness into _st and
-											// ellipticity into _el.
-											dispersion_curve_rayleigh_el(
-												&_nlg, ptrH, ptrVp,
-												ptrVs, ptrRho, &_cnt,
-												ptrW, &_md, ptrSt,
-												&_gr, ptrEL);
-										}
-									}
-								}
-							}
-						}
-					}
-				}
-			}
+			// Slowness and ellipticity from the managed Rayleigh engine, which takes the argument
+			// list of the native dispersion_curve_rayleigh_el.
+			var _rayleigh = MaswEngine.RayleighSlownessAndEllipticity(_nlg, _d, _vp, _vs, _rho, _w, _md, _gr != 0);
+			double[] _st = _rayleigh.Slowness;
+			double[] _el = _rayleigh.Ellipticity;
 			for (_i = 0; _i < _el.Length; _i++)
 			{
 				_el[_i] = Math.Abs(_el[_i]);
@@ -1318,7 +1283,7 @@ namespace HVInversion
 			Stratigrafia._Modi = new double[_md, _cnt];
 			Stratigrafia._Ellitticita = new double[_md, _cnt];
 
-			// The stored ellipticity is the one returned by gpell. The native call supplies the
+			// The stored ellipticity is the one returned by gpell. The Rayleigh engine supplies the
 			// slowness used for _Modi.
 			_el = getEllipticity(StatoOggetto.f_min, StatoOggetto.f_max, _cnt, _md, _d, _vp, _vs, _rho);
 			//HV
