@@ -32,7 +32,7 @@ namespace C1.Chart
     /// <summary>Result of FlexChart.HitTest: the nearest series point, or PointIndex -1.</summary>
     public class HitTestInfo
     {
-        public HitTestInfo(C1.Win.Chart.Series series, int pointIndex)
+        internal HitTestInfo(C1.Win.Chart.Series series, int pointIndex)
         {
             Series = series;
             PointIndex = pointIndex;

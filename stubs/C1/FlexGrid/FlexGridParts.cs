@@ -128,14 +128,11 @@ namespace C1.Win.FlexGrid
         private ImageAlignEnum? _imageAlign;
         private Color _backColor = Color.Empty;
 
-        internal CellStyle(C1FlexGrid grid, string name)
+        internal CellStyle(C1FlexGrid grid)
         {
             _grid = grid;
-            Name = name;
             Border = new CellBorder(this);
         }
-
-        public string Name { get; }
 
         public TextAlignEnum TextAlign { get => _textAlign ?? TextAlignEnum.LeftCenter; set { _textAlign = value; Changed(); } }
 
@@ -173,7 +170,7 @@ namespace C1.Win.FlexGrid
         {
             _grid = grid;
             foreach (string name in Enum.GetNames(typeof(CellStyleEnum)))
-                _styles[name] = new CellStyle(grid, name);
+                _styles[name] = new CellStyle(grid);
             this[CellStyleEnum.Fixed].BackColor = SystemColors.Control;
             this[CellStyleEnum.Selected].BackColor = SystemColors.Highlight;
         }
@@ -187,7 +184,7 @@ namespace C1.Win.FlexGrid
         {
             if (!_styles.TryGetValue(name, out CellStyle s))
             {
-                s = new CellStyle(_grid, name);
+                s = new CellStyle(_grid);
                 _styles[name] = s;
             }
             return s;
