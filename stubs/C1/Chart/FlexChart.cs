@@ -27,6 +27,7 @@ namespace C1.Win.Chart
         private Color _plotBackColor = Color.Empty;
         private int _updating;
         private PlotLayout _layout;
+        private bool _layoutFromPaint;
 
         public FlexChart()
         {
@@ -129,12 +130,6 @@ namespace C1.Win.Chart
             if (_updating == 0) Invalidate();
         }
 
-        protected override void OnResize(EventArgs e)
-        {
-            _layout = null;
-            base.OnResize(e);
-        }
-
         protected override void OnFontChanged(EventArgs e)
         {
             _layout = null;
@@ -145,7 +140,9 @@ namespace C1.Win.Chart
         {
             base.OnPaint(e);
             Graphics g = e.Graphics;
-            PlotLayout l = GetLayout();
+            if (_layout == null || _layout.Size != ClientSize) _layout = ComputeLayout();
+            _layoutFromPaint = true;
+            PlotLayout l = _layout;
             GraphicsState state = g.Save();
             try
             {
@@ -162,15 +159,26 @@ namespace C1.Win.Chart
         // layout
         // ----------------------------------------------------------------------------------
 
+        /// <summary>
+        /// The layout of the last drawing, so that pixels map as drawn even after the control is
+        /// resized back from a bitmap export; recomputed when something changed or nothing was drawn
+        /// at this size yet.
+        /// </summary>
         private PlotLayout GetLayout()
         {
-            if (_layout != null && _layout.Size == ClientSize) return _layout;
-            using (var bmp = new Bitmap(1, 1))
-            using (Graphics g = Graphics.FromImage(bmp))
+            if (_layout == null || (!_layoutFromPaint && _layout.Size != ClientSize))
             {
-                _layout = ComputeLayout(g);
+                _layout = ComputeLayout();
+                _layoutFromPaint = false;
             }
             return _layout;
+        }
+
+        private PlotLayout ComputeLayout()
+        {
+            using (var bmp = new Bitmap(1, 1))
+            using (Graphics g = Graphics.FromImage(bmp))
+                return ComputeLayout(g);
         }
 
         private PlotLayout ComputeLayout(Graphics g)
@@ -179,11 +187,12 @@ namespace C1.Win.Chart
             int w = Math.Max(ClientSize.Width, 10), h = Math.Max(ClientSize.Height, 10);
             float fontH = Font.GetHeight(g);
 
-            // data limits, then the axis ranges (with ticks for a first guess of the plot size)
+            // data limits, then the axis ranges and ticks
             DataRange(true, out double xMin, out double xMax);
             DataRange(false, out double yMin, out double yMax);
-            l.X = new AxisScale(AxisX, xMin, xMax, Math.Max(2, w / 90));
-            l.Y = new AxisScale(AxisY, yMin, yMax, Math.Max(2, h / 45));
+            // tick count from the plot size the margins usually leave
+            l.X = new AxisScale(AxisX, xMin, xMax, Math.Max(2, (w - 100) / 90));
+            l.Y = new AxisScale(AxisY, yMin, yMax, Math.Max(2, (h - 60) / 45));
 
             // header
             float top = 6;
@@ -238,10 +247,6 @@ namespace C1.Win.Chart
                 bottom = _plotMargin.Bottom;
             }
             l.Plot = new RectangleF(left, top, Math.Max(1, w - left - right), Math.Max(1, h - top - bottom));
-
-            // ticks again for the real plot size
-            l.X.MakeTicks(Math.Max(2, (int)(l.Plot.Width / 90)));
-            l.Y.MakeTicks(Math.Max(2, (int)(l.Plot.Height / 45)));
 
             l.YLabelW = yLabelW;
             l.XLabelH = xLabelH;
@@ -528,7 +533,12 @@ namespace C1.Win.Chart
                 if (end != start) reduced.Add(run[end]);
                 start = end + 1;
             }
-            if (reduced.Count >= 2) g.DrawLines(pen, reduced.ToArray());
+            if (reduced.Count < 2) return;
+            // a dense trace is drawn without anti-aliasing, which costs many times more there
+            SmoothingMode mode = g.SmoothingMode;
+            g.SmoothingMode = SmoothingMode.None;
+            g.DrawLines(pen, reduced.ToArray());
+            g.SmoothingMode = mode;
         }
 
         private static void DrawSymbol(Graphics g, Brush fill, Pen outline, SymbolMarker marker, PointF p, int size)
@@ -670,7 +680,7 @@ namespace C1.Win.Chart
             private double Unit(double range, int targetTicks)
             {
                 double u = _axis.MajorUnit;
-                if (!double.IsNaN(u) && u > 0 && range / u <= 500) return u;
+                if (!double.IsNaN(u) && u > 0 && range / u <= 500 && range / u >= 1) return u;
                 return NiceUnit(range, targetTicks);
             }
 
@@ -684,7 +694,7 @@ namespace C1.Win.Chart
                 return step * mag;
             }
 
-            public void MakeTicks(int targetTicks)
+            private void MakeTicks(int targetTicks)
             {
                 Major = new List<double>();
                 Minor = new List<double>();
