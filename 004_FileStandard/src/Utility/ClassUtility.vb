@@ -61,7 +61,7 @@ Public Class ClassUtility
         Return BitConverter.ToInt32(b, 0)
     End Function
 
-    Public Function ReadSingle(ByRef br As BinaryReader) As Integer
+    Public Function ReadSingle(ByRef br As BinaryReader) As Single
         Dim b(3) As Byte
         b = br.ReadBytes(4)
         If Not LittleEndian Then
@@ -107,7 +107,7 @@ Public Class ClassUtility
         If tx = Nothing Then
             tx = ""
         End If
-        Return Val(tx.Replace(".", ","))
+        Return Val(tx.Replace(",", "."))
     End Function
 
 
