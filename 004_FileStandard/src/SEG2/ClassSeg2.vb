@@ -105,7 +105,7 @@ Namespace SEG2
             Dim hx1 As String = Hex(Me.byte0)
             Dim hx2 As String = Hex(Me.byte1)
 
-            If (hx1 & hx2 <> "3A55") Then
+            If (hx1 & hx2 <> "553A" AndAlso hx1 & hx2 <> "3A55") Then
                 br.Close()
                 Return False
             End If
@@ -190,15 +190,15 @@ Namespace SEG2
                 ct.DataFormatCode = br.ReadByte
                 Dim dataformatbyte As Integer = 0
                 Select Case ct.DataFormatCode
-                    Case "161"
+                    Case "1", "161"
                         dataformatbyte = 1
-                    Case "163"
+                    Case "2", "163"
                         dataformatbyte = 2
-                    Case "160"
+                    Case "3", "160"
                         dataformatbyte = 3
-                    Case "128"
+                    Case "4", "128"
                         dataformatbyte = 4
-                    Case "130"
+                    Case "5", "130"
                         dataformatbyte = 5
                 End Select
 
