@@ -493,6 +493,7 @@ Namespace SEG2
       bw.Write(Convert.ToInt32(Samples.Count))
       bw.Write(CByte(5))
       bw.Write(Reserved)
+      bw.Write(CByte(0)) ' 19th reserved byte: the descriptor is 32 bytes, as SizeOfBlock counts it
       bw.Write(tutto)
 
       lungS = Samples.Count - 1
