@@ -95,7 +95,7 @@ Public Class ClassDolang
                 Next
 
             End If
-            If InStr(line, "SAMPLES") > 0 Then
+            If InStr(line, "SAMPLES") > 0 AndAlso InStr(line, "---- SAMPLES ----") = 0 Then
                 line = sr.ReadLine()
                 ' The value read is divided by 1,000,000, so 250 becomes 0.00025.
                 INTERVAL = CDbl(Val(line)) / 1000 / 1000
