@@ -379,9 +379,9 @@ Public Class ClassTracciaSEGY
 
         For I As Integer = 0 To NumberOfSamplesInThisTrace - 1
             Select Case DataSampleFormatCode
-                Case 1
+                Case 1, 5
                     U.WriteSingle(Samples(I), wr)
-                Case 2
+                Case 2, 4
                     U.WriteInt32(Samples(I), wr)
                 Case 3
                     U.WriteInt16(Samples(I), wr)
