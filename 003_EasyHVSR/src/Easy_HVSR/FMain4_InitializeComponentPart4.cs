@@ -76,7 +76,6 @@ namespace Easy_HVSR
             inputGroupHeader12.Name = "inputGroupHeader12";
             inputGroupHeader12.Text = "Modello H/V";
             inputRadioButtonManuale.Break = BreakType.None;
-            inputRadioButtonManuale.Checked = true;
             inputRadioButtonManuale.Name = "inputRadioButtonManuale";
             inputRadioButtonManuale.Text = "Ricerca manuale";
             inputRadioButtonManuale.CheckedChanged += new EventHandler(inputRadioButtonManuale_CheckedChanged);
