@@ -127,15 +127,15 @@ namespace Easy_HVSR.Update
                 WorkingDirectory = InstallDir
             };
 
-            // ArgumentList quotes each entry, so paths containing spaces each reach upd.exe as a
-            // single argument.
-            psi.ArgumentList.Add("--swap-only");
-            psi.ArgumentList.Add("--pid=" + Process.GetCurrentProcess().Id);
-            psi.ArgumentList.Add("--install=" + InstallDir);
-            psi.ArgumentList.Add("--staging=" + stagingDir);
+            // Each entry is quoted, so paths containing spaces each reach upd.exe as a single
+            // argument.
+            psi.Arguments += " \"" + "--swap-only" + "\"";
+            psi.Arguments += " \"" + "--pid=" + Process.GetCurrentProcess().Id + "\"";
+            psi.Arguments += " \"" + "--install=" + InstallDir + "\"";
+            psi.Arguments += " \"" + "--staging=" + stagingDir + "\"";
             // The previous version is passed in three-segment form, matching the staging key.
-            psi.ArgumentList.Add("--previous-version=" + ThreeSegmentOf(CurrentVersion));
-            psi.ArgumentList.Add("--restart=" + hostExePath);
+            psi.Arguments += " \"" + "--previous-version=" + ThreeSegmentOf(CurrentVersion) + "\"";
+            psi.Arguments += " \"" + "--restart=" + hostExePath + "\"";
 
             Process.Start(psi);
         }
