@@ -164,22 +164,33 @@ namespace Easy_HVSR
             // The source is indexed [first dimension, second dimension] and the heatmap receives
             // it transposed. For example, a 3×5 GridData becomes a 5×3 array. GridData is never
             // checked against the lengths of X or Y here.
-            var nearest = new double[ny, nx];
-            for (int ix = 0; ix < nx; ix++)
-                for (int iy = 0; iy < ny; iy++)
-                    nearest[iy, ix] = d.GridData[ix, iy];
             DataXMin = d.X != null && d.X.Length > 0 ? d.X.Min() : 0;
             // When X is missing or empty, the bounds fall back to 0 and the grid size along that
             // dimension, so the heatmap still gets a non-empty range.
             DataXMax = d.X != null && d.X.Length > 0 ? d.X.Max() : nx;
             DataYMin = d.Y != null && d.Y.Length > 0 ? d.Y.Min() : 0;
             DataYMax = d.Y != null && d.Y.Length > 0 ? d.Y.Max() : ny;
+            // The heatmap spreads its cells evenly over the range, so each one takes the nearest
+            // cell of X and Y (e.g. log10 of an even frequency step is not even).
+            var nearest = new double[ny, nx];
+            for (int ix = 0; ix < nx; ix++)
+                for (int iy = 0; iy < ny; iy++)
+                    nearest[iy, ix] = d.GridData[Vicino(d.X, nx, ix, DataXMin, DataXMax), Vicino(d.Y, ny, iy, DataYMin, DataYMax)];
             // The range must be set before SetHeatmap so the new grid is placed in the updated
             // bounds. Titles and labels are applied afterwards, so they follow the new grid.
             ApplyRange();
             hp.SetHeatmap(nearest, ColorPalettes.For(currentColorSet()), 0);
             ApplyAxisTitles();
             ApplyAxisLabels();
+        }
+
+        private static int Vicino(double[] asse, int n, int i, double min, double max)
+        {
+            if (asse == null || asse.Length != n || n < 2) return i;
+            double v = min + i * (max - min) / (n - 1);
+            int k = 0;
+            for (int j = 1; j < n; j++) if (Math.Abs(asse[j] - v) < Math.Abs(asse[k] - v)) k = j;
+            return k;
         }
 
         internal void ApplyRange()
