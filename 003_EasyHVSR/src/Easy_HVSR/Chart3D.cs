@@ -208,6 +208,9 @@ namespace Easy_HVSR
             hp.StepY = (yMax - yMin) / 10.0;
         }
 
+        /// <summary>What the form draws on the map (window markers) goes on the chart that covers this control.</summary>
+        public new Graphics CreateGraphics() { return hp.Controls[0].CreateGraphics(); }
+
         internal void ApplyPalette() { hp.SetPalette(ColorPalettes.For(currentColorSet())); }
         private ColorSetEnum currentColorSet() => ChartGroups.ContourStyles.ColorSet;
 
