@@ -223,19 +223,19 @@ namespace Easy_HVSR
                 tmp.Cols[0].Width -= tmp.Cols.Count;
         }
         /// <summary>
-        /// Side layout for the traces tab: only the first three rows are visible, at 33 px, and
+        /// Side layout for the traces tab: only the first three rows are visible, at 33 % each, and
         /// only the first column is used.
         /// </summary>
         public void ConfigurazioneTracce()
         {
-            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Percent;
 
             tableLayoutPanel1.RowStyles[0].Height = 33;
             tableLayoutPanel1.RowStyles[1].Height = 33;
@@ -246,8 +246,8 @@ namespace Easy_HVSR
             tableLayoutPanel1.RowStyles[6].Height = 0;
             tableLayoutPanel1.RowStyles[7].Height = 0;
 
-            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Percent;
             tableLayoutPanel1.ColumnStyles[0].Width = 100;
             tableLayoutPanel1.ColumnStyles[1].Width = 0;
         }
@@ -257,14 +257,14 @@ namespace Easy_HVSR
         /// </summary>
         public void ConfigurazioneSelezioneSemplice()
         {
-            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Percent;
 
             tableLayoutPanel1.RowStyles[0].Height = 33;
             tableLayoutPanel1.RowStyles[1].Height = 33;
@@ -275,14 +275,14 @@ namespace Easy_HVSR
             tableLayoutPanel1.RowStyles[6].Height = 0;
             tableLayoutPanel1.RowStyles[7].Height = .0f;
 
-            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Percent;
             tableLayoutPanel1.ColumnStyles[0].Width = 100;
             tableLayoutPanel1.ColumnStyles[1].Width = 0;
         }
 
         /// <summary>
-        /// Spectral selection layout: three 16 px rows plus rows 3 and 5 at 26 px over two 50 px
+        /// Spectral selection layout: three 16 % rows plus rows 3 and 5 at 26 % over two 50 %
         /// columns. Row controls span both columns, so each of positions (0,0) to (0,3) must hold a
         /// control.
         /// </summary>
@@ -292,14 +292,14 @@ namespace Easy_HVSR
             ChartSpettri.ChartArea.Location = new System.Drawing.Point(0, 5);
 
             // tableLayoutPanel1
-            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Percent;
 
             tableLayoutPanel1.RowStyles[0].Height = 16;
             tableLayoutPanel1.RowStyles[1].Height = 16;
@@ -310,8 +310,8 @@ namespace Easy_HVSR
             tableLayoutPanel1.RowStyles[6].Height = 0;
             tableLayoutPanel1.RowStyles[7].Height = .0f;
 
-            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Percent;
 
             tableLayoutPanel1.ColumnStyles[0].Width = 50;
 
@@ -332,14 +332,14 @@ namespace Easy_HVSR
             ChartSpettri.ChartArea.Location = new System.Drawing.Point(0, 0);
 
             // tableLayoutPanel1
-            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Percent;
 
             tableLayoutPanel1.RowStyles[0].Height = 0;
             tableLayoutPanel1.RowStyles[1].Height = 0;
@@ -350,8 +350,8 @@ namespace Easy_HVSR
             tableLayoutPanel1.RowStyles[6].Height = 0;
             tableLayoutPanel1.RowStyles[7].Height = .0f;
 
-            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Percent;
 
             tableLayoutPanel1.ColumnStyles[0].Width = 50;
             tableLayoutPanel1.ColumnStyles[1].Width = 50;
@@ -366,14 +366,14 @@ namespace Easy_HVSR
         public void ConfigurazioneSpettroHV()
         {
             // tableLayoutPanel1
-            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Percent;
 
             tableLayoutPanel1.RowStyles[0].Height = 0;
             tableLayoutPanel1.RowStyles[1].Height = 0;
@@ -385,8 +385,8 @@ namespace Easy_HVSR
             tableLayoutPanel1.RowStyles[6].Height = Buffer.Stratigrafia.Strati != null && Buffer.Stratigrafia.Strati.Length>0 ? 65 : 0;
             tableLayoutPanel1.RowStyles[7].Height = 0;
 
-            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Percent;
 
             tableLayoutPanel1.ColumnStyles[0].Width = 50;
             tableLayoutPanel1.ColumnStyles[1].Width = 50;

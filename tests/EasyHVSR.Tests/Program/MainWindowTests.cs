@@ -40,5 +40,20 @@ namespace EasyHVSR.Tests
                 Assert.DoesNotContain(testi, s => id.IsMatch(s));
             }
         }
+
+        [Fact]
+        public void TracesLayoutGivesTheThreeTraceChartsTheChartArea()
+        {
+            using (FMain f = new FMain(new string[0]))
+            {
+                TableLayoutPanel t = Campo<TableLayoutPanel>(f, "tableLayoutPanel1");
+                t.Dock = DockStyle.None;
+                t.Size = new System.Drawing.Size(700, 600);
+                f.ConfigurazioneTracce();
+                t.PerformLayout();
+                foreach (string nome in new[] { "ChartNS", "ChartEO", "ChartUD" })
+                    Assert.InRange(Campo<Control>(f, nome).Parent.Height, 190, 210);
+            }
+        }
     }
 }
