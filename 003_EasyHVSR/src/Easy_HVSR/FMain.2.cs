@@ -223,7 +223,7 @@ namespace Easy_HVSR
                 tmp.Cols[0].Width -= tmp.Cols.Count;
         }
         /// <summary>
-        /// Side layout for the traces tab: only the first three rows are visible, a third each, and
+        /// Side layout for the traces tab: only the first three rows are visible, at 33 % each, and
         /// only the first column is used.
         /// </summary>
         public void ConfigurazioneTracce()
