@@ -1,0 +1,139 @@
+using System;
+using System.Globalization;
+using System.Linq;
+using System.Reflection;
+using System.Threading;
+using System.Windows.Forms;
+using C1.Win.FlexGrid;
+using Easy_HVSR;
+using HVInversion;
+using Xunit;
+
+namespace EasyHVSR.Tests
+{
+    /// <summary>
+    /// Window selection, spectra and H/V through the main window's own handlers, on a synthetic
+    /// three-component recording (300 s at 50 Hz) whose horizontals resonate at 2 Hz.
+    /// </summary>
+    [Collection("FMain")]
+    public class SelectionHVTests
+    {
+        const double Fs = 50;
+        const int N = 15000;
+
+        public SelectionHVTests()
+        {
+            CultureInfo ci = new CultureInfo("it-IT");
+            // The decimal separator FMain_Load sets.
+            ci.NumberFormat.NumberDecimalSeparator = ".";
+            ci.NumberFormat.NumberGroupSeparator = ",";
+            Thread.CurrentThread.CurrentCulture = ci;
+        }
+
+        static object Chiama(FMain f, string nome, params object[] argomenti)
+        {
+            try
+            {
+                return typeof(FMain).GetMethod(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).Invoke(f, argomenti);
+            }
+            catch (TargetInvocationException e)
+            {
+                throw e.InnerException;
+            }
+        }
+
+        static void Clic(FMain f, string gestore)
+        {
+            Chiama(f, gestore, null, EventArgs.Empty);
+        }
+
+        static T Campo<T>(FMain f, string nome)
+        {
+            return (T)typeof(FMain).GetField(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(f);
+        }
+
+        static double[] Rumore(Random r, int n)
+        {
+            double[] x = new double[n];
+            for (int k = 0; k < n; k++) x[k] = 2 * r.NextDouble() - 1;
+            return x;
+        }
+
+        /// <summary>White noise plus a second noise through a band-pass (peak gain 1) at fr with Q 4, times a.</summary>
+        static double[] Risonanza(Random r, int n, double fr, double fs, double a)
+        {
+            double[] x = Rumore(r, n), y = Rumore(r, n), b = new double[n];
+            double w = 2 * Math.PI * fr / fs, al = Math.Sin(w) / 8, a0 = 1 + al;
+            for (int k = 2; k < n; k++)
+                b[k] = (al * (x[k] - x[k - 2]) + 2 * Math.Cos(w) * b[k - 1] - (1 - al) * b[k - 2]) / a0;
+            for (int k = 0; k < n; k++) y[k] += a * b[k];
+            return y;
+        }
+
+        /// <summary>The main window holding the recording as CaricaTracce leaves it, on the selection tab.</summary>
+        static FMain Programma()
+        {
+            FMain f = new FMain(new string[0]);
+            cProgetto xp = cProgetto.getNewIstance();
+            typeof(FMain).GetField("xp", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(f, xp);
+            f.Buffer = new cHV(new cAvanzamento.cAvanzamentoCustom());
+            Random r = new Random(7);
+            double[][] c = { Risonanza(r, N, 2, Fs, 8), Risonanza(r, N, 2, Fs, 8), Rumore(r, N) };
+            f.Buffer._TracceInput._Registrazioni = new sTraccia[3];
+            for (int k = 0; k < 3; k++)
+            {
+                f.Buffer._TracceInput._Registrazioni[k].Traccia = c[k];
+                f.Buffer._TracceInput._Registrazioni[k].FrequenzaCampionamento = Fs;
+            }
+            f.GeneraVettoreTempiTracce();
+            // As CaricaTracce and the traces tab's Apply leave the project.
+            xp.HV = f.Buffer.Clona();
+            xp._selezione_finale = f.Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
+            // The traces tab draws the traces, the selection tab follows.
+            Scheda(f, 1);
+            Scheda(f, 2);
+            return f;
+        }
+
+        static void Scheda(FMain f, int indice)
+        {
+            Campo<C1.Win.Command.C1DockingTab>(f, "DockTabGlobale").SelectedIndex = indice;
+        }
+
+        static C1FlexGrid Griglia(FMain f, string nome)
+        {
+            return (C1FlexGrid)Campo<C1.Win.InputPanel.InputControlHost>(f, nome).Control;
+        }
+
+        static double[] HV(FMain f)
+        {
+            Assert.True(f.Buffer.HV());
+            return (double[])f.Buffer._HVA.Clone();
+        }
+
+        [Fact]
+        public void SelezioneSpettriHV_F0AllaRisonanza()
+        {
+            using (FMain f = Programma())
+            {
+                Clic(f, "inputButtonSelezioneAutomatica_Click");
+                Assert.Equal(14, f.Buffer._Windows.Length);
+                Assert.Equal(15, Griglia(f, "flexGridControlHostSelezioneManuale1").Rows.Count);
+                // The trace and one rectangle a window on each trace chart.
+                Assert.Equal(15, Campo<Chart2D>(f, "ChartNS").ChartGroups.Group0.ChartData.SeriesList.Count);
+                Clic(f, "inputButtonApplicaTabSelezione_Click");
+
+                // The spectral tab computes the H/V it finds missing.
+                Scheda(f, 3);
+                Assert.InRange(f.Buffer.f0, 1.85, 2.2);
+                Assert.True(f.Buffer.MaxHV > 4);
+                Assert.Equal(3, Campo<Chart2D>(f, "ChartHV").ChartGroups.Group0.ChartData.SeriesList.Count);
+                Assert.Contains(f.Buffer.f0.ToString(), Campo<C1.Win.InputPanel.InputGroupHeader>(f, "inputGroupHeader15").Text);
+
+                Chiama(f, "AggiornaTabHV");
+                Assert.Equal("Affidabilità curva H/V - VERIFICATA", Campo<C1.Win.InputPanel.InputGroupHeader>(f, "inputGroupHeader10").Text);
+            }
+        }
+    }
+}
+
