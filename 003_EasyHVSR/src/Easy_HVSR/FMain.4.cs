@@ -651,7 +651,7 @@ namespace Easy_HVSR
             if (i == Buffer._Windows.Length)
                 return;
 
-            SelezionaFinestra(i);
+            SelezionaFinestra(i + 1);
             ((C1.Win.FlexGrid.C1FlexGrid)flexGridControlHostSelezioneManuale1.Control).Row = i + 1;
 
             try
@@ -685,7 +685,7 @@ namespace Easy_HVSR
             if (i == Buffer._Windows.Length)
                 return;
 
-            SelezionaFinestra(i);
+            SelezionaFinestra(i + 1);
             C1.Win.FlexGrid.C1FlexGrid g = null;
             // The row is highlighted in the grid of the tab that is currently active.
             if (DockTabGlobale.SelectedTab.Name == "DockTabSelezione")

@@ -420,7 +420,7 @@ namespace Easy_HVSR
                 return;
             }
 
-            if (fg.RowSel <= 1 && (fg.RowSel - 1) > Buffer._Windows.Length)
+            if (fg.RowSel < 1 || (fg.RowSel - 1) >= Buffer._Windows.Length)
             {
                 c1InputPanel2.Enabled = true;
                 Application.UseWaitCursor = false;

@@ -174,9 +174,9 @@ namespace Easy_HVSR
 
                     // The smoothed spectrum replaces the raw spectrum from the transform above, so
                     // the transform must run first.
-                    r[index]._Registrazioni[0]._Spettro = NumeriComplessi.Complesso.FromDoubleArray(cPulizia.Lisciamento(ref r[index]._Registrazioni[0], Buffer.StatoOggetto.Lisciamento, Buffer.StatoOggetto.f_max, Buffer.StatoOggetto.f_min, Buffer.StatoOggetto.f_delta, 0.0, 0.0));
-                    r[index]._Registrazioni[1]._Spettro = NumeriComplessi.Complesso.FromDoubleArray(cPulizia.Lisciamento(ref r[index]._Registrazioni[1], Buffer.StatoOggetto.Lisciamento, Buffer.StatoOggetto.f_max, Buffer.StatoOggetto.f_min, Buffer.StatoOggetto.f_delta, 0.0, 0.0));
-                    r[index]._Registrazioni[2]._Spettro = NumeriComplessi.Complesso.FromDoubleArray(cPulizia.Lisciamento(ref r[index]._Registrazioni[2], Buffer.StatoOggetto.Lisciamento, Buffer.StatoOggetto.f_max, Buffer.StatoOggetto.f_min, Buffer.StatoOggetto.f_delta, 0.0, 0.0));
+                    r[index]._Registrazioni[0]._Spettro = NumeriComplessi.Complesso.FromDoubleArray(cPulizia.Lisciamento(ref r[index]._Registrazioni[0], Buffer.StatoOggetto.Lisciamento, Buffer.StatoOggetto.f_max, Buffer.StatoOggetto.f_min, Buffer.StatoOggetto.f_delta, Buffer.StatoOggetto.CoeffKonno, 0.0));
+                    r[index]._Registrazioni[1]._Spettro = NumeriComplessi.Complesso.FromDoubleArray(cPulizia.Lisciamento(ref r[index]._Registrazioni[1], Buffer.StatoOggetto.Lisciamento, Buffer.StatoOggetto.f_max, Buffer.StatoOggetto.f_min, Buffer.StatoOggetto.f_delta, Buffer.StatoOggetto.CoeffKonno, 0.0));
+                    r[index]._Registrazioni[2]._Spettro = NumeriComplessi.Complesso.FromDoubleArray(cPulizia.Lisciamento(ref r[index]._Registrazioni[2], Buffer.StatoOggetto.Lisciamento, Buffer.StatoOggetto.f_max, Buffer.StatoOggetto.f_min, Buffer.StatoOggetto.f_delta, Buffer.StatoOggetto.CoeffKonno, 0.0));
                     // Buffer._Windows is replaced before the spectral analysis because that
                     // analysis works on the stored window set.
                     Buffer._Windows = r.ToArray();

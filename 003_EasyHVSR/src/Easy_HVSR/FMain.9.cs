@@ -349,7 +349,7 @@ namespace Easy_HVSR
 			// Series 0 is skipped in each window chart, and a count of 1 means there are no
 			// windows. The three charts are assumed to hold the same number of series.
 			if(ChartNS.ChartGroups.Group0.ChartData.SeriesList.Count == 1) return;
-			if(n > ChartNS.ChartGroups.Group0.ChartData.SeriesList.Count) return;
+			if(n >= ChartNS.ChartGroups.Group0.ChartData.SeriesList.Count) return;
 
 			for(int i = 1;i < ChartNS.ChartGroups.Group0.ChartData.SeriesList.Count;i++)
 			{
@@ -369,7 +369,7 @@ namespace Easy_HVSR
 			ChartUD.ChartGroups.Group0.ChartData[n].LineStyle.Thickness = 4;
 			ChartUD.ChartGroups.Group0.ChartData[n].LineStyle.Color = Color.Red;
 
-			EvidenziaFinestraInMappa(n);
+			EvidenziaFinestraInMappa(n - 1);
 		}
 
 		/// <summary>

@@ -286,10 +286,10 @@ namespace Easy_HVSR
         void AggiornaConfigurazioneSpettrale()
         {
            
-            if (Buffer._Windows == null ||  Buffer._Windows.Length == 0)
+            if (Buffer.nFinestreAttive == 0)
             {
-                // With no windows, the averaged spectra are cleared and the heat maps are left
-                // untouched.
+                // With no window selected, the averaged spectra are cleared and the heat maps are
+                // left untouched.
                 ChartSpettri.ChartGroups.Group0.ChartData.SeriesList.Clear();
                 return;
             }

@@ -134,6 +134,137 @@ namespace EasyHVSR.Tests
                 Assert.Equal("Affidabilità curva H/V - VERIFICATA", Campo<C1.Win.InputPanel.InputGroupHeader>(f, "inputGroupHeader10").Text);
             }
         }
+        static void Uguali(double[] atteso, double[] reale)
+        {
+            Assert.Equal(atteso.Length, reale.Length);
+            for (int i = 0; i < atteso.Length; i++) Assert.Equal(atteso[i], reale[i], 9);
+        }
+
+        [Fact]
+        public void EscludiRimuoviAggiungi_CambianoFinestreEHV()
+        {
+            using (FMain f = Programma())
+            {
+                Clic(f, "inputButtonSelezioneAutomatica_Click");
+                double[] tutte = HV(f);
+
+                // The third window unticked and the spectra recomputed: the H/V leaves it out.
+                f.EscludiIncludiFinestra(2);
+                Clic(f, "inputButtonTabSpettraleAggiornaFrequenze_Click");
+                double[] senza = HV(f);
+                Assert.NotEqual(tutte[20], senza[20]);
+                f.EscludiIncludiFinestra(2);
+
+                // Removed instead (row 3, then the button): one window less, the same H/V.
+                Griglia(f, "flexGridControlHostSelezioneManuale1").Row = 3;
+                Clic(f, "inputButtonRimuovi_Click");
+                Assert.Equal(13, f.Buffer._Windows.Length);
+                Assert.DoesNotContain(f.Buffer._Windows, w => w.TempoIniziale == 40);
+                Uguali(senza, HV(f));
+
+                // Added back by its start time: in its place again, and the H/V of all windows.
+                f.AggiungiFinestra(40);
+                Assert.Equal(14, f.Buffer._Windows.Length);
+                Assert.Equal(40, f.Buffer._Windows[2].TempoIniziale);
+                Uguali(tutte, HV(f));
+
+                // Delete on a trace chart removes the window of the selected row.
+                Griglia(f, "flexGridControlHostSelezioneManuale1").Row = 1;
+                Assert.True((bool)Chiama(f, "CancellaFinestraSeGraficoConFocus", Campo<Chart2D>(f, "ChartNS").Handle));
+                Assert.Equal(13, f.Buffer._Windows.Length);
+                Assert.Equal(20, f.Buffer._Windows[0].TempoIniziale);
+            }
+        }
+
+        [Fact]
+        public void RimuoviSenzaRigaScelta_LasciaLeFinestre()
+        {
+            using (FMain f = Programma())
+            {
+                Clic(f, "inputButtonSelezioneAutomatica_Click");
+                // The grid was refilled: no row is selected.
+                Assert.True(Griglia(f, "flexGridControlHostSelezioneManuale1").RowSel < 1);
+                Clic(f, "inputButtonRimuovi_Click");
+                Assert.Equal(14, f.Buffer._Windows.Length);
+                Assert.True(Campo<Control>(f, "c1InputPanel2").Enabled);
+            }
+        }
+
+        [Fact]
+        public void FinestraAggiuntaFraLeAltre_LisciataColCoefficienteDiKonno()
+        {
+            using (FMain f = Programma())
+            {
+                Clic(f, "inputButtonSelezioneAutomatica_Click");
+                Griglia(f, "flexGridControlHostSelezioneManuale1").Row = 3;
+                Clic(f, "inputButtonRimuovi_Click");
+                f.Buffer.StatoOggetto.TipoLisciamento = eTipoLisciamento.Konno_Ohmachi;
+                cPulizia.ImpostaLisciamento(eTipoLisciamento.Konno_Ohmachi);
+                TipoLisciamento konno = cPulizia.Lisciamento;
+                var coefficienti = new System.Collections.Generic.List<double>();
+                cPulizia.Lisciamento = (ref sTraccia t, double l, double fmax, double fmin, double df, double k, double tap) =>
+                {
+                    coefficienti.Add(k);
+                    return konno(ref t, l, fmax, fmin, df, k, tap);
+                };
+                try
+                {
+                    f.AggiungiFinestra(40);
+                }
+                finally
+                {
+                    cPulizia.ImpostaLisciamento(eTipoLisciamento.Triangolare);
+                }
+                Assert.Equal(14, f.Buffer._Windows.Length);
+                Assert.NotEmpty(coefficienti);
+                Assert.All(coefficienti, k => Assert.Equal(f.Buffer.StatoOggetto.CoeffKonno, k));
+            }
+        }
+
+        [Fact]
+        public void NessunaFinestraScelta_SpettriRicalcolatiSenzaErrore()
+        {
+            using (FMain f = Programma())
+            {
+                Clic(f, "inputButtonSelezioneAutomatica_Click");
+                for (int i = 0; i < f.Buffer._Windows.Length; i++) f.EscludiIncludiFinestra(i);
+                Clic(f, "inputButtonTabSpettraleAggiornaFrequenze_Click");
+                Assert.Equal(0, Campo<Chart2D>(f, "ChartSpettri").ChartGroups.Group0.ChartData.SeriesList.Count);
+            }
+        }
+
+        [Fact]
+        public void SelezionaFinestra_OltreLUltima_NonEvidenzia()
+        {
+            using (FMain f = Programma())
+            {
+                Clic(f, "inputButtonSelezioneAutomatica_Click");
+                Chart2D ns = Campo<Chart2D>(f, "ChartNS");
+                int serie = ns.ChartGroups.Group0.ChartData.SeriesList.Count;
+                f.SelezionaFinestra(serie);
+                for (int i = 1; i < serie; i++) Assert.Equal(1, ns.ChartGroups.Group0.ChartData[i].LineStyle.Thickness);
+            }
+        }
+        [Fact]
+        public void ClicSullaMappa_EvidenziaLaStessaFinestraSulleTracce()
+        {
+            using (FMain f = Programma())
+            {
+                Clic(f, "inputButtonSelezioneAutomatica_Click");
+                Clic(f, "inputButtonApplicaTabSelezione_Click");
+                Scheda(f, 3);
+                // A click on the stationarity map inside the fourth window (60-80 s).
+                Chart3D mappa = Campo<Chart3D>(f, "ChartMappaStazionarieta");
+                double x = 0, y = 0;
+                mappa.ChartGroups.Group0.ChartData.DataCoordToCoord(70 / 60.0, 0.3, 0, ref x, ref y);
+                Cursor.Position = mappa.PointToScreen(new System.Drawing.Point((int)x, (int)y));
+                Clic(f, "ChartMappaStazionarieta_Click");
+                Assert.Equal(4, Griglia(f, "flexGridControlHostSelezioneSpettrale1").Row);
+                // Series 0 is the trace, series k the k-th window.
+                ChartData2D serie = Campo<Chart2D>(f, "ChartNS").ChartGroups.Group0.ChartData;
+                for (int k = 1; k < serie.SeriesList.Count; k++)
+                    Assert.Equal(k == 4 ? 4 : 1, serie[k].LineStyle.Thickness);
+            }
+        }
     }
 }
-
