@@ -266,5 +266,22 @@ namespace EasyHVSR.Tests
                     Assert.Equal(k == 4 ? 4 : 1, serie[k].LineStyle.Thickness);
             }
         }
+        [Fact]
+        public void MappaDiCalore_OgniRigaAllaSuaFrequenza()
+        {
+            using (Chart3D mappa = new Chart3D())
+            {
+                // The maps' Y: log10 of an even frequency step (0.5 Hz + 0.15 Hz k); the peak at 2 Hz.
+                double[] y = Enumerable.Range(0, 97).Select(k => Math.Log10(0.5 + 0.15 * k)).ToArray();
+                double[,] g = new double[2, y.Length];
+                g[0, 10] = g[1, 10] = 1;
+                mappa.ChartGroups.Group0.ChartData.SetIrGrid = new Chart3DDataSetIrGrid(new double[] { 0, 1 }, y, g);
+                double[,] celle = (double[,])typeof(HeatPickChart).GetField("_power", BindingFlags.Instance | BindingFlags.NonPublic).GetValue(mappa.Inner);
+                // The heatmap spreads its rows evenly from the first Y to the last.
+                int riga = (int)Math.Round((Math.Log10(2) - y[0]) / (y[96] - y[0]) * 96);
+                Assert.Equal(1, celle[riga, 0]);
+                Assert.Equal(0, celle[10, 0]);
+            }
+        }
     }
 }
