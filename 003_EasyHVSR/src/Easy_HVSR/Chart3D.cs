@@ -210,6 +210,8 @@ namespace Easy_HVSR
 
         /// <summary>What the form draws on the map (window markers) goes on the chart that covers this control.</summary>
         public new Graphics CreateGraphics() { return hp.Controls[0].CreateGraphics(); }
+        /// <summary>Repaints that chart at once too, so a marker drawn before is cleared.</summary>
+        public override void Refresh() { base.Refresh(); hp.Controls[0].Refresh(); }
 
         internal void ApplyPalette() { hp.SetPalette(ColorPalettes.For(currentColorSet())); }
         private ColorSetEnum currentColorSet() => ChartGroups.ContourStyles.ColorSet;
