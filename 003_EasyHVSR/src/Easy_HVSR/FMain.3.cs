@@ -398,25 +398,27 @@ namespace Easy_HVSR
                             case 0:
                                 if (!ConvalidaTabGenerale(true))
                                     e.Cancel = true;
-                                return;
+                                break;
                             case 1:
                                 if (!ConvalidaTabTracce(true))
                                     e.Cancel = true;
-                                return;
+                                break;
                             case 2:
                                 if (!ConvalidaTabSelezione(true))
                                     e.Cancel = true;
-                                return;
+                                break;
                             case 3:
                                 if (!ConvalidaTabSpettrale(true))
                                     e.Cancel = true;
-                                return;
+                                break;
                             case 4:
                                 if (!ConvalidaTabHV(true))
                                     e.Cancel = true;
-                                return;
+                                break;
                         }
-
+                        // A tab that does not validate keeps the window open, without saving.
+                        if (e.Cancel)
+                            return;
                     }
                     // Closing is cancelled when the save fails, so a failed write never loses the
                     // work.

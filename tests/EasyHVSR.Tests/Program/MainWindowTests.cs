@@ -7,6 +7,7 @@ using Xunit;
 
 namespace EasyHVSR.Tests
 {
+    [Collection("FMain")]
     public class MainWindowTests
     {
         private static T Campo<T>(FMain f, string nome)
