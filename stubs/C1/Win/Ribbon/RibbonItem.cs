@@ -694,9 +694,11 @@ namespace C1.Win.Ribbon
     {
         public RibbonApplicationMenu()
         {
-            LeftPaneItems = new RibbonItemCollection(this, OnLayoutChanged);
-            RightPaneItems = new RibbonItemCollection(this, OnLayoutChanged);
-            BottomPaneItems = new RibbonItemCollection(this, OnLayoutChanged);
+            // The program refills the panes as the menu opens (DropDown): they refill the menu's
+            // own drop-downs, as a rebuild of the whole ribbon would close the open one.
+            LeftPaneItems = new RibbonItemCollection(this, RiempiViste);
+            RightPaneItems = new RibbonItemCollection(this, RiempiViste);
+            BottomPaneItems = new RibbonItemCollection(this, RiempiViste);
         }
 
         public RibbonItemCollection LeftPaneItems { get; }
@@ -714,10 +716,29 @@ namespace C1.Win.Ribbon
             b.DoubleClickEnabled = true;
             b.DoubleClick += (s, e) => DoubleClick?.Invoke(this, e);
             b.DropDownOpening += (s, e) => DropDown?.Invoke(this, e);
+            Riempi(b);
+            yield return b;
+        }
+
+        private void RiempiViste()
+        {
+            foreach (ToolStripItem v in Views.ToArray())
+                if (v is ToolStripDropDownButton b && !b.IsDisposed) Riempi(b);
+        }
+
+        private void Riempi(ToolStripDropDownButton b)
+        {
+            ToolStripItem[] vecchie = new ToolStripItem[b.DropDownItems.Count];
+            b.DropDownItems.CopyTo(vecchie, 0);
+            b.DropDownItems.Clear();
+            foreach (ToolStripItem v in vecchie)
+            {
+                (v as ToolStripControlHost)?.Control.Dispose();
+                v.Dispose();
+            }
             AddPane(b.DropDownItems, LeftPaneItems);
             AddPane(b.DropDownItems, RightPaneItems);
             AddPane(b.DropDownItems, BottomPaneItems);
-            yield return b;
         }
 
         private static void AddPane(ToolStripItemCollection target, RibbonItemCollection pane)
