@@ -32,9 +32,19 @@ namespace C1.Win.InputPanel
             view.MouseMove += (s, e) => MouseMove?.Invoke(this, e);
             view.MouseHover += (s, e) => MouseHover?.Invoke(this, e);
             view.KeyUp += (s, e) => KeyUp?.Invoke(this, e);
-            view.Validating += (s, e) => Validating?.Invoke(this, e);
-            view.Validated += (s, e) => Validated?.Invoke(this, e);
+            // An item validates when the user has been in it: Mono's form validates every child
+            // control as it closes, items never entered included.
+            view.Enter += (s, e) => _entrato = true;
+            view.Validating += (s, e) => { if (_entrato) Validating?.Invoke(this, e); };
+            view.Validated += (s, e) =>
+            {
+                if (!_entrato) return;
+                _entrato = view.ContainsFocus;
+                Validated?.Invoke(this, e);
+            };
         }
+
+        private bool _entrato;
 
         public string Name { get; set; }
 
@@ -104,10 +114,11 @@ namespace C1.Win.InputPanel
             set { View.Font = value; Relayout(); }
         }
 
+        /// <summary>Transparent stands for the default colour (the program puts a highlighted label back with it).</summary>
         public Color ForeColor
         {
             get { return View.ForeColor; }
-            set { View.ForeColor = value; }
+            set { View.ForeColor = value == Color.Transparent ? Color.Empty : value; }
         }
 
         public Color BackColor
