@@ -34,17 +34,17 @@ namespace C1.Win.InputPanel
             view.KeyUp += (s, e) => KeyUp?.Invoke(this, e);
             // An item validates when the user has been in it: Mono's form validates every child
             // control as it closes, items never entered included.
-            view.Enter += (s, e) => _entrato = true;
-            view.Validating += (s, e) => { if (_entrato) Validating?.Invoke(this, e); };
+            view.Enter += (s, e) => _entered = true;
+            view.Validating += (s, e) => { if (_entered) Validating?.Invoke(this, e); };
             view.Validated += (s, e) =>
             {
-                if (!_entrato) return;
-                _entrato = view.ContainsFocus;
+                if (!_entered) return;
+                _entered = view.ContainsFocus;
                 Validated?.Invoke(this, e);
             };
         }
 
-        private bool _entrato;
+        private bool _entered;
 
         public string Name { get; set; }
 

@@ -696,9 +696,9 @@ namespace C1.Win.Ribbon
         {
             // The program refills the panes as the menu opens (DropDown): they refill the menu's
             // own drop-downs, as a rebuild of the whole ribbon would close the open one.
-            LeftPaneItems = new RibbonItemCollection(this, RiempiViste);
-            RightPaneItems = new RibbonItemCollection(this, RiempiViste);
-            BottomPaneItems = new RibbonItemCollection(this, RiempiViste);
+            LeftPaneItems = new RibbonItemCollection(this, RefillViews);
+            RightPaneItems = new RibbonItemCollection(this, RefillViews);
+            BottomPaneItems = new RibbonItemCollection(this, RefillViews);
         }
 
         public RibbonItemCollection LeftPaneItems { get; }
@@ -716,22 +716,22 @@ namespace C1.Win.Ribbon
             b.DoubleClickEnabled = true;
             b.DoubleClick += (s, e) => DoubleClick?.Invoke(this, e);
             b.DropDownOpening += (s, e) => DropDown?.Invoke(this, e);
-            Riempi(b);
+            Fill(b);
             yield return b;
         }
 
-        private void RiempiViste()
+        private void RefillViews()
         {
             foreach (ToolStripItem v in Views.ToArray())
-                if (v is ToolStripDropDownButton b && !b.IsDisposed) Riempi(b);
+                if (v is ToolStripDropDownButton b && !b.IsDisposed) Fill(b);
         }
 
-        private void Riempi(ToolStripDropDownButton b)
+        private void Fill(ToolStripDropDownButton b)
         {
-            ToolStripItem[] vecchie = new ToolStripItem[b.DropDownItems.Count];
-            b.DropDownItems.CopyTo(vecchie, 0);
+            ToolStripItem[] old = new ToolStripItem[b.DropDownItems.Count];
+            b.DropDownItems.CopyTo(old, 0);
             b.DropDownItems.Clear();
-            foreach (ToolStripItem v in vecchie)
+            foreach (ToolStripItem v in old)
             {
                 (v as ToolStripControlHost)?.Control.Dispose();
                 v.Dispose();
