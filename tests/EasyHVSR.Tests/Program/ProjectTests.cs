@@ -80,6 +80,9 @@ namespace EasyHVSR.Tests
             xp.Modelli.Add(hv.Stratigrafia.Clona());
             xp.ModelliAttivi.Add(true);
             xp.ModelliMisFit.Add("0.25");
+            xp.DispersioneMasw = new cDispersioneMisurata();
+            xp.DispersioneMasw.Punti.Add(new PuntoDispersione { Modo = 0, Freq = 12.5, Vel = 240 });
+            xp.UsaDispersioneMasw = true;
             string file = Path.Combine(cartella, "prova.hvsrx");
             Assert.True(cProgetto.Salva(file));
 
@@ -112,6 +115,8 @@ namespace EasyHVSR.Tests
             Assert.Equal(200, letto.Modelli[0].Strati[0].Vs);
             Assert.Equal(new List<bool> { true }, letto.ModelliAttivi);
             Assert.Equal(new List<string> { "0.25" }, letto.ModelliMisFit);
+            Assert.True(letto.UsaDispersioneMasw);
+            Assert.Equal(240, letto.DispersioneMasw.Punti.Single().Vel);
         }
 
         [Fact]
