@@ -1,0 +1,99 @@
+Imports System.IO
+Imports System.IO.Compression
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports AggiornamentoAutomatico
+Imports Xunit
+
+Public Class AggiornamentoAutomaticoTests
+
+   ' Form1 is driven as its own command line and buttons set it up: the state its Load would read from
+   ' "exe|url|lang" is put in its fields, then its own steps run.
+   Private Shared Function NuovoForm(installDir As String, isSetup As Boolean, fname As String) As Form1
+      Dim f As New Form1()
+      Imposta(f, "percorso", installDir)
+      Imposta(f, "exename", "prog.exe")
+      Imposta(f, "isSetup", isSetup)
+      Imposta(f, "fname", fname)
+      Esegui(f, "caricaLingua")
+      Return f
+   End Function
+
+   Private Shared Sub Imposta(f As Form1, nome As String, valore As Object)
+      GetType(Form1).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(f, valore)
+   End Sub
+
+   Private Shared Function Leggi(f As Form1, nome As String) As Object
+      Return GetType(Form1).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+   End Function
+
+   Private Shared Function Esegui(f As Form1, nome As String, ParamArray args As Object()) As Object
+      Return GetType(Form1).GetMethod(nome, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, args)
+   End Function
+
+   Private Shared Function Messaggio(f As Form1) As String
+      Return CType(GetType(Form1).GetProperty("Label1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Label).Text
+   End Function
+
+   Private Shared Function CartellaTemp() As String
+      Dim d As String = Path.Combine(Path.GetTempPath(), "aggtest-" & Guid.NewGuid().ToString("N"))
+      Directory.CreateDirectory(d)
+      Return d & Path.DirectorySeparatorChar
+   End Function
+
+   <Fact>
+   Public Sub EstraiEdEseguiPutsTheZipFilesOverTheInstallFolder()
+      Dim root As String = CartellaTemp()
+      Dim install As String = root & "install" & Path.DirectorySeparatorChar
+      Directory.CreateDirectory(install)
+      File.WriteAllText(install & "prog.exe", "vecchio")
+      File.WriteAllText(install & "config.txt", "utente")
+      Dim zip As String = root & "new.zip"
+      Using a As ZipArchive = ZipFile.Open(zip, ZipArchiveMode.Create)
+         Using w As New StreamWriter(a.CreateEntry("prog.exe").Open())
+            w.Write("nuovo")
+         End Using
+         Using w As New StreamWriter(a.CreateEntry("leggimi.txt").Open())
+            w.Write("dati")
+         End Using
+      End Using
+
+      Dim f As Form1 = NuovoForm(install, False, zip)
+      Assert.True(CBool(Esegui(f, "EstraiEdEsegui")))
+
+      Assert.Equal("nuovo", File.ReadAllText(install & "prog.exe"))
+      Assert.Equal("dati", File.ReadAllText(install & "leggimi.txt"))
+      Assert.Equal("utente", File.ReadAllText(install & "config.txt"))
+      Assert.False(File.Exists(zip))
+      Assert.Equal(install & "prog.exe", Leggi(f, "FileDaAprire"))
+   End Sub
+
+   <Fact>
+   Public Sub AFailedDownloadIsReportedAndNothingIsOfferedToRun()
+      ' A port nothing listens on, on this machine: the download fails.
+      Dim l As New TcpListener(IPAddress.Loopback, 0)
+      l.Start()
+      Dim porta As Integer = CType(l.LocalEndpoint, IPEndPoint).Port
+      l.Stop()
+      Dim root As String = CartellaTemp()
+      Dim url As String = "http://127.0.0.1:" & porta & "/EasyHVSR_2026.msi"
+      Dim fname As String = root & "EasyHVSR_2026.msi"
+
+      SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+      Dim f As Form1 = NuovoForm(root, True, fname)
+      Esegui(f, "downloadAsync", url)
+      Dim limite As DateTime = Now.AddSeconds(20)
+      Do While CInt(Leggi(f, "stato")) <> 5 AndAlso Now < limite
+         Application.DoEvents()
+         Thread.Sleep(10)
+      Loop
+
+      Assert.Null(Leggi(f, "FileDaAprire"))
+      Assert.StartsWith("Errore ", Messaggio(f))
+      Assert.DoesNotContain("completato", Messaggio(f))
+   End Sub
+
+End Class
