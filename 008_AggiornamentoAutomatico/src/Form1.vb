@@ -18,9 +18,10 @@ Public Class Form1
    Private lingua As Integer = 1
    Private fname As String
 
-   Private Declare Auto Function GetShortPathName Lib "kernel32" (ByVal lpszLongPath As String, ByVal _
-                                                   lpszShortPath As StringBuilder, ByVal cchBuffer As Integer) _
-                                                   As Integer
+   Private Function GetShortPathName(ByVal lpszLongPath As String, ByVal lpszShortPath As StringBuilder, ByVal cchBuffer As Integer) As Integer
+      lpszShortPath.Append(lpszLongPath)
+      Return lpszLongPath.Length
+   End Function
 
    Private Enum EStato
       PreAvvioRicercaAggiornamento
@@ -143,6 +144,9 @@ Public Class Form1
    Private myfile As WebClient = New WebClient()
    Private Sub downloadCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
       If e.Cancelled Then
+         stato = EStato.Concluso
+      ElseIf e.Error IsNot Nothing Then
+         Label1.Text = Lr(105, "Errore") + " " + e.Error.Message
          stato = EStato.Concluso
       Else
          EstraiEdEsegui()
