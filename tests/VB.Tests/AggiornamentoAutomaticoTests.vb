@@ -96,4 +96,65 @@ Public Class AggiornamentoAutomaticoTests
       Assert.DoesNotContain("completato", Messaggio(f))
    End Sub
 
+   <Fact>
+   Public Sub CancellingADownloadEndsTheProgram()
+      ' A server on this machine that sends the zip slowly, so the download is still running at Annulla.
+      Dim server As New TcpListener(IPAddress.Loopback, 0)
+      server.Start()
+      Dim porta As Integer = CType(server.LocalEndpoint, IPEndPoint).Port
+      Dim lento As New Thread(
+         Sub()
+            Try
+               Using c As TcpClient = server.AcceptTcpClient(), s As NetworkStream = c.GetStream()
+                  s.Read(New Byte(4095) {}, 0, 4096)
+                  Dim h As Byte() = Text.Encoding.ASCII.GetBytes("HTTP/1.1 200 OK" & vbCrLf & "Content-Length: 10000000" & vbCrLf & vbCrLf)
+                  s.Write(h, 0, h.Length)
+                  For i As Integer = 1 To 600
+                     s.Write(New Byte(999) {}, 0, 1000)
+                     Thread.Sleep(50)
+                  Next
+               End Using
+            Catch
+            End Try
+         End Sub)
+      lento.IsBackground = True
+      lento.Start()
+
+      Dim root As String = CartellaTemp()
+      Dim finito As Boolean = False
+      Dim errore As Exception = Nothing
+      Dim ui As New Thread(
+         Sub()
+            Try
+               Dim f As Form1 = NuovoForm(root, False, Nothing)
+               Imposta(f, "exename", "nessun-programma.exe")
+               Imposta(f, "url", "http://127.0.0.1:" & porta & "/x.zip")
+               ' Load would read the test host's command line: the state it reads is set above.
+               GetType(Form).GetEvent("Load").RemoveEventHandler(f, [Delegate].CreateDelegate(GetType(EventHandler), f, "Form1_Load"))
+               Dim annulla As New System.Windows.Forms.Timer With {.Interval = 1500}
+               AddHandler annulla.Tick, Sub()
+                                           annulla.Stop()
+                                           Esegui(f, "ButtonAnnulla_Click", f, EventArgs.Empty)
+                                        End Sub
+               AddHandler f.Shown, Sub()
+                                      annulla.Start()
+                                      Esegui(f, "ButtonOk_Click", f, EventArgs.Empty)
+                                   End Sub
+               Application.Run(f)
+               finito = True
+            Catch ex As Exception
+               errore = ex
+            End Try
+         End Sub)
+      ui.IsBackground = True
+      ui.SetApartmentState(ApartmentState.STA)
+      ui.Start()
+      ui.Join(TimeSpan.FromSeconds(20))
+      server.Stop()
+      File.Delete(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData) + "\new.zip")
+
+      Assert.Null(errore)
+      Assert.True(finito)
+   End Sub
+
 End Class
