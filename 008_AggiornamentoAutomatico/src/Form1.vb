@@ -396,6 +396,7 @@ Public Class Form1
 
                stato = EStato.PreAvvioRicercaAggiornamento
                EseguiAggiornamenti()
+               If AbortAll Then Close()
 
                Me.Cursor = Cursors.Default
 
@@ -435,7 +436,7 @@ Public Class Form1
       End Try
 
       Try
-         Close()
+         If stato = EStato.PreAvvioRicercaAggiornamento Or stato = EStato.Concluso Then Close()
       Catch ex As Exception
 
       End Try

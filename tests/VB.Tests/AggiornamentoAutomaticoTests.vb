@@ -82,8 +82,9 @@ Public Class AggiornamentoAutomaticoTests
       Dim url As String = "http://127.0.0.1:" & porta & "/EasyHVSR_2026.msi"
       Dim fname As String = root & "EasyHVSR_2026.msi"
 
-      SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
       Dim f As Form1 = NuovoForm(root, True, fname)
+      ' The form's own message loop is not running here: the download's events come on the thread pool.
+      SynchronizationContext.SetSynchronizationContext(Nothing)
       Esegui(f, "downloadAsync", url)
       Dim limite As DateTime = Now.AddSeconds(20)
       Do While CInt(Leggi(f, "stato")) <> 5 AndAlso Now < limite
