@@ -90,7 +90,9 @@ namespace Dormeto.Updater
                 Directory.CreateDirectory(Path.GetDirectoryName(dest));
                 p.CurrentFile = f.Path;
                 progress?.Report(p);
-                byte[] data = await _http.GetByteArrayAsync(ReleaseUrl(manifest.Version) + "/files/" + f.Path.Replace('\\', '/')).ConfigureAwait(false);
+                byte[] data;
+                using (HttpResponseMessage r = await _http.GetAsync(ReleaseUrl(manifest.Version) + "/files/" + f.Path.Replace('\\', '/'), ct).ConfigureAwait(false))
+                    data = await r.EnsureSuccessStatusCode().Content.ReadAsByteArrayAsync().ConfigureAwait(false);
                 ct.ThrowIfCancellationRequested();
                 if (f.Size > 0 && data.Length != f.Size)
                     throw new InvalidDataException("Size mismatch: " + f.Path);
@@ -104,24 +106,6 @@ namespace Dormeto.Updater
                 p.FilesDone++;
                 p.BytesDone += data.Length;
                 progress?.Report(p);
-            }
-        }
-    }
-
-    /// <summary>
-    /// Backups that upd.exe leaves in the install folder: each replaced file is kept beside the
-    /// new one as &lt;name&gt;.updbak until the next start of the program.
-    /// </summary>
-    public static class Swapper
-    {
-        public const string BackupSuffix = ".updbak";
-
-        public static void CleanupBackups(string installDir)
-        {
-            if (string.IsNullOrEmpty(installDir) || !Directory.Exists(installDir)) return;
-            foreach (string f in Directory.GetFiles(installDir, "*" + BackupSuffix, SearchOption.AllDirectories))
-            {
-                try { File.Delete(f); } catch { }
             }
         }
     }
