@@ -115,14 +115,16 @@ namespace EasyHVSR.Tests
             File.WriteAllText(Path.Combine(staging, "EasyHVSR.exe"), "nuovo");
             File.WriteAllText(Path.Combine(staging, "Language", "IT.txt"), "nuovo");
             string upd = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "upd.exe");
-            // The program that hands over: a process that has already ended.
-            Process finito = Process.Start(new ProcessStartInfo(upd) { UseShellExecute = false, RedirectStandardError = true });
-            finito.WaitForExit();
+            // The program that hands over: a process that runs until the test closes its input.
+            Process programma = Process.Start(new ProcessStartInfo("cat") { UseShellExecute = false, RedirectStandardInput = true });
 
             var psi = new ProcessStartInfo(upd) { UseShellExecute = false };
-            psi.Arguments = "\"--swap-only\" \"--pid=" + finito.Id + "\" \"--install=" + install + "\" \"--staging=" + staging
+            psi.Arguments = "\"--swap-only\" \"--pid=" + programma.Id + "\" \"--install=" + install + "\" \"--staging=" + staging
                 + "\" \"--previous-version=2026.1.0\" \"--restart=" + upd + "\"";
             Process p = Process.Start(psi);
+            Assert.False(p.WaitForExit(2000));
+            Assert.Equal("vecchio", File.ReadAllText(Path.Combine(install, "EasyHVSR.exe")));
+            programma.StandardInput.Close();
             Assert.True(p.WaitForExit(30000));
 
             Assert.Equal(0, p.ExitCode);
