@@ -33,12 +33,14 @@ namespace Upd
             int pid;
             if (a.ContainsKey("pid") && int.TryParse(a["pid"], out pid))
             {
-                while (true)
+                // Mono keeps answering GetProcessById for a process that has ended, so the one
+                // process object is polled.
+                try
                 {
-                    try { Process.GetProcessById(pid); }
-                    catch (ArgumentException) { break; }
-                    Thread.Sleep(250);
+                    Process programma = Process.GetProcessById(pid);
+                    while (!programma.HasExited) Thread.Sleep(250);
                 }
+                catch (ArgumentException) { }
             }
 
             Swapper.Swap(a["staging"], a["install"]);
