@@ -191,7 +191,7 @@ namespace EasyHVSR.Tests
                 {
                     risposta.Tick += (s, e) =>
                     {
-                        foreach (Form m in Application.OpenForms.Cast<Form>().Where(m => m.Modal).ToList())
+                        foreach (Form m in Application.OpenForms.Cast<Form>().Where(x => x.Modal).ToList())
                             m.DialogResult = DialogResult.Yes;
                     };
                     risposta.Start();
