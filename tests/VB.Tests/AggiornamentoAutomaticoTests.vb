@@ -127,6 +127,10 @@ Public Class AggiornamentoAutomaticoTests
       Dim ui As New Thread(
          Sub()
             Try
+               ' The download's completion comes through the thread pool, not through a context
+               ' that an earlier test's window thread owns.
+               WindowsFormsSynchronizationContext.AutoInstall = False
+               SynchronizationContext.SetSynchronizationContext(Nothing)
                Dim f As Form1 = NuovoForm(root, False, Nothing)
                Imposta(f, "exename", "nessun-programma.exe")
                Imposta(f, "url", "http://127.0.0.1:" & porta & "/x.zip")
