@@ -3,7 +3,7 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 ''' <summary>
 ''' About dialog; Load fills the captions and Activated fills both text boxes from the licence
-''' object.
+''' object (also when first shown: without a window manager the window is never activated).
 ''' </summary>
 Friend Class FRM_ABOUT
 
@@ -37,7 +37,7 @@ Friend Class FRM_ABOUT
     ''' Runs on every activation. The OK button stays disabled while the boxes are filled and is
     ''' enabled at the end.
     ''' </summary>
-    Private Sub FRM_ABOUT_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated
+    Private Sub FRM_ABOUT_Activated(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Activated, Me.Shown
         Dim s(7) As String
         Dim i As Short
         ' A failing property or call skips only its own statement, so the button is still
