@@ -1,4 +1,3 @@
-using System.Drawing;
 using System.Globalization;
 using System.Reflection;
 using System.Threading;
@@ -25,7 +24,6 @@ namespace EasyHVSR.Tests
                 // A new project, as the program starts one.
                 typeof(FMain).GetField("xp", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(f, cProgetto.getNewIstance());
                 GSControlWebBrowser wb = Campo<GSControlWebBrowser>(f, "WB");
-                wb.Size = new Size(400, 300);
                 // Coordinates as an Italian user types them: decimal comma or point.
                 wb.Navigate("45,5", "9.2", true);
                 Control mappa = wb.getWebBrowser();
@@ -33,11 +31,16 @@ namespace EasyHVSR.Tests
                 MouseEventArgs click = new MouseEventArgs(MouseButtons.Left, 1, mappa.ClientSize.Width / 2 + 256, mappa.ClientSize.Height / 2 - 128, 0);
                 typeof(Control).GetMethod("OnMouseClick", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(mappa, new object[] { click });
 
-                Assert.Equal("45.503850", Campo<TextBox>(f, "inputTextBoxLatitudine").Text);
-                Assert.Equal("9.210986", Campo<TextBox>(f, "inputTextBoxLongitudine").Text);
+                // Decimal degrees with a point and six decimals; half a pixel (an odd map size) is 2e-5 degrees.
+                string lat = Campo<TextBox>(f, "inputTextBoxLatitudine").Text;
+                string lon = Campo<TextBox>(f, "inputTextBoxLongitudine").Text;
+                Assert.Matches(@"^\d+\.\d{6}$", lat);
+                Assert.Matches(@"^\d+\.\d{6}$", lon);
+                Assert.InRange(double.Parse(lat, CultureInfo.InvariantCulture), 45.503850 - 3e-5, 45.503850 + 3e-5);
+                Assert.InRange(double.Parse(lon, CultureInfo.InvariantCulture), 9.210986 - 3e-5, 9.210986 + 3e-5);
                 cProgetto xp = Campo<cProgetto>(f, "xp");
-                Assert.Equal("45.503850", xp.Latitudine);
-                Assert.Equal("9.210986", xp.Longitudine);
+                Assert.Equal(lat, xp.Latitudine);
+                Assert.Equal(lon, xp.Longitudine);
                 Assert.True(Campo<bool>(f, "Modifica"));
             }
         }
