@@ -135,6 +135,12 @@ namespace Easy_HVSR
             // editing text.
             if (keyData == Keys.Delete && CancellaFinestraSeGraficoConFocus(msg.HWnd))
                 return true;
+            // Mono's X11 driver turns F1 into no help request: the window raises its own.
+            if (keyData == Keys.F1)
+            {
+                OnHelpRequested(new HelpEventArgs(MousePosition));
+                return true;
+            }
 
             return base.ProcessCmdKey(ref msg, keyData);
         }
