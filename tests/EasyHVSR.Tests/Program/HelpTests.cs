@@ -23,6 +23,7 @@ namespace EasyHVSR.Tests
         private readonly Harmony harmony = new Harmony("EasyHVSR.Tests.HelpTests");
         private readonly string cartella = Path.Combine(Path.GetTempPath(), "help_" + Guid.NewGuid().ToString("N"));
         private static readonly Type program = typeof(FMain).Assembly.GetType("Program");
+        private readonly CultureInfo linguaUI = Thread.CurrentThread.CurrentUICulture;
 
         public HelpTests()
         {
@@ -36,6 +37,7 @@ namespace EasyHVSR.Tests
         public void Dispose()
         {
             harmony.UnpatchAll(harmony.Id);
+            Thread.CurrentThread.CurrentUICulture = linguaUI;
             Directory.Delete(cartella, true);
             ClassTranslate.Translate().init(ID_TEST, cartella, ";", false);
             program.GetField("HelpFile").SetValue(null, null);
