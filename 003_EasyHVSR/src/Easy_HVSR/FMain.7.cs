@@ -275,66 +275,7 @@ namespace Easy_HVSR
                         return;
                     }
 
-                    ClassSEGY seg = new ClassSEGY();
-                    seg.Estrai(ofdTracce.FileName);
-
-
-                    if (seg.Tracce == null || seg.Tracce.Count <= 3)
-                    {
-                        if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
-                        {
-                            ImportaComeFileDiTesto();
-                        }
-
-                        Cursor.Current = cursor;
-                        return;
-                    }
-
-
-                    for (int i = 0; i < seg.Tracce[0].Samples.Length; i++)
-                    {
-                        FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
-                        Application.UseWaitCursor = false;
-                        Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
-                        FormOrdina.StartPosition = FormStartPosition.CenterScreen;
-                        FormOrdina.ShowDialog(this);
-
-                        int Ind1 = FormOrdina.IndexNS;
-                        int Ind2 = FormOrdina.IndexEO;
-                        int Ind3 = FormOrdina.IndexV;
-
-                        FormOrdina.Dispose();
-                        Application.UseWaitCursor = true;
-                        Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
-
-                        Buffer._TracceInput._Registrazioni[0].Traccia[i] = seg.Tracce[Ind1].Samples[i];
-                        Buffer._TracceInput._Registrazioni[1].Traccia[i] = seg.Tracce[Ind2].Samples[i];
-                        Buffer._TracceInput._Registrazioni[2].Traccia[i] = seg.Tracce[Ind3].Samples[i];
-                    }
-
-
-                    Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = seg.Tracce[0].SampleInterval;
-                    Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = (double)1 / Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-
-                    if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
-                    {
-                        Buffer._TracceInput._Registrazioni = null;
-                        FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5212), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.OK);
-
-                        Cursor.Current = cursor;
-                        return;
-                    }
-                    Buffer._TracceInput._Registrazioni[1].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-                    Buffer._TracceInput._Registrazioni[2].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-
-                    GeneraVettoreTempiTracce();
-
-                    xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
-
-
-                    AggiornaZoomTracce();
-                    AggiornaContenutoControlli(true);
-                    AggiornaGraficiTracce(false);
+                    if (!LeggiTracceSEGY(cursor)) return;
                 }
                 else if (Estensione == ".SU")
                 {
@@ -343,63 +284,7 @@ namespace Easy_HVSR
                         return;
                     }
 
-                    ClassSU seg = new ClassSU(ofdTracce.FileName);
-
-                    if (seg.Tracce == null || seg.Tracce.Count <= 3)
-                    {
-                        if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
-                        {
-                            ImportaComeFileDiTesto();
-                        }
-
-                        Cursor.Current = cursor;
-                        return;
-                    }
-
-                    for (int i = 0; i < ((ClassTracciaSEGY)seg.Tracce[0]).Samples.Length; i++)
-                    {
-                        Application.UseWaitCursor = false;
-                        Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
-                        FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
-                        FormOrdina.StartPosition = FormStartPosition.CenterScreen;
-                        FormOrdina.ShowDialog(this);
-
-                        int Ind1 = FormOrdina.IndexNS;
-                        int Ind2 = FormOrdina.IndexEO;
-                        int Ind3 = FormOrdina.IndexV;
-
-                        FormOrdina.Dispose();
-                        Application.UseWaitCursor = true;
-                        Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
-
-                        Buffer._TracceInput._Registrazioni[0].Traccia[i] = ((ClassTracciaSEGY)seg.Tracce[Ind1]).Samples[i];
-                        Buffer._TracceInput._Registrazioni[1].Traccia[i] = ((ClassTracciaSEGY)seg.Tracce[Ind2]).Samples[i];
-                        Buffer._TracceInput._Registrazioni[2].Traccia[i] = ((ClassTracciaSEGY)seg.Tracce[Ind3]).Samples[i];
-                    }
-
-
-                    Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = ((ClassTracciaSEGY)seg.Tracce[0]).SampleInterval;
-                    Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = (double)1 / Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-
-                    if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
-                    {
-                        Buffer._TracceInput._Registrazioni = null;
-                        FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5212), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.OK);
-
-                        Cursor.Current = cursor;
-                        return;
-                    }
-                    Buffer._TracceInput._Registrazioni[1].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-                    Buffer._TracceInput._Registrazioni[2].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-
-                    GeneraVettoreTempiTracce();
-
-                    xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
-
-
-                    AggiornaZoomTracce();
-                    AggiornaContenutoControlli(true);
-                    AggiornaGraficiTracce(false);
+                    if (!LeggiTracceSU(cursor)) return;
                 }
                 else if (Estensione == ".TXT")
                 {
@@ -516,48 +401,7 @@ namespace Easy_HVSR
                         return;
                     }
 
-                    ClassFenritix ar = new ClassFenritix();
-                    ar.estrai(ofdTracce.FileName);
-
-                    if (ar.Tracce == null || ar.Tracce.Count <= 3)
-                    {
-                        if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
-                        {
-                            ImportaComeFileDiTesto();
-                        }
-
-                        Cursor.Current = cursor;
-                        return;
-                    }
-
-                    Buffer._TracceInput._Registrazioni[2].Traccia = ar.Tracce[0].Samples;
-                    Buffer._TracceInput._Registrazioni[0].Traccia = ar.Tracce[1].Samples;
-                    Buffer._TracceInput._Registrazioni[1].Traccia = ar.Tracce[2].Samples;
-
-
-                    Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = ar.Tracce[0].SAMPLE_INTERVAL;
-                    Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = (double)1 / Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-
-                    if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
-                    {
-                        Buffer._TracceInput._Registrazioni = null;
-                        FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5212), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.OK);
-
-                        Cursor.Current = cursor;
-                        return;
-                    }
-                    Buffer._TracceInput._Registrazioni[1].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-                    Buffer._TracceInput._Registrazioni[2].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-
-                    GeneraVettoreTempiTracce();
-
-                    xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
-
-                    
-
-                    AggiornaZoomTracce();
-                    AggiornaContenutoControlli(true);
-                    AggiornaGraficiTracce(false);
+                    if (!LeggiTracceDTA(cursor)) return;
                 }
                 else if (Estensione == ".DRM")
                 {
@@ -635,6 +479,192 @@ namespace Easy_HVSR
                 Modifica = false;
             }
             Modifica = true;
+        }
+
+        /// <summary>
+        /// The SEG-Y branch of CaricaTracce behind the licence check, on ofdTracce.FileName; false
+        /// where CaricaTracce stops there.
+        /// </summary>
+        private bool LeggiTracceSEGY(Cursor cursor)
+        {
+            ClassSEGY seg = new ClassSEGY();
+            seg.Estrai(ofdTracce.FileName);
+
+
+            if (seg.Tracce == null || seg.Tracce.Count <= 3)
+            {
+                if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
+                {
+                    ImportaComeFileDiTesto();
+                }
+
+                Cursor.Current = cursor;
+                return false;
+            }
+
+
+            for (int i = 0; i < seg.Tracce[0].Samples.Length; i++)
+            {
+                FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
+                Application.UseWaitCursor = false;
+                Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
+                FormOrdina.StartPosition = FormStartPosition.CenterScreen;
+                FormOrdina.ShowDialog(this);
+
+                int Ind1 = FormOrdina.IndexNS;
+                int Ind2 = FormOrdina.IndexEO;
+                int Ind3 = FormOrdina.IndexV;
+
+                FormOrdina.Dispose();
+                Application.UseWaitCursor = true;
+                Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
+
+                Buffer._TracceInput._Registrazioni[0].Traccia[i] = seg.Tracce[Ind1].Samples[i];
+                Buffer._TracceInput._Registrazioni[1].Traccia[i] = seg.Tracce[Ind2].Samples[i];
+                Buffer._TracceInput._Registrazioni[2].Traccia[i] = seg.Tracce[Ind3].Samples[i];
+            }
+
+
+            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = seg.Tracce[0].SampleInterval;
+            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = (double)1 / Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+
+            if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
+            {
+                Buffer._TracceInput._Registrazioni = null;
+                FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5212), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.OK);
+
+                Cursor.Current = cursor;
+                return false;
+            }
+            Buffer._TracceInput._Registrazioni[1].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+            Buffer._TracceInput._Registrazioni[2].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+
+            GeneraVettoreTempiTracce();
+
+            xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
+
+
+            AggiornaZoomTracce();
+            AggiornaContenutoControlli(true);
+            AggiornaGraficiTracce(false);
+            return true;
+        }
+
+        /// <summary>
+        /// The SU branch of CaricaTracce behind the licence check, on ofdTracce.FileName; false
+        /// where CaricaTracce stops there.
+        /// </summary>
+        private bool LeggiTracceSU(Cursor cursor)
+        {
+            ClassSU seg = new ClassSU(ofdTracce.FileName);
+
+            if (seg.Tracce == null || seg.Tracce.Count <= 3)
+            {
+                if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
+                {
+                    ImportaComeFileDiTesto();
+                }
+
+                Cursor.Current = cursor;
+                return false;
+            }
+
+            for (int i = 0; i < ((ClassTracciaSEGY)seg.Tracce[0]).Samples.Length; i++)
+            {
+                Application.UseWaitCursor = false;
+                Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
+                FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
+                FormOrdina.StartPosition = FormStartPosition.CenterScreen;
+                FormOrdina.ShowDialog(this);
+
+                int Ind1 = FormOrdina.IndexNS;
+                int Ind2 = FormOrdina.IndexEO;
+                int Ind3 = FormOrdina.IndexV;
+
+                FormOrdina.Dispose();
+                Application.UseWaitCursor = true;
+                Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
+
+                Buffer._TracceInput._Registrazioni[0].Traccia[i] = ((ClassTracciaSEGY)seg.Tracce[Ind1]).Samples[i];
+                Buffer._TracceInput._Registrazioni[1].Traccia[i] = ((ClassTracciaSEGY)seg.Tracce[Ind2]).Samples[i];
+                Buffer._TracceInput._Registrazioni[2].Traccia[i] = ((ClassTracciaSEGY)seg.Tracce[Ind3]).Samples[i];
+            }
+
+
+            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = ((ClassTracciaSEGY)seg.Tracce[0]).SampleInterval;
+            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = (double)1 / Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+
+            if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
+            {
+                Buffer._TracceInput._Registrazioni = null;
+                FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5212), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.OK);
+
+                Cursor.Current = cursor;
+                return false;
+            }
+            Buffer._TracceInput._Registrazioni[1].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+            Buffer._TracceInput._Registrazioni[2].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+
+            GeneraVettoreTempiTracce();
+
+            xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
+
+
+            AggiornaZoomTracce();
+            AggiornaContenutoControlli(true);
+            AggiornaGraficiTracce(false);
+            return true;
+        }
+
+        /// <summary>
+        /// The Fenritix .DTA branch of CaricaTracce behind the licence check, on ofdTracce.FileName;
+        /// false where CaricaTracce stops there.
+        /// </summary>
+        private bool LeggiTracceDTA(Cursor cursor)
+        {
+            ClassFenritix ar = new ClassFenritix();
+            ar.estrai(ofdTracce.FileName);
+
+            if (ar.Tracce == null || ar.Tracce.Count <= 3)
+            {
+                if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
+                {
+                    ImportaComeFileDiTesto();
+                }
+
+                Cursor.Current = cursor;
+                return false;
+            }
+
+            Buffer._TracceInput._Registrazioni[2].Traccia = ar.Tracce[0].Samples;
+            Buffer._TracceInput._Registrazioni[0].Traccia = ar.Tracce[1].Samples;
+            Buffer._TracceInput._Registrazioni[1].Traccia = ar.Tracce[2].Samples;
+
+
+            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = ar.Tracce[0].SAMPLE_INTERVAL;
+            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = (double)1 / Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+
+            if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
+            {
+                Buffer._TracceInput._Registrazioni = null;
+                FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5212), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.OK);
+
+                Cursor.Current = cursor;
+                return false;
+            }
+            Buffer._TracceInput._Registrazioni[1].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+            Buffer._TracceInput._Registrazioni[2].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+
+            GeneraVettoreTempiTracce();
+
+            xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
+
+            
+
+            AggiornaZoomTracce();
+            AggiornaContenutoControlli(true);
+            AggiornaGraficiTracce(false);
+            return true;
         }
     }
 }
