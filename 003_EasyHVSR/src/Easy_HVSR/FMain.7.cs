@@ -192,13 +192,13 @@ namespace Easy_HVSR
                 catch { /* best effort */ }
                 string Estensione = Path.GetExtension(ofdTracce.FileName).ToUpper();
 
-                if (Buffer._Windows != null && Buffer._Windows.Length != 0)
-                {
-                    Buffer.AzzeraSelezioneFinestre();
-                }
                 if (Buffer == null)
                 {
                     Buffer = xp.HV;
+                }
+                if (Buffer._Windows != null && Buffer._Windows.Length != 0)
+                {
+                    Buffer.AzzeraSelezioneFinestre();
                 }
 
                 if (Estensione == ".SEG2" || Estensione == ".SG2" || Estensione == ".DAT")
@@ -491,7 +491,7 @@ namespace Easy_HVSR
             seg.Estrai(ofdTracce.FileName);
 
 
-            if (seg.Tracce == null || seg.Tracce.Count <= 3)
+            if (seg.Tracce == null || seg.Tracce.Count < 3)
             {
                 if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
                 {
@@ -503,29 +503,32 @@ namespace Easy_HVSR
             }
 
 
+            FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
+            Application.UseWaitCursor = false;
+            Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
+            FormOrdina.StartPosition = FormStartPosition.CenterScreen;
+            FormOrdina.ShowDialog(this);
+
+            int Ind1 = FormOrdina.IndexNS;
+            int Ind2 = FormOrdina.IndexEO;
+            int Ind3 = FormOrdina.IndexV;
+
+            FormOrdina.Dispose();
+            Application.UseWaitCursor = true;
+            Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
+
+            Buffer._TracceInput._Registrazioni = new HVInversion.sTraccia[3];
+            for (int k = 0; k < 3; k++) Buffer._TracceInput._Registrazioni[k].Traccia = new double[seg.Tracce[0].Samples.Length];
             for (int i = 0; i < seg.Tracce[0].Samples.Length; i++)
             {
-                FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
-                Application.UseWaitCursor = false;
-                Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
-                FormOrdina.StartPosition = FormStartPosition.CenterScreen;
-                FormOrdina.ShowDialog(this);
-
-                int Ind1 = FormOrdina.IndexNS;
-                int Ind2 = FormOrdina.IndexEO;
-                int Ind3 = FormOrdina.IndexV;
-
-                FormOrdina.Dispose();
-                Application.UseWaitCursor = true;
-                Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
-
                 Buffer._TracceInput._Registrazioni[0].Traccia[i] = seg.Tracce[Ind1].Samples[i];
                 Buffer._TracceInput._Registrazioni[1].Traccia[i] = seg.Tracce[Ind2].Samples[i];
                 Buffer._TracceInput._Registrazioni[2].Traccia[i] = seg.Tracce[Ind3].Samples[i];
             }
 
 
-            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = seg.Tracce[0].SampleInterval;
+            // SampleInterval is in µs.
+            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = seg.Tracce[0].SampleInterval / 1000000.0;
             Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = (double)1 / Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
 
             if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
@@ -558,7 +561,7 @@ namespace Easy_HVSR
         {
             ClassSU seg = new ClassSU(ofdTracce.FileName);
 
-            if (seg.Tracce == null || seg.Tracce.Count <= 3)
+            if (seg.Tracce == null || seg.Tracce.Count < 3)
             {
                 if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
                 {
@@ -569,29 +572,32 @@ namespace Easy_HVSR
                 return false;
             }
 
+            Application.UseWaitCursor = false;
+            Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
+            FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
+            FormOrdina.StartPosition = FormStartPosition.CenterScreen;
+            FormOrdina.ShowDialog(this);
+
+            int Ind1 = FormOrdina.IndexNS;
+            int Ind2 = FormOrdina.IndexEO;
+            int Ind3 = FormOrdina.IndexV;
+
+            FormOrdina.Dispose();
+            Application.UseWaitCursor = true;
+            Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
+
+            Buffer._TracceInput._Registrazioni = new HVInversion.sTraccia[3];
+            for (int k = 0; k < 3; k++) Buffer._TracceInput._Registrazioni[k].Traccia = new double[((ClassTracciaSEGY)seg.Tracce[0]).Samples.Length];
             for (int i = 0; i < ((ClassTracciaSEGY)seg.Tracce[0]).Samples.Length; i++)
             {
-                Application.UseWaitCursor = false;
-                Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
-                FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
-                FormOrdina.StartPosition = FormStartPosition.CenterScreen;
-                FormOrdina.ShowDialog(this);
-
-                int Ind1 = FormOrdina.IndexNS;
-                int Ind2 = FormOrdina.IndexEO;
-                int Ind3 = FormOrdina.IndexV;
-
-                FormOrdina.Dispose();
-                Application.UseWaitCursor = true;
-                Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
-
                 Buffer._TracceInput._Registrazioni[0].Traccia[i] = ((ClassTracciaSEGY)seg.Tracce[Ind1]).Samples[i];
                 Buffer._TracceInput._Registrazioni[1].Traccia[i] = ((ClassTracciaSEGY)seg.Tracce[Ind2]).Samples[i];
                 Buffer._TracceInput._Registrazioni[2].Traccia[i] = ((ClassTracciaSEGY)seg.Tracce[Ind3]).Samples[i];
             }
 
 
-            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = ((ClassTracciaSEGY)seg.Tracce[0]).SampleInterval;
+            // SampleInterval is in µs.
+            Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = ((ClassTracciaSEGY)seg.Tracce[0]).SampleInterval / 1000000.0;
             Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = (double)1 / Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
 
             if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
@@ -636,6 +642,7 @@ namespace Easy_HVSR
                 return false;
             }
 
+            Buffer._TracceInput._Registrazioni = new HVInversion.sTraccia[3];
             Buffer._TracceInput._Registrazioni[2].Traccia = ar.Tracce[0].Samples;
             Buffer._TracceInput._Registrazioni[0].Traccia = ar.Tracce[1].Samples;
             Buffer._TracceInput._Registrazioni[1].Traccia = ar.Tracce[2].Samples;

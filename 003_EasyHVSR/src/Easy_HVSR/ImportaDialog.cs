@@ -283,10 +283,14 @@ namespace Easy_HVSR
             Strighe.AddRange(richTextBox1.Lines);
             // This drops the lines above the first data row, so Dati[0] is the first data row.
             Strighe.RemoveRange(0, PrimaRiga);
+            // Dati ends with the empty line a final line break leaves; without one, the last line
+            // holds a sample too, so the empty line is added.
+            if (Strighe.Count == 0 || Strighe[Strighe.Count - 1] != "") Strighe.Add("");
             string[] A;
             string[] Dati = Strighe.ToArray();
 
-            // Row 0 is the header, so rows 1 to Dati.Length-1 hold the samples.
+            // Row 0 is the header, so rows 1 to Dati.Length-1 hold the samples (the last line of
+            // Dati is empty).
             c1FlexGrid1.Rows.Count = Dati.Length;
            
             progressBar1.Maximum = Dati.Length;
@@ -317,7 +321,8 @@ namespace Easy_HVSR
             // DIMENSIONI DELL'ARRAY CONTENENTE LE TRACCE
             vet = new double[3][];
             // The length is one less than the number of lines, to match the grid rows. For
-            // example, 501 lines from the first data row give 500 samples and a grid of 501 rows.
+            // example, 500 data lines and the final empty one give 500 samples and a grid of 501
+            // rows.
             vet[0] = new double[Dati.Length-1];
             vet[1] = new double[Dati.Length-1];
             vet[2] = new double[Dati.Length-1];
@@ -383,9 +388,6 @@ namespace Easy_HVSR
             bool fine = false;
             try
             {
-                // The current culture's group separator is turned into its decimal separator so
-                // that double.Parse accepts the file. Under it-IT, "0.015" becomes "0,015".
-                S = S.Replace(System.Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator, System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator);
                 while (S.Length > 0 && S != sep && !fine)
                 {
                     j = S.IndexOf(sep);
@@ -395,7 +397,10 @@ namespace Easy_HVSR
                         fine = true;
                     }
 
-                    RET.Add(S.Substring(i, j));
+                    // In each field the current culture's group separator is turned into its decimal
+                    // separator, so that double.Parse accepts the file. Under it-IT, "0.015" becomes
+                    // "0,015". Done after the split, it leaves a "," separator alone.
+                    RET.Add(S.Substring(i, j).Replace(System.Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator, System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator));
                     S = S.Remove(i, Math.Min(j + sep.Length, S.Length)).Trim();
                 }
 
