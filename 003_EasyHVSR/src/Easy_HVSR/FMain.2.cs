@@ -223,19 +223,19 @@ namespace Easy_HVSR
                 tmp.Cols[0].Width -= tmp.Cols.Count;
         }
         /// <summary>
-        /// Side layout for the traces tab: only the first three rows are visible, at 33 px, and
-        /// only the first column is used.
+        /// Side layout for the traces tab: only the first three rows are visible, a third each,
+        /// and only the first column is used.
         /// </summary>
         public void ConfigurazioneTracce()
         {
-            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.RowStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[1].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[2].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[3].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[4].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[5].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[6].SizeType = SizeType.Percent;
+            tableLayoutPanel1.RowStyles[7].SizeType = SizeType.Percent;
 
             tableLayoutPanel1.RowStyles[0].Height = 33;
             tableLayoutPanel1.RowStyles[1].Height = 33;
@@ -246,8 +246,8 @@ namespace Easy_HVSR
             tableLayoutPanel1.RowStyles[6].Height = 0;
             tableLayoutPanel1.RowStyles[7].Height = 0;
 
-            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Absolute;
-            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Absolute;
+            tableLayoutPanel1.ColumnStyles[0].SizeType = SizeType.Percent;
+            tableLayoutPanel1.ColumnStyles[1].SizeType = SizeType.Percent;
             tableLayoutPanel1.ColumnStyles[0].Width = 100;
             tableLayoutPanel1.ColumnStyles[1].Width = 0;
         }

@@ -22,11 +22,11 @@ namespace Easy_HVSR
             MinimizeBox = false;
             MaximizeBox = false;
             ShowInTaskbar = false;
-            ClientSize = new Size(300, 100);
+            ClientSize = new Size(330, 100);
 
-            Label etichetta = new Label { Text = ClassTranslate.Translate().Lr(5374, "Frequenza di campionamento [Hz]:"), Location = new Point(12, 16), Size = new Size(180, 20) };
-            numericFreq = new NumericUpDown { Minimum = 1, Maximum = 100000, DecimalPlaces = 2, Value = (decimal)freq, Location = new Point(196, 14), Size = new Size(92, 22), TextAlign = HorizontalAlignment.Right };
-            Button ok = new Button { Text = ClassTranslate.Translate().Lr(1400, "OK"), DialogResult = DialogResult.OK, Location = new Point(213, 62), Size = new Size(75, 26) };
+            Label etichetta = new Label { Text = ClassTranslate.Translate().Lr(5374, "Frequenza di campionamento [Hz]:"), Location = new Point(12, 16), Size = new Size(210, 20) };
+            numericFreq = new NumericUpDown { Minimum = 1, Maximum = 100000, DecimalPlaces = 2, Value = (decimal)freq, Location = new Point(226, 14), Size = new Size(92, 22) };
+            Button ok = new Button { Text = ClassTranslate.Translate().Lr(1400, "OK"), DialogResult = DialogResult.OK, Location = new Point(243, 62), Size = new Size(75, 26) };
             Controls.AddRange(new Control[] { etichetta, numericFreq, ok });
             AcceptButton = ok;
             // The value in the box is taken however the window is closed: the caller always

@@ -53,7 +53,7 @@ namespace Easy_HVSR
         private NumericUpDown Riga(string direzione, int traccia, int y)
         {
             Controls.Add(new Label { Text = direzione + ":", Location = new Point(12, y + 2), Size = new Size(150, 20) });
-            NumericUpDown n = new NumericUpDown { Minimum = 1, Maximum = 9999, Value = traccia, Location = new Point(168, y), Size = new Size(80, 22), TextAlign = HorizontalAlignment.Right };
+            NumericUpDown n = new NumericUpDown { Minimum = 1, Maximum = 9999, Value = traccia, Location = new Point(168, y), Size = new Size(80, 22) };
             Controls.Add(n);
             return n;
         }

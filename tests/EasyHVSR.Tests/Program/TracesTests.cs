@@ -286,6 +286,10 @@ namespace EasyHVSR.Tests
                 Assert.Equal(200m, ((InputNumericBox)Campo(f, "inputNumericBoxFrequenzaCampionamento")).Value);
                 Assert.Equal(r[0].Traccia, Disegnata(f, "ChartNS"));
                 Assert.Equal(r[2].Traccia, Disegnata(f, "ChartUD"));
+                // The three charts share the chart area.
+                TableLayoutPanel t = (TableLayoutPanel)Campo(f, "tableLayoutPanel1");
+                t.PerformLayout();
+                Assert.All(new[] { "ChartNS", "ChartEO", "ChartUD" }, c => Assert.InRange(((Control)Campo(f, c)).Parent.Height, t.Height / 4, t.Height / 3 + 1));
                 C1.Win.FlexGrid.C1FlexGrid grid = (C1.Win.FlexGrid.C1FlexGrid)((InputControlHost)Campo(f, "flexGridControlHostDatiGenerali1")).Control;
                 Assert.Equal(201, grid.Rows.Count);
                 Assert.Equal(Campione(2, 199), Convert.ToDouble(grid[200, 1]));
