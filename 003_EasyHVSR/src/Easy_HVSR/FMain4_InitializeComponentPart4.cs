@@ -207,15 +207,16 @@ namespace Easy_HVSR
             inputButton1.Text = "Ricalcola Vs,eq";
             inputButton1.Click += new EventHandler(InputButtonRicalcolaVseq_Click);
             //
-            // panel1: the side panel collapse button
+            // panel1 (hidden at start by Inizializza); the side panel collapse button sits at the
+            // left edge of the chart area, so it stays in reach with the side panel collapsed
             //
-            panel1.Controls.Add(CollapseButton);
+            ContenitoreSplitGlobale.Panel2.Controls.Add(CollapseButton);
             panel1.Dock = DockStyle.Left;
             panel1.Location = new Point(0, 0);
             panel1.Name = "panel1";
             panel1.Size = new Size(24, 666);
             panel1.TabIndex = 1;
-            CollapseButton.Dock = DockStyle.Top;
+            CollapseButton.Dock = DockStyle.Left;
             CollapseButton.FlatStyle = FlatStyle.Flat;
             CollapseButton.Image = Resources.Hide_Left_32;
             CollapseButton.Location = new Point(0, 0);

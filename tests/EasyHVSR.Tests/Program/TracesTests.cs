@@ -463,5 +463,23 @@ namespace EasyHVSR.Tests
                 Assert.All(r, t => Assert.Equal(100, t.FrequenzaCampionamento, 9));
             }
         }
+
+        /// <summary>
+        /// The collapse button is in reach (not in the panel Inizializza hides) and a click
+        /// collapses the side panel to its tab strip.
+        /// </summary>
+        [Fact]
+        public void PannelloLaterale_IlBottoneLoRiduce()
+        {
+            using (FMain f = Principale())
+            {
+                Button b = (Button)Campo(f, "CollapseButton");
+                SplitContainer s = (SplitContainer)Campo(f, "ContenitoreSplitGlobale");
+                for (Control c = b; c != null; c = c.Parent) Assert.NotSame(Campo(f, "panel1"), c);
+
+                typeof(Button).GetMethod("OnClick", Membri).Invoke(b, new object[] { EventArgs.Empty });
+                Assert.Equal(25, s.SplitterDistance);
+            }
+        }
     }
 }
