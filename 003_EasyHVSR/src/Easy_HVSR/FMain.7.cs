@@ -410,63 +410,7 @@ namespace Easy_HVSR
                         return;
                     }
 
-                    ClassDRMSara seg = new ClassDRMSara();
-                    seg.Estrai(ofdTracce.FileName);
-
-                    if (((ClassSeg2)seg).Tracce == null || ((ClassSeg2)seg).Tracce.Count < 3)
-                    {
-                        if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
-                        {
-                            ImportaComeFileDiTesto();
-                        }
-                        Cursor.Current = cursor;
-                        return;
-                    }
-
-                    Buffer._TracceInput._Registrazioni = new HVInversion.sTraccia[3];
-
-                    FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
-                    Application.UseWaitCursor = false;
-                    Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
-                    FormOrdina.StartPosition = FormStartPosition.CenterScreen;
-                    FormOrdina.ShowDialog(this);
-
-                    int Ind1 = FormOrdina.IndexNS;
-                    int Ind2 = FormOrdina.IndexEO;
-                    int Ind3 = FormOrdina.IndexV;
-
-                    FormOrdina.Dispose();
-                    Application.UseWaitCursor = true;
-                    Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
-
-                    Buffer._TracceInput._Registrazioni[0].Traccia = ((ClassSeg2)seg).Tracce[Ind1].Samples;
-                    Buffer._TracceInput._Registrazioni[1].Traccia = ((ClassSeg2)seg).Tracce[Ind2].Samples;
-                    Buffer._TracceInput._Registrazioni[2].Traccia = ((ClassSeg2)seg).Tracce[Ind3].Samples;
-
-                    double Frq = 1;
-                    double.TryParse(((ClassSeg2)seg).Tracce[0].SAMPLE_INTERVAL, out Frq);
-                    
-                        Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = Math.Round(1 / Frq, 2);
-
-                    if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
-                    {
-                        Buffer._TracceInput._Registrazioni = null;
-                        FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5212), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.OK);
-
-                        Cursor.Current = cursor;
-                        return;
-                    }
-                    Buffer._TracceInput._Registrazioni[1].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-                    Buffer._TracceInput._Registrazioni[2].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
-
-                    GeneraVettoreTempiTracce();
-
-                    xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
-
-
-                    AggiornaZoomTracce();
-                    AggiornaContenutoControlli(true);
-                    AggiornaGraficiTracce(false);
+                    if (!LeggiTracceDRM(cursor)) return;
                 }
                 else
                 {
@@ -667,6 +611,72 @@ namespace Easy_HVSR
             xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
 
             
+
+            AggiornaZoomTracce();
+            AggiornaContenutoControlli(true);
+            AggiornaGraficiTracce(false);
+            return true;
+        }
+
+        /// <summary>
+        /// The Sara .DRM branch of CaricaTracce behind the licence check, on ofdTracce.FileName;
+        /// false where CaricaTracce stops there.
+        /// </summary>
+        private bool LeggiTracceDRM(Cursor cursor)
+        {
+            ClassDRMSara seg = new ClassDRMSara();
+            seg.Estrai(ofdTracce.FileName);
+
+            if (((ClassSeg2)seg).Tracce == null || ((ClassSeg2)seg).Tracce.Count < 3)
+            {
+                if (FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5211), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.YesNo) == DialogResult.Yes)
+                {
+                    ImportaComeFileDiTesto();
+                }
+                Cursor.Current = cursor;
+                return false;
+            }
+
+            Buffer._TracceInput._Registrazioni = new HVInversion.sTraccia[3];
+
+            FormOrdinaTracceSEG2 FormOrdina = new FormOrdinaTracceSEG2();
+            Application.UseWaitCursor = false;
+            Application.DoEvents(); // per togliere la clessidra dalla finestra seguente perchč scompare dopo la selezione
+            FormOrdina.StartPosition = FormStartPosition.CenterScreen;
+            FormOrdina.ShowDialog(this);
+
+            int Ind1 = FormOrdina.IndexNS;
+            int Ind2 = FormOrdina.IndexEO;
+            int Ind3 = FormOrdina.IndexV;
+
+            FormOrdina.Dispose();
+            Application.UseWaitCursor = true;
+            Application.DoEvents(); // per togliere la clessidra dalla finestra precedente perchč scompare dopo la selezione
+
+            Buffer._TracceInput._Registrazioni[0].Traccia = ((ClassSeg2)seg).Tracce[Ind1].Samples;
+            Buffer._TracceInput._Registrazioni[1].Traccia = ((ClassSeg2)seg).Tracce[Ind2].Samples;
+            Buffer._TracceInput._Registrazioni[2].Traccia = ((ClassSeg2)seg).Tracce[Ind3].Samples;
+
+            double Frq = 1;
+            double.TryParse(((ClassSeg2)seg).Tracce[0].SAMPLE_INTERVAL, out Frq);
+            
+                Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento = Math.Round(1 / Frq, 2);
+
+            if (Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento > 1000)
+            {
+                Buffer._TracceInput._Registrazioni = null;
+                FinestraMessaggi.cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5212), ClassTranslate.Translate().Lr(5163), MessageBoxButtons.OK);
+
+                Cursor.Current = cursor;
+                return false;
+            }
+            Buffer._TracceInput._Registrazioni[1].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+            Buffer._TracceInput._Registrazioni[2].FrequenzaCampionamento = Buffer._TracceInput._Registrazioni[0].FrequenzaCampionamento;
+
+            GeneraVettoreTempiTracce();
+
+            xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
+
 
             AggiornaZoomTracce();
             AggiornaContenutoControlli(true);

@@ -464,6 +464,30 @@ namespace EasyHVSR.Tests
             }
         }
 
+        /// <summary>A Sara .DRM (50000-byte header, Int32 samples trace after trace) at 200 Hz.</summary>
+        [Fact]
+        public void Drm_OrdineChiestoUnaVolta_FrequenzaDallIntestazione()
+        {
+            StringBuilder h = new StringBuilder("sample_interval_field = 200\r\nrecord_length_field = 30\r\nsource_location_field1 = 3\r\n");
+            for (int k = 1; k <= 3; k++)
+                h.Append("number_of_traces_field = " + k + "\r\nreceiver_location_field1 = " + k + "\r\nreceiver_location_field2 = 0\r\nreceiver_location_field3 = 0\r\n");
+            MemoryStream ms = new MemoryStream();
+            BinaryWriter w = new BinaryWriter(ms);
+            w.Write(Encoding.ASCII.GetBytes(h.ToString().PadRight(50000)));
+            for (int k = 0; k < 3; k++)
+                foreach (double v in Traccia(k, 30)) w.Write((int)v);
+            string fn = Scrivi("prova.drm", ms.ToArray());
+            using (FMain f = Gated("LeggiTracceDRM", fn, new[] { 2, 1, 3 }))
+            {
+                Assert.Equal(new[] { "FormOrdinaTracceSEG2" }, finestre);
+                sTraccia[] r = Registrazioni(f);
+                Assert.Equal(Traccia(1, 30), r[0].Traccia);
+                Assert.Equal(Traccia(0, 30), r[1].Traccia);
+                Assert.Equal(Traccia(2, 30), r[2].Traccia);
+                Assert.All(r, t => Assert.Equal(200, t.FrequenzaCampionamento));
+            }
+        }
+
         /// <summary>
         /// The collapse button is in reach (not in the panel Inizializza hides) and a click
         /// collapses the side panel to its tab strip.
