@@ -14,11 +14,18 @@ using Xunit;
 
 namespace EasyHVSR.Tests
 {
+    [CollectionDefinition("Finestre modali", DisableParallelization = true)]
+    public class FinestreModali
+    {
+    }
+
     /// <summary>
     /// Loading traces (job 9): each format through the code CaricaTracce runs for it, on a file
     /// made here. The windows it opens (file, channel order, frequency, text import, messages)
-    /// are answered as the user answers them, by a timer on the test's thread.
+    /// are answered as the user answers them, by a timer on the test's thread; no other test runs
+    /// meanwhile, so each open window is one of these.
     /// </summary>
+    [Collection("Finestre modali")]
     public class TracesTests : IDisposable
     {
         private const BindingFlags Membri = BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public;
