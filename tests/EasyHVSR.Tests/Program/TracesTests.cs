@@ -14,18 +14,13 @@ using Xunit;
 
 namespace EasyHVSR.Tests
 {
-    [CollectionDefinition("Finestre modali", DisableParallelization = true)]
-    public class FinestreModali
-    {
-    }
 
     /// <summary>
     /// Loading traces (job 9): each format through the code CaricaTracce runs for it, on a file
     /// made here. The windows it opens (file, channel order, frequency, text import, messages)
-    /// are answered as the user answers them, by a timer on the test's thread; no other test runs
-    /// meanwhile, so each open window is one of these.
+    /// are answered as the user answers them, by a timer on the test's thread (tests run one at a
+    /// time, so each open window is one of these).
     /// </summary>
-    [Collection("Finestre modali")]
     public class TracesTests : IDisposable
     {
         private const BindingFlags Membri = BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public;
@@ -144,10 +139,11 @@ namespace EasyHVSR.Tests
             ((Button)Campo(d, bottone)).PerformClick();
         }
 
-        /// <summary>Types text in a numeric box of the import window and leaves it.</summary>
+        /// <summary>Enters a numeric box of the import window, types text in it and leaves it.</summary>
         private static void Digita(ImportaDialog d, string box, string testo)
         {
             TextBox t = (TextBox)typeof(InputComponent).GetField("View", Membri).GetValue(Campo(d, box));
+            typeof(Control).GetMethod("OnEnter", Membri).Invoke(t, new object[] { EventArgs.Empty });
             t.Text = testo;
             typeof(Control).GetMethod("OnValidating", Membri).Invoke(t, new object[] { new System.ComponentModel.CancelEventArgs() });
             typeof(Control).GetMethod("OnValidated", Membri).Invoke(t, new object[] { EventArgs.Empty });
