@@ -36,11 +36,11 @@ namespace SimplessoNameSpace
         /// </summary>
         /// <param name="a"></param>
         /// <param name="b"></param>
-        private void SWAP(double a, double b)
+        private void SWAP(ref double a, ref double b)
         {
             double dum = a;
-            b = a;
-            a = dum;
+            a = b;
+            b = dum;
         }
 
         /// <summary>
@@ -176,6 +176,12 @@ namespace SimplessoNameSpace
                     point[i] = p[j][i];
                 }
                 y[j] = funk.Invoke(point);
+                // The best vertex evaluated so far is the result if the search stops here.
+                if (y[j] <= yb)
+                {
+                    yb = y[j];
+                    Array.Copy(point, pb, ndim);
+                }
                 cAvanzamento.EseguiStep();
             }
         }
@@ -262,10 +268,10 @@ namespace SimplessoNameSpace
                 // when the best perturbed value drops under ftol.
                 if (rtol < 1.0e-9 || iter < 0 || yl < ftol)
                 {
-                    SWAP(y[0], y[ilo]);
+                    SWAP(ref yb, ref y[ilo]);
                     for (int n = 0; n < ndim; n++)
                     {
-                        SWAP(pb[n], p[ilo][n]);
+                        SWAP(ref pb[n], ref p[ilo][n]);
                     }
                     if (rtol < ftol) return true;
                     return false;

@@ -1,0 +1,236 @@
+using System;
+using System.Globalization;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Threading;
+using System.Windows.Forms;
+using System.Xml;
+using Easy_HVSR;
+using HVInversion;
+using Xunit;
+
+namespace EasyHVSR.Tests
+{
+    /// <summary>
+    /// The H/V model tab of the main window: synthetic curve, automatic search, layer files,
+    /// measured dispersion. The H/V curve to fit is the ellipticity of a known two-layer model
+    /// on a small frequency grid (0.5-10 Hz, step 0.5), so each search stays short.
+    /// </summary>
+    public class ModelTests : IDisposable
+    {
+        private const BindingFlags Tutti = BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public;
+        private readonly string cartella = Path.Combine(Path.GetTempPath(), "mod_" + Guid.NewGuid().ToString("N"));
+        private readonly FMain f;
+
+        public ModelTests()
+        {
+            // The program's own number format (FMain_Load): Italian with a decimal point.
+            CultureInfo ci = (CultureInfo)new CultureInfo("it-IT").Clone();
+            ci.NumberFormat.NumberDecimalSeparator = ".";
+            ci.NumberFormat.NumberGroupSeparator = ",";
+            Thread.CurrentThread.CurrentCulture = ci;
+            Directory.CreateDirectory(cartella);
+
+            f = new FMain(new string[0]);
+            // The project of an earlier window is the open one: saved, so no question is asked.
+            cProgetto.getIstance().Salvato = true;
+            typeof(FMain).GetField("xp", Tutti).SetValue(f, cProgetto.getIstance());
+            Chiama("NuovoProgetto");
+            cHV b = Buffer;
+            b.StatoOggetto.f_min = 0.5;
+            b.StatoOggetto.f_max = 10;
+            b.StatoOggetto.f_delta = 0.5;
+            // One 20 s window, as the spectral tab leaves it.
+            sTraccia t = sTraccia.NuovaTraccia(100, new double[2000]);
+            b._Windows = new[] { sRedordings.NuovaRegistrazione(ref t, ref t, ref t, 0) };
+
+            // Measured curve: the fundamental ellipticity of 20 m at 200 m/s over 800 m/s.
+            ImpostaStrati(Strato(20, 200, 0.35, 1.8), Strato(0, 800, 0.3, 2.1));
+            Assert.True(b.Ellitticita());
+            int n = b.Stratigrafia._Ellitticita.GetLength(1);
+            b._HVA = Enumerable.Range(0, n).Select(i => b.Stratigrafia._Ellitticita[0, i]).ToArray();
+            b._StdDev = new double[n];
+            b.MaxHV = b._HVA.Max();
+            b.MaxHVIndex = Array.IndexOf(b._HVA, b.MaxHV);
+            b.f0 = b.StatoOggetto.f_min + b.MaxHVIndex * b.StatoOggetto.f_delta;
+            b.Stratigrafia._Ellitticita = null;
+            Progetto.HV = b.Clona();
+
+            // Automatic search, as the user picks it.
+            Campo<C1.Win.InputPanel.InputRadioButton>("inputRadioButtonAutomatico").Checked = true;
+        }
+
+        public void Dispose()
+        {
+            f.Dispose();
+            Directory.Delete(cartella, true);
+        }
+
+        private T Campo<T>(string nome)
+        {
+            FieldInfo c = typeof(FMain).GetField(nome, Tutti);
+            return c != null ? (T)c.GetValue(f) : (T)typeof(FMain).GetProperty(nome, Tutti).GetValue(f);
+        }
+
+        private object Chiama(string nome, params object[] argomenti)
+        {
+            MethodInfo m = typeof(FMain).GetMethods(Tutti).Single(x => x.Name == nome && x.GetParameters().Length == argomenti.Length);
+            try
+            {
+                return m.Invoke(f, argomenti);
+            }
+            catch (TargetInvocationException e)
+            {
+                System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(e.InnerException).Throw();
+                throw;
+            }
+        }
+
+        private void Clic(string gestore)
+        {
+            Chiama(gestore, null, EventArgs.Empty);
+        }
+
+        private cHV Buffer
+        {
+            get { return f.Buffer; }
+        }
+
+        private cProgetto Progetto
+        {
+            get { return Campo<cProgetto>("xp"); }
+        }
+
+        private static cLayer Strato(double h, double vs, double v, double rho)
+        {
+            return new cLayer { H = h, Vs = vs, v = v, Rho = rho };
+        }
+
+        private void ImpostaStrati(params cLayer[] strati)
+        {
+            Buffer.Stratigrafia.Strati = strati;
+        }
+
+        /// <summary>
+        /// Start model of the search: the thickness of the first layer is locked, the two
+        /// velocities are free within their bounds.
+        /// </summary>
+        private void ModelloDiPartenza(double vs1, double vs2)
+        {
+            ImpostaStrati(Strato(20, vs1, 0.35, 1.8), Strato(0, vs2, 0.3, 2.1));
+            Buffer.Stratigrafia.Strati[0].setVincolo(eTipoParametroStrato.Spessore, true);
+            Buffer.Stratigrafia.Strati[0].setLB(eTipoParametroStrato.Vs, 100);
+            Buffer.Stratigrafia.Strati[0].setUB(eTipoParametroStrato.Vs, 600);
+            Buffer.Stratigrafia.Strati[1].setLB(eTipoParametroStrato.Vs, 300);
+            Buffer.Stratigrafia.Strati[1].setUB(eTipoParametroStrato.Vs, 1500);
+        }
+
+        /// <summary>
+        /// Runs a command of the window, answering its message boxes as a user does ("No" to
+        /// "lock the first layer?", OK to the notices); ferma, when given, says when to press Stop.
+        /// </summary>
+        private void Esegui(Action comando, Func<bool> ferma = null)
+        {
+            System.Windows.Forms.Timer t = new System.Windows.Forms.Timer { Interval = 10 };
+            t.Tick += (s, e) =>
+            {
+                foreach (Form m in Application.OpenForms.Cast<Form>().Where(x => x != f && x.Modal).ToList())
+                {
+                    Button[] b = Tutte<Button>(m).ToArray();
+                    Button r = b.FirstOrDefault(x => x.Text == "No") ?? b.FirstOrDefault(x => x.Text == "OK");
+                    if (r != null) r.PerformClick(); else m.Close();
+                }
+                if (ferma != null && ferma())
+                {
+                    ferma = null;
+                    Clic("rbHomeInterrompi_Click");
+                }
+            };
+            t.Start();
+            try
+            {
+                comando();
+            }
+            finally
+            {
+                t.Dispose();
+            }
+        }
+
+        private static System.Collections.Generic.IEnumerable<T> Tutte<T>(Control c) where T : Control
+        {
+            foreach (Control x in c.Controls)
+            {
+                if (x is T) yield return (T)x;
+                foreach (T y in Tutte<T>(x)) yield return y;
+            }
+        }
+
+        private void RicercaAutomatica(int iterazioni)
+        {
+            C1.Win.InputPanel.InputNumericBox max = Campo<C1.Win.InputPanel.InputNumericBox>("inputNumericBoxMaxIter");
+            max.Value = iterazioni;
+            Clic("inputNumericBoxMaxIter_Validated");
+            Esegui(() => Clic("inputButtonAnalisi_Click"));
+        }
+
+        private double[] Velocita()
+        {
+            return Buffer.Stratigrafia.Strati.Select(s => s.Vs).ToArray();
+        }
+
+        [Fact]
+        public void RicercaAutomatica_AvvicinaLaCurvaMisurataERiproducibileDaLoStessoModello()
+        {
+            // The synthetic curve of the start model and its misfit.
+            ModelloDiPartenza(300, 500);
+            Clic("inputButton6_Click");
+            double misfitIniziale = Buffer.Stratigrafia.MisFit;
+            Assert.True(misfitIniziale > 0);
+
+            Campo<C1.Win.InputPanel.InputCheckBox>("inputCheckBoxRiproducibile").Checked = true;
+            RicercaAutomatica(30);
+            double[] prima = Velocita();
+            double misfit = Buffer.Stratigrafia.MisFit;
+            Assert.True(misfit < misfitIniziale, misfit + " >= " + misfitIniziale);
+            // The peak frequency is Vs/4H: the first layer's velocity comes back near 200 m/s.
+            Assert.InRange(prima[0], 170, 230);
+            // The layers hold the model found, and its curve is the one drawn.
+            Assert.Equal(20, Buffer.Stratigrafia.Strati[0].H);
+            Assert.NotNull(Buffer.Stratigrafia._Ellitticita);
+            Assert.Equal(Math.Round(misfit, 4).ToString(), Campo<C1.Win.InputPanel.InputLabel>("inputLabelMisfit").Text);
+
+            // Reproducible: the same start gives the same model.
+            ModelloDiPartenza(300, 500);
+            RicercaAutomatica(30);
+            Assert.Equal(prima, Velocita());
+            Assert.Equal(misfit, Buffer.Stratigrafia.MisFit);
+        }
+    
+        [Fact]
+        public void RicercaAutomatica_UnModelloCheGiaRiproduceLaCurvaRestaComE()
+        {
+            // The start model is the one that made the curve: the search ends at once, and the
+            // best point of its simplex (the start) is what goes back into the layers.
+            ModelloDiPartenza(200, 800);
+            RicercaAutomatica(30);
+            Assert.Equal(new double[] { 200, 800 }, Velocita());
+            Assert.Equal(0, Buffer.Stratigrafia.MisFit);
+        }
+
+        [Fact]
+        public void RicercaAutomatica_FermataDuranteLAvvioLasciaIlModelloDiPartenza()
+        {
+            // Stop is pressed while the start points are evaluated (the progress bar counts one
+            // step per vertex: 3 for two free velocities).
+            ModelloDiPartenza(300, 500);
+            Campo<C1.Win.InputPanel.InputNumericBox>("inputNumericBoxMaxIter").Value = 30;
+            Clic("inputNumericBoxMaxIter_Validated");
+            C1.Win.Ribbon.RibbonProgressBar barra = Campo<C1.Win.Ribbon.RibbonProgressBar>("ribbonProgressBar1");
+            Esegui(() => Clic("inputButtonAnalisi_Click"), () => barra.Maximum == 3 && barra.Value >= 1);
+            Assert.Equal(new double[] { 300, 500 }, Velocita());
+            Assert.Equal(20, Buffer.Stratigrafia.Strati[0].H);
+        }
+    }
+}
