@@ -110,12 +110,13 @@ namespace Easy_HVSR
                 return;
             }
             // Any path that contains ".xml" anywhere, including in a folder name, triggers the XML
-            // export. The EDP export below runs in every case.
+            // export. The EDP export below runs in every case, into the same name with the .edp
+            // extension, so it sits beside the XML.
             if (d.FileName.Contains(".xml"))
             {
                 ScriviXML(d.FileName);
             }
-            EsportaEDP(d.FileName);
+            EsportaEDP(Path.ChangeExtension(d.FileName, ".edp"));
         }
         private void EsportaEDP(string FileName)
         {

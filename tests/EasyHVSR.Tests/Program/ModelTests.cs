@@ -127,10 +127,11 @@ namespace EasyHVSR.Tests
         }
 
         /// <summary>
-        /// Runs a command of the window, answering its message boxes as a user does ("No" to
-        /// "lock the first layer?", OK to the notices); ferma, when given, says when to press Stop.
+        /// Runs a command of the window, answering its dialogs as a user does: the file dialog
+        /// gets the name file, message boxes "No" (to "lock the first layer?") or OK; ferma, when
+        /// given, says when to press Stop.
         /// </summary>
-        private void Esegui(Action comando, Func<bool> ferma = null)
+        private void Esegui(Action comando, string file = null, Func<bool> ferma = null)
         {
             System.Windows.Forms.Timer t = new System.Windows.Forms.Timer { Interval = 10 };
             t.Tick += (s, e) =>
@@ -138,7 +139,12 @@ namespace EasyHVSR.Tests
                 foreach (Form m in Application.OpenForms.Cast<Form>().Where(x => x != f && x.Modal).ToList())
                 {
                     Button[] b = Tutte<Button>(m).ToArray();
-                    Button r = b.FirstOrDefault(x => x.Text == "No") ?? b.FirstOrDefault(x => x.Text == "OK");
+                    Button r = b.FirstOrDefault(x => x.Text == "Save" || x.Text == "Open");
+                    if (r != null)
+                    {
+                        Tutte<ComboBox>(m).First(x => x.DropDownStyle == ComboBoxStyle.DropDown).Text = file;
+                    }
+                    r = r ?? b.FirstOrDefault(x => x.Text == "No") ?? b.FirstOrDefault(x => x.Text == "OK");
                     if (r != null) r.PerformClick(); else m.Close();
                 }
                 if (ferma != null && ferma())
@@ -228,9 +234,57 @@ namespace EasyHVSR.Tests
             Campo<C1.Win.InputPanel.InputNumericBox>("inputNumericBoxMaxIter").Value = 30;
             Clic("inputNumericBoxMaxIter_Validated");
             C1.Win.Ribbon.RibbonProgressBar barra = Campo<C1.Win.Ribbon.RibbonProgressBar>("ribbonProgressBar1");
-            Esegui(() => Clic("inputButtonAnalisi_Click"), () => barra.Maximum == 3 && barra.Value >= 1);
+            Esegui(() => Clic("inputButtonAnalisi_Click"), null, () => barra.Maximum == 3 && barra.Value >= 1);
             Assert.Equal(new double[] { 300, 500 }, Velocita());
             Assert.Equal(20, Buffer.Stratigrafia.Strati[0].H);
+        }
+    
+        /// <summary>
+        /// Layers given in the grid and accepted (ConvalidaTabHV), as the exports read them.
+        /// </summary>
+        private cLayer[] StratiConvalidati()
+        {
+            ImpostaStrati(Strato(4.5, 180, 0.35, 1.8), Strato(12.25, 350, 0.32, 1.95), Strato(0, 900, 0.28, 2.2));
+            Assert.True((bool)Chiama("ConvalidaTabHV", false));
+            return Buffer.Stratigrafia.Strati.Select(x => x.Clona()).ToArray();
+        }
+
+        [Fact]
+        public void StratiXml_ScrittiERilettiDaImporta_DannoGliStessiStrati()
+        {
+            cLayer[] scritti = StratiConvalidati();
+            string xml = Path.Combine(cartella, "strati.xml");
+            Assert.True((bool)Chiama("ScriviXML", xml));
+
+            ImpostaStrati(Strato(1, 100, 0.3, 1.7));
+            Esegui(() => Clic("inputButtonImporta_Click"), xml);
+
+            cLayer[] letti = Buffer.Stratigrafia.Strati;
+            Assert.Equal(scritti.Length, letti.Length);
+            for (int i = 0; i < letti.Length; i++)
+            {
+                Assert.Equal(scritti[i].H, letti[i].H, 6);
+                Assert.Equal(scritti[i].Vs, letti[i].Vs, 6);
+                Assert.Equal(scritti[i].v, letti[i].v, 6);
+                Assert.Equal(scritti[i].Rho, letti[i].Rho, 6);
+            }
+        }
+
+        [Fact]
+        public void EsportaStrati_InXml_ScriveAncheLEdpAccanto()
+        {
+            StratiConvalidati();
+            string xml = Path.Combine(cartella, "strati.xml");
+            Esegui(() => Clic("rbMenuEsporta_Click"), xml);
+
+            // The XML is still the layer file, and the EDP (penetrometric test format) is beside it.
+            XmlDocument d = new XmlDocument();
+            d.Load(xml);
+            Assert.Equal("SoilSampling", d.DocumentElement.Name);
+            Assert.Equal(3, d.SelectNodes("/SoilSampling/Layers/Layer").Count);
+            string[] edp = File.ReadAllLines(Path.ChangeExtension(xml, ".edp"));
+            Assert.Contains("\"NUMERO DEGLI STRATI    \",\"3\"", edp);
+            Assert.Contains("\"SPESSORE DELLO STRATO \",\"12.25\"", edp);
         }
     }
 }
