@@ -113,13 +113,14 @@ namespace EasyHVSR.Tests
         }
 
         /// <summary>
-        /// Start model of the search: the thickness of the first layer is locked, the two
-        /// velocities are free within their bounds.
+        /// Start model of the search: the thicknesses are locked, the two velocities are free
+        /// within their bounds.
         /// </summary>
         private void ModelloDiPartenza(double vs1, double vs2)
         {
             ImpostaStrati(Strato(20, vs1, 0.35, 1.8), Strato(0, vs2, 0.3, 2.1));
             Buffer.Stratigrafia.Strati[0].setVincolo(eTipoParametroStrato.Spessore, true);
+            Buffer.Stratigrafia.Strati[1].setVincolo(eTipoParametroStrato.Spessore, true);
             Buffer.Stratigrafia.Strati[0].setLB(eTipoParametroStrato.Vs, 100);
             Buffer.Stratigrafia.Strati[0].setUB(eTipoParametroStrato.Vs, 600);
             Buffer.Stratigrafia.Strati[1].setLB(eTipoParametroStrato.Vs, 300);
@@ -285,6 +286,41 @@ namespace EasyHVSR.Tests
             string[] edp = File.ReadAllLines(Path.ChangeExtension(xml, ".edp"));
             Assert.Contains("\"NUMERO DEGLI STRATI    \",\"3\"", edp);
             Assert.Contains("\"SPESSORE DELLO STRATO \",\"12.25\"", edp);
+        }
+    
+        [Fact]
+        public void DispersioneImportata_EntraNelMisfitCongiuntoFinoAllaRimozione()
+        {
+            // The measured curve is fitted exactly by 200/800 m/s: the H/V misfit alone is 0.
+            ModelloDiPartenza(200, 800);
+            Clic("inputButton6_Click");
+            Assert.Equal(0, Buffer.Stratigrafia.MisFit);
+            double[] modello = { 200, 800 };
+            Assert.Equal(0, (double)Chiama("SimplexValue", modello), 9);
+
+            // MASW picking 10% faster than the model's fundamental mode at 5, 10, 15, 20 Hz.
+            double[] fr = { 5, 10, 15, 20 };
+            double[] s = Dormeto.Geophysics.MaswEngine.RayleighSlowness(2, new double[] { 20, 0 },
+                new[] { 200 / Math.Sqrt(0.3 / 1.3), 800 / Math.Sqrt(0.4 / 1.4) }, modello, new double[] { 1800, 2100 },
+                fr.Select(x => 2 * Math.PI * x).ToArray(), 1);
+            string dsp = Path.Combine(cartella, "masw.dsp");
+            File.WriteAllLines(dsp, new[] { "stendimento 46" }.Concat(fr.Select((x, i) =>
+                string.Format(CultureInfo.InvariantCulture, "{0} {1} 0", x, 1.1 / s[i]))));
+            Esegui(() => Clic("rbHomeImportaDispersione_Click"), dsp);
+            Assert.True(Campo<C1.Win.Ribbon.RibbonToggleButton>("rbHomeUsaDispersione").Pressed);
+            Assert.Equal(46, Campo<double>("StendimentoDispersione"));
+
+            // Joint misfit: the mean of the H/V misfit (0) and the dispersion's RMS relative
+            // error (0.1/1.1), with equal weights.
+            Assert.Equal(0.1 / 1.1 / 2, (double)Chiama("SimplexValue", modello), 6);
+            Assert.Equal(4, Campo<int>("PuntiDispersioneUsati"));
+            RicercaAutomatica(4);
+            Assert.EndsWith("(disp: 4 importati, 4 usati)", Campo<C1.Win.InputPanel.InputLabel>("inputLabelMisfit").Text);
+
+            // Removed, the dispersion no longer counts.
+            Clic("rbHomeRimuoviDispersione_Click");
+            Assert.False(Campo<C1.Win.Ribbon.RibbonToggleButton>("rbHomeUsaDispersione").Enabled);
+            Assert.Equal(0, (double)Chiama("SimplexValue", modello), 9);
         }
     }
 }
