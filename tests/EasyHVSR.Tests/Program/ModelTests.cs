@@ -54,15 +54,26 @@ namespace EasyHVSR.Tests
             b.MaxHV = b._HVA.Max();
             b.MaxHVIndex = Array.IndexOf(b._HVA, b.MaxHV);
             b.f0 = b.StatoOggetto.f_min + b.MaxHVIndex * b.StatoOggetto.f_delta;
+            b._Spettro_NS = b._Spettro_EO = b._Spettro_V = Enumerable.Repeat(1.0, n).ToArray();
             b.Stratigrafia._Ellitticita = null;
             Progetto.HV = b.Clona();
 
-            // Automatic search, as the user picks it.
+            // The H/V tab with automatic search, as the user picks them.
+            Esegui(() => Campo<C1.Win.Command.C1DockingTab>("DockTabGlobale").SelectedIndex = 4);
+            Assert.Equal(4, Campo<C1.Win.Command.C1DockingTab>("DockTabGlobale").SelectedIndex);
             Campo<C1.Win.InputPanel.InputRadioButton>("inputRadioButtonAutomatico").Checked = true;
         }
 
         public void Dispose()
         {
+            // In DEMO a chart of several models shows the licence notice, which stays 5 s on a
+            // thread of its own: the next test waits for the notices to end.
+            DateTime fine = DateTime.Now.AddSeconds(20);
+            while (Aperte().Any(x => x.GetType().Name == "CustomNotification") && DateTime.Now < fine)
+            {
+                Application.DoEvents();
+                Thread.Sleep(50);
+            }
             f.Dispose();
             Directory.Delete(cartella, true);
         }
@@ -137,7 +148,7 @@ namespace EasyHVSR.Tests
             System.Windows.Forms.Timer t = new System.Windows.Forms.Timer { Interval = 10 };
             t.Tick += (s, e) =>
             {
-                foreach (Form m in Application.OpenForms.Cast<Form>().Where(x => x != f && x.Modal).ToList())
+                foreach (Form m in Aperte().Where(x => x != f && x.Modal))
                 {
                     Button[] b = Tutte<Button>(m).ToArray();
                     Button r = b.FirstOrDefault(x => x.Text == "Save" || x.Text == "Open");
@@ -162,6 +173,24 @@ namespace EasyHVSR.Tests
             finally
             {
                 t.Dispose();
+            }
+        }
+
+        /// <summary>
+        /// The open windows; the licence notices open theirs from threads of their own, so the
+        /// list may change while it is read.
+        /// </summary>
+        private static Form[] Aperte()
+        {
+            while (true)
+            {
+                try
+                {
+                    return Application.OpenForms.Cast<Form>().ToArray();
+                }
+                catch (InvalidOperationException)
+                {
+                }
             }
         }
 
@@ -321,6 +350,45 @@ namespace EasyHVSR.Tests
             Clic("rbHomeRimuoviDispersione_Click");
             Assert.False(Campo<C1.Win.Ribbon.RibbonToggleButton>("rbHomeUsaDispersione").Enabled);
             Assert.Equal(0, (double)Chiama("SimplexValue", modello), 9);
+        }
+    
+        [Fact]
+        public void ModelliMemorizzati_MostratiConVisibilitaEMisfitERimossi()
+        {
+            C1.Win.FlexGrid.C1FlexGrid griglia = (C1.Win.FlexGrid.C1FlexGrid)Campo<FlexGridModelliControlHost>("flexGridModelliControlHost1").Control;
+            SeriesList2D serie = Campo<Chart2D>("ChartHV").ChartGroups.Group0.ChartData.SeriesList;
+            Func<string[]> modelliNelGrafico = () => Enumerable.Range(0, serie.Count).Select(i => serie[i].Label).Where(x => x != null && x.StartsWith("Modello")).ToArray();
+            Esegui(() =>
+            {
+                ModelloDiPartenza(300, 500);
+                Clic("inputButton6_Click");
+                Campo<C1.Win.InputPanel.InputCheckBox>("inputCheckBoxPiuModelli").Checked = true;
+                Clic("inputButtonMemorizzaModello_Click");
+                ModelloDiPartenza(200, 800);
+                Clic("inputButton6_Click");
+                Clic("inputButtonMemorizzaModello_Click");
+                // The stored curves are drawn with the next synthetic curve.
+                ModelloDiPartenza(250, 700);
+                Clic("inputButton6_Click");
+            });
+            string misfit1 = Math.Round(Progetto.Modelli[0].MisFit, 4).ToString();
+            Assert.NotEqual("0", misfit1);
+            Assert.Equal(3, griglia.Rows.Count);
+            Assert.Equal(new object[] { true, "Modello 1", misfit1 }, new[] { griglia[1, 0], griglia[1, 1], griglia[1, 2] });
+            Assert.Equal(new object[] { true, "Modello 2", "0" }, new[] { griglia[2, 0], griglia[2, 1], griglia[2, 2] });
+            Assert.Equal(new[] { "Modello 1", "Modello 2" }, modelliNelGrafico());
+
+            // Unticked, model 1 leaves the chart; picked, it is shown in the layers, and removed
+            // it goes from the three lists together.
+            Esegui(() => griglia[1, 0] = false);
+            Assert.Equal(new[] { "Modello 2" }, modelliNelGrafico());
+            Esegui(() => griglia.Select(1, 0, 1, 2));
+            Assert.Equal(new double[] { 300, 500 }, Velocita());
+            Esegui(() => Clic("inputButtonRimuoviModello_Click"));
+            Assert.Equal(1, Progetto.Modelli.Count);
+            Assert.Equal(new[] { true }, Progetto.ModelliAttivi);
+            Assert.Equal(new[] { "0" }, Progetto.ModelliMisFit);
+            Assert.Equal(new[] { "Modello 1" }, modelliNelGrafico());
         }
     }
 }
