@@ -598,7 +598,7 @@ namespace Easy_HVSR
                     }
                     else if (value > 30.0)
                     {
-                        cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5225, "Valore del peso per unità di volume dello strato") + " " + nr.ToString() + " " + ClassTranslate.Translate().Lr(5223, "troppo basso."),
+                        cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5225, "Valore del peso per unità di volume dello strato") + " " + nr.ToString() + " " + ClassTranslate.Translate().Lr(5222, "troppo alto."),
                             ClassTranslate.Translate().Lr(5165, "Messaggio di errore"), MessageBoxButtons.OK);
                         return;
                     }
@@ -618,7 +618,7 @@ namespace Easy_HVSR
                     }
                     else if (value > 0.5)
                     {
-                        cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5227, "Valore del coefficiente di Poisson dello strato") + " " + nr.ToString() + " " + ClassTranslate.Translate().Lr(5223, "troppo basso."),
+                        cMessageBox.ShowForm(ClassTranslate.Translate().Lr(5227, "Valore del coefficiente di Poisson dello strato") + " " + nr.ToString() + " " + ClassTranslate.Translate().Lr(5222, "troppo alto."),
                             ClassTranslate.Translate().Lr(5165, "Messaggio di errore"), MessageBoxButtons.OK);
                         return;
                     }

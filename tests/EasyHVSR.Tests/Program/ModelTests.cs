@@ -22,6 +22,7 @@ namespace EasyHVSR.Tests
         private const BindingFlags Tutti = BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public;
         private readonly string cartella = Path.Combine(Path.GetTempPath(), "mod_" + Guid.NewGuid().ToString("N"));
         private readonly FMain f;
+        private readonly System.Collections.Generic.List<string> messaggi = new System.Collections.Generic.List<string>();
 
         public ModelTests()
         {
@@ -150,6 +151,9 @@ namespace EasyHVSR.Tests
             {
                 foreach (Form m in Aperte().Where(x => x != f && x.Modal))
                 {
+                    // Mono's message box keeps its text in a field of its own.
+                    FieldInfo testo = m.GetType().GetField("msgbox_text", BindingFlags.Instance | BindingFlags.NonPublic);
+                    if (testo != null) messaggi.Add((string)testo.GetValue(m));
                     Button[] b = Tutte<Button>(m).ToArray();
                     Button r = b.FirstOrDefault(x => x.Text == "Save" || x.Text == "Open");
                     if (r != null)
@@ -389,6 +393,33 @@ namespace EasyHVSR.Tests
             Assert.Equal(new[] { true }, Progetto.ModelliAttivi);
             Assert.Equal(new[] { "0" }, Progetto.ModelliMisFit);
             Assert.Equal(new[] { "Modello 1" }, modelliNelGrafico());
+        }
+    
+        /// <summary>
+        /// The user leaves the layer grid: its values go to the layers.
+        /// </summary>
+        private void LasciaGriglia()
+        {
+            C1.Win.FlexGrid.C1FlexGrid g = (C1.Win.FlexGrid.C1FlexGrid)Campo<FlexGridControlHostModello>("flexGridControlHostModello1").Control;
+            Esegui(() => typeof(Control).GetMethod("OnValidated", Tutti).Invoke(g, new object[] { EventArgs.Empty }));
+        }
+
+        [Fact]
+        public void GrigliaStrati_ValoriTroppoAltiSegnalatiComeTali()
+        {
+            ModelloDiPartenza(300, 500);
+            Chiama("AggiornaTabHV");
+            C1.Win.FlexGrid.C1FlexGrid g = (C1.Win.FlexGrid.C1FlexGrid)Campo<FlexGridControlHostModello>("flexGridControlHostModello1").Control;
+            g[1, 5] = 35.0;
+            g[2, 6] = 0.6;
+            LasciaGriglia();
+            Assert.Equal(new[]
+            {
+                "Valore del peso per unità di volume dello strato 1 troppo alto.",
+                "Valore del coefficiente di Poisson dello strato 2 troppo alto."
+            }, messaggi);
+            Assert.Equal(1.8, Buffer.Stratigrafia.Strati[0].Rho);
+            Assert.Equal(0.3, Buffer.Stratigrafia.Strati[1].v);
         }
     }
 }
