@@ -389,7 +389,7 @@ namespace EasyHVSR.Tests
             Esegui(() => griglia.Select(1, 0, 1, 2));
             Assert.Equal(new double[] { 300, 500 }, Velocita());
             Esegui(() => Clic("inputButtonRimuoviModello_Click"));
-            Assert.Equal(1, Progetto.Modelli.Count);
+            Assert.Single(Progetto.Modelli);
             Assert.Equal(new[] { true }, Progetto.ModelliAttivi);
             Assert.Equal(new[] { "0" }, Progetto.ModelliMisFit);
             Assert.Equal(new[] { "Modello 1" }, modelliNelGrafico());
@@ -420,6 +420,48 @@ namespace EasyHVSR.Tests
             }, messaggi);
             Assert.Equal(1.8, Buffer.Stratigrafia.Strati[0].Rho);
             Assert.Equal(0.3, Buffer.Stratigrafia.Strati[1].v);
+        }
+    
+        [Fact]
+        public void GrigliaStrati_AggiungeInserisceRimuoveEModificaGliStrati()
+        {
+            ModelloDiPartenza(300, 500);
+            Chiama("AggiornaTabHV");
+            C1.Win.FlexGrid.C1FlexGrid g = (C1.Win.FlexGrid.C1FlexGrid)Campo<FlexGridControlHostModello>("flexGridControlHostModello1").Control;
+
+            // A layer added at the bottom, one inserted above the second, then that one removed.
+            Esegui(() => Clic("inputButton7_Click"));
+            Assert.Equal(new double[] { 300, 500, 0 }, Velocita());
+            g.Select(2, 8, 2, 8);
+            Esegui(() => Clic("inputButtonInserisci_Click"));
+            Assert.Equal(new double[] { 300, 0, 500, 0 }, Velocita());
+            Assert.Equal(5, g.Rows.Count);
+            g.Select(2, 8, 2, 8);
+            Esegui(() => Clic("inputButton8_Click"));
+            Assert.Equal(new double[] { 300, 500, 0 }, Velocita());
+            Assert.Equal(4, g.Rows.Count);
+
+            // The first layer: thickness with its bounds, unlocked; unit weight, Poisson, Vs and
+            // its bounds. The new layer gets its values too.
+            g[1, 1] = 5.0; g[1, 2] = 15.0; g[1, 3] = 30.0; g[1, 4] = false;
+            g[1, 5] = 19.62; g[1, 6] = 0.4; g[1, 7] = 150.0; g[1, 8] = 250.0; g[1, 9] = 400.0;
+            g[3, 5] = 22.0; g[3, 6] = 0.25; g[3, 8] = 900.0;
+            LasciaGriglia();
+            // Then its velocity is locked: its bounds stay as they are.
+            g[1, 10] = true;
+            g[1, 7] = 10.0;
+            LasciaGriglia();
+
+            cLayer s = Buffer.Stratigrafia.Strati[0];
+            Assert.Empty(messaggi);
+            Assert.Equal(new double[] { 5, 15, 30 }, new[] { s.getLB(eTipoParametroStrato.Spessore), s.H, s.getUB(eTipoParametroStrato.Spessore) });
+            Assert.False(s.getVincolo(eTipoParametroStrato.Spessore));
+            Assert.Equal(2.0, s.Rho, 9);
+            Assert.Equal(0.4, s.v);
+            Assert.Equal(new double[] { 150, 250, 400 }, new[] { s.getLB(eTipoParametroStrato.Vs), s.Vs, s.getUB(eTipoParametroStrato.Vs) });
+            Assert.True(s.getVincolo(eTipoParametroStrato.Vs));
+            Assert.Equal(150.0, g[1, 7]);
+            Assert.Equal(new double[] { 250, 500, 900 }, Velocita());
         }
     }
 }
