@@ -127,7 +127,6 @@ namespace Easy_HVSR
             flexGridModelliControlHost1.Name = "flexGridModelliControlHost1";
             flexGridModelliControlHost1.Width = 360;
             flexGridModelliControlHost1.Height = 100;
-            flexGridModelliControlHost1.Visibility = Visibility.Hidden;
             flexGridModelliControlHost1.MouseDown += new MouseEventHandler(flexGridModelliControlHost1_MouseDown);
             inputButtonMemorizzaModello.Break = BreakType.None;
             inputButtonMemorizzaModello.Image = Resources.Memory_32;

@@ -359,7 +359,8 @@ namespace EasyHVSR.Tests
         [Fact]
         public void ModelliMemorizzati_MostratiConVisibilitaEMisfitERimossi()
         {
-            C1.Win.FlexGrid.C1FlexGrid griglia = (C1.Win.FlexGrid.C1FlexGrid)Campo<FlexGridModelliControlHost>("flexGridModelliControlHost1").Control;
+            FlexGridModelliControlHost ospite = Campo<FlexGridModelliControlHost>("flexGridModelliControlHost1");
+            C1.Win.FlexGrid.C1FlexGrid griglia = (C1.Win.FlexGrid.C1FlexGrid)ospite.Control;
             SeriesList2D serie = Campo<Chart2D>("ChartHV").ChartGroups.Group0.ChartData.SeriesList;
             Func<string[]> modelliNelGrafico = () => Enumerable.Range(0, serie.Count).Select(i => serie[i].Label).Where(x => x != null && x.StartsWith("Modello")).ToArray();
             Esegui(() =>
@@ -377,6 +378,9 @@ namespace EasyHVSR.Tests
             });
             string misfit1 = Math.Round(Progetto.Modelli[0].MisFit, 4).ToString();
             Assert.NotEqual("0", misfit1);
+            // The grid of the stored models is on the panel, usable once "several models" is ticked.
+            Assert.Equal(C1.Win.InputPanel.Visibility.Visible, ospite.Visibility);
+            Assert.True(ospite.Enabled);
             Assert.Equal(3, griglia.Rows.Count);
             Assert.Equal(new object[] { true, "Modello 1", misfit1 }, new[] { griglia[1, 0], griglia[1, 1], griglia[1, 2] });
             Assert.Equal(new object[] { true, "Modello 2", "0" }, new[] { griglia[2, 0], griglia[2, 1], griglia[2, 2] });
