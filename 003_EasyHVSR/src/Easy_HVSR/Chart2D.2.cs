@@ -377,6 +377,9 @@ namespace Easy_HVSR
 			try
 			{
 				fc.Dock = DockStyle.None;
+				// Mono keeps the client size of the docked layout when Dock=None gives back the
+				// bounds of the previous export, so the size is set again from zero.
+				fc.SetBounds(0, 0, 0, 0);
 				fc.SetBounds(0, 0, w, h);
 				fc.PerformLayout();
 				fc.DrawToBitmap(bmp, new System.Drawing.Rectangle(0, 0, w, h));

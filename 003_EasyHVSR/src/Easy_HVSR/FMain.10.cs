@@ -335,7 +335,7 @@ namespace Easy_HVSR
             SendMessage(tableLayoutPanel1.Handle.ToInt32(), WM_SETREDRAW, 0, 0); // Blocca aggiornamento UI
 
             ConfigurazioneTracce();
-            AggiornaGraficiTracce(false);
+            AggiornaGraficiTracce(true);
 
             tx.Selection.Start = tx.Text.Length;
             tx.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center;

@@ -19,6 +19,11 @@ namespace Easy_HVSR
             if (!ClassRegistrazione.FunzioneAbilitata(-1))
                 return;
 
+            EsportaHVInCsv();
+        }
+
+        private void EsportaHVInCsv()
+        {
             // seleziono la posizione del file
             SaveFileDialog sfd = new SaveFileDialog();
             sfd.Filter = "File csv (*.csv)|*.csv";
@@ -28,18 +33,18 @@ namespace Easy_HVSR
 
                 // salvo tutti i valori dell'HVA
                 double f;
-                for (int i = 0; i < Buffer._HVA.Length; i++)
+                for (int i = 0; i < xp.HV._HVA.Length; i++)
                 {
                     // Frequency of bin i is f_min + i * f_delta; with f_min 0.5 and f_delta 0.1,
                     // row 3 gets 0.80. The export assumes _HVA starts at f_min with uniform
                     // spacing.
-                    f = ((double)i) * Buffer.StatoOggetto.f_delta + Buffer.StatoOggetto.f_min;
+                    f = ((double)i) * xp.HV.StatoOggetto.f_delta + xp.HV.StatoOggetto.f_min;
 
                     // Fields are separated by semicolons and formatted with the current culture,
                     // so the decimal mark follows the user's locale settings.
                     sw.WriteLine(string.Format("{0};{1}",
                                                f.ToString("0.00"),
-                                               Buffer._HVA[i].ToString("0.000")));
+                                               xp.HV._HVA[i].ToString("0.000")));
                 }
                 // Closing flushes the buffered rows to disk; if an exception is thrown inside the
                 // loop, the writer is never closed and the file may end up incomplete.

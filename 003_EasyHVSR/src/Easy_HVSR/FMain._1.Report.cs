@@ -131,6 +131,7 @@ namespace Easy_HVSR
 			// Charts are configured before GetImage so that the captured image reflects the
 			// current model.
 			ConfigurazioneSpettroHV();
+			AggiornaGraficoProfilo();
 			tx.Selection.Start = tx.Text.Length;
 			tx.Selection.ParagraphFormat.Alignment = HorizontalAlignment.Right;
 			rep.InsertBookMark(Dormeto.Translation.ClassTranslate.Translate().Lr(5276, "Grafico Profilo velocità"), 0, true);

@@ -225,7 +225,7 @@ public partial class FMain : C1RibbonForm
             // The image is captured before the dialog because the print page handler draws
             // ImmagineDiStampa. The method returns true even when the user cancels the dialog.
             ImmagineDiStampa = grafico.GetImage();
-            ppdStampa.Document.DefaultPageSettings = Configurazione.SettingsPagina;
+            ppdStampa.Document.DefaultPageSettings = Configurazione.SettingsPagina ?? new PageSettings();
             if (((Form)ppdStampa).ShowDialog() == DialogResult.OK)
             {
                 grafico.PrintChart();
@@ -255,7 +255,7 @@ public partial class FMain : C1RibbonForm
         if (ImmagineDiStampa != null)
         {
             pdStampa.PrinterSettings = Configurazione.SettingsStampante;
-            pdStampa.DefaultPageSettings = Configurazione.SettingsPagina;
+            pdStampa.DefaultPageSettings = Configurazione.SettingsPagina ?? new PageSettings();
             // The image is drawn at the page origin at its own size, with no scaling to fit the
             // page.
             e.Graphics.DrawImage(ImmagineDiStampa, 0, 0);
@@ -263,7 +263,7 @@ public partial class FMain : C1RibbonForm
         else if (StringaDiStampa != null && StringaDiStampa != "")
         {
             pdStampa.PrinterSettings = Configurazione.SettingsStampante;
-            pdStampa.DefaultPageSettings = Configurazione.SettingsPagina;
+            pdStampa.DefaultPageSettings = Configurazione.SettingsPagina ?? new PageSettings();
             e.Graphics.DrawString(StringaDiStampa, Font, Brushes.Black, 0f, 0f);
         }
     }
@@ -338,9 +338,8 @@ public partial class FMain : C1RibbonForm
                             return;
                         }
                         break;
-                    // Tab 4 is validated with the same routine as tab 3.
                     case 4:
-                        if (!ConvalidaTabSpettrale(true))
+                        if (!ConvalidaTabHV(true))
                         {
                             return;
                         }
