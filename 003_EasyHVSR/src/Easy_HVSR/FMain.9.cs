@@ -420,8 +420,8 @@ namespace Easy_HVSR
 				sw.WriteLine(string.Format(Dormeto.Translation.ClassTranslate.Translate().Lr(1731, "Tempo") + " [s]" + sep + "mm/s" + sep + "mm/s" + sep + "mm/s" + sep));
 				for(int i = 0;i < xp.HV._TracceInput._Registrazioni[0].Traccia.Length;i++)
 				{
-					// The time column starts at zero, as the traces grid and charts. Example: at 100 Hz
-					// sample i = 1 is written as 0.010000 s.
+					// The time column starts at zero, as in the traces grid and charts. Example: at
+					// 100 Hz sample i = 1 is written as 0.010000 s.
 					sw.WriteLine(string.Format("{1:f6}{0}{2:f6}{0}{3:f6}{0}{4:f6}{0}", sep, i / xp.HV._TracceInput._Registrazioni[0].FrequenzaCampionamento,  
 						xp.HV._TracceInput._Registrazioni[0].Traccia[i],
 						xp.HV._TracceInput._Registrazioni[1].Traccia[i],
