@@ -433,38 +433,39 @@ public static class DormetoNotification
     {
         System.Media.SystemSounds.Exclamation.Play();
         CustomNotification cn = new(testo);
+        // The window is shown and changed on the caller's (UI) thread; the thread below only
+        // times the slide-in and the 5 s display (Windows Forms and its drawing are not safe
+        // from a second thread: under Mono that corrupts the native heap).
+        int swidth = cn.Width;
+        int sx = cn.Location.X + swidth;
+        cn.Location = new Point(sx, cn.Location.Y);
+        cn.Width = 0;
+        cn.Show();
+        cn.TopMost = true;
         var thread1 = new System.Threading.Thread(() =>
         {
-            cn.Visible = false;
-            cn.Show();
-            cn.TopMost = true;
-
-            int swidth = cn.Width;
-            int sx = cn.Location.X + swidth;
-            cn.Location = new Point(sx, cn.Location.Y);
-            cn.Invoke(new MethodInvoker(() => cn.Width = 0));
-            cn.Visible = true;
-            int step = 40;
-            for (int i = 0; i < swidth; i += step)
+            try
             {
-                System.Threading.Thread.Sleep(5);
-                cn.Width = i;
-                if (cn.Width > swidth)
-                    cn.Width = swidth;
-                cn.Location = new Point(sx - cn.Width, cn.Location.Y);
-                Application.DoEvents();
+                int step = 40;
+                for (int i = 0; i < swidth; i += step)
+                {
+                    System.Threading.Thread.Sleep(5);
+                    int w = Math.Min(i, swidth);
+                    cn.Invoke(new MethodInvoker(() =>
+                    {
+                        cn.Width = w;
+                        cn.Location = new Point(sx - cn.Width, cn.Location.Y);
+                    }));
+                }
+                System.Threading.Thread.Sleep(5000);
+                cn.Invoke(new MethodInvoker(cn.Close));
             }
-
-            var thread2 = new System.Threading.Thread(() =>
-           {
-               System.Threading.Thread.Sleep(5000);
-           });
-            thread2.Start();
-            while (thread2.IsAlive)
-                Application.DoEvents();
-            cn.Close();
+            catch (Exception)
+            {
+                // The window was closed meanwhile (e.g. the program is ending).
+            }
         });
-
+        thread1.IsBackground = true;
         thread1.Start();
     }
 

@@ -120,7 +120,7 @@ namespace EasyHVSR.Tests
 
             var psi = new ProcessStartInfo(upd) { UseShellExecute = false };
             psi.Arguments = "\"--swap-only\" \"--pid=" + programma.Id + "\" \"--install=" + install + "\" \"--staging=" + staging
-                + "\" \"--previous-version=2026.1.0\" \"--restart=" + upd + "\"";
+                + "\" \"--previous-version=2026.1.0\" \"--restart=/bin/true\"";
             Process p = Process.Start(psi);
             Assert.False(p.WaitForExit(2000));
             Assert.Equal("vecchio", File.ReadAllText(Path.Combine(install, "EasyHVSR.exe")));
