@@ -30,7 +30,7 @@ namespace EasyHVSR.Tests
             return hv;
         }
 
-        static double[] Rumore(Random r, int n)
+        internal static double[] Rumore(Random r, int n)
         {
             double[] x = new double[n];
             for (int k = 0; k < n; k++) x[k] = 2 * r.NextDouble() - 1;
@@ -38,7 +38,7 @@ namespace EasyHVSR.Tests
         }
 
         /// <summary>White noise plus a second noise through a band-pass (peak gain 1) at fr with Q 4, times a.</summary>
-        static double[] Risonanza(Random r, int n, double fr, double fs, double a)
+        internal static double[] Risonanza(Random r, int n, double fr, double fs, double a)
         {
             double[] x = Rumore(r, n), y = Rumore(r, n), b = new double[n];
             double w = 2 * Math.PI * fr / fs, al = Math.Sin(w) / 8, a0 = 1 + al;

@@ -52,24 +52,6 @@ namespace EasyHVSR.Tests
             return (T)typeof(FMain).GetField(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(f);
         }
 
-        static double[] Rumore(Random r, int n)
-        {
-            double[] x = new double[n];
-            for (int k = 0; k < n; k++) x[k] = 2 * r.NextDouble() - 1;
-            return x;
-        }
-
-        /// <summary>White noise plus a second noise through a band-pass (peak gain 1) at fr with Q 4, times a.</summary>
-        static double[] Risonanza(Random r, int n, double fr, double fs, double a)
-        {
-            double[] x = Rumore(r, n), y = Rumore(r, n), b = new double[n];
-            double w = 2 * Math.PI * fr / fs, al = Math.Sin(w) / 8, a0 = 1 + al;
-            for (int k = 2; k < n; k++)
-                b[k] = (al * (x[k] - x[k - 2]) + 2 * Math.Cos(w) * b[k - 1] - (1 - al) * b[k - 2]) / a0;
-            for (int k = 0; k < n; k++) y[k] += a * b[k];
-            return y;
-        }
-
         /// <summary>The main window holding the recording as CaricaTracce leaves it, on the selection tab.</summary>
         static FMain Programma()
         {
@@ -78,7 +60,7 @@ namespace EasyHVSR.Tests
             typeof(FMain).GetField("xp", BindingFlags.Instance | BindingFlags.NonPublic).SetValue(f, xp);
             f.Buffer = new cHV(new cAvanzamento.cAvanzamentoCustom());
             Random r = new Random(7);
-            double[][] c = { Risonanza(r, N, 2, Fs, 8), Risonanza(r, N, 2, Fs, 8), Rumore(r, N) };
+            double[][] c = { HVInversionTests.Risonanza(r, N, 2, Fs, 8), HVInversionTests.Risonanza(r, N, 2, Fs, 8), HVInversionTests.Rumore(r, N) };
             f.Buffer._TracceInput._Registrazioni = new sTraccia[3];
             for (int k = 0; k < 3; k++)
             {
