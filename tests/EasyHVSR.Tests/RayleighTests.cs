@@ -1,4 +1,5 @@
 using System;
+using System.Diagnostics;
 using System.Globalization;
 using System.Threading;
 using Dormeto.Geophysics;
@@ -14,6 +15,18 @@ namespace EasyHVSR.Tests
             double[] vp = new double[vs.Length];
             for (int i = 0; i < vs.Length; i++) vp[i] = vs[i] * Math.Sqrt(2 * (1 - nu) / (1 - 2 * nu));
             return vp;
+        }
+
+        /// <summary>A cHV whose model is a layer h thick over a half-space (Vs, Poisson, density).</summary>
+        private static cHV DueStrati(double h, double vs1, double v1, double rho1, double vs2, double v2, double rho2)
+        {
+            cHV hv = new cHV();
+            hv.Stratigrafia.AggiungiStrato();
+            hv.Stratigrafia.AggiungiStrato();
+            cLayer[] s = hv.Stratigrafia.Strati;
+            s[0].H = h; s[0].Vs = vs1; s[0].v = v1; s[0].Rho = rho1;
+            s[1].Vs = vs2; s[1].v = v2; s[1].Rho = rho2;
+            return hv;
         }
 
         [Fact]
@@ -73,12 +86,7 @@ namespace EasyHVSR.Tests
             ci.NumberFormat.NumberGroupSeparator = ",";
             Thread.CurrentThread.CurrentCulture = ci;
 
-            cHV hv = new cHV();
-            hv.Stratigrafia.AggiungiStrato();
-            hv.Stratigrafia.AggiungiStrato();
-            cLayer[] s = hv.Stratigrafia.Strati;
-            s[0].H = 20; s[0].Vs = 200; s[0].v = 0.4; s[0].Rho = 1.8;
-            s[1].Vs = 1000; s[1].v = 0.25; s[1].Rho = 2.2;
+            cHV hv = DueStrati(20, 200, 0.4, 1.8, 1000, 0.25, 2.2);
 
             // Phase velocities come from MaswEngine, the ellipticity from gpell.exe.
             Assert.True(hv.Ellitticita());
@@ -91,6 +99,38 @@ namespace EasyHVSR.Tests
             }
 
             Assert.InRange(hv.StatoOggetto.f_min + peak * hv.StatoOggetto.f_delta, 2.2, 2.8);
+        }
+
+        [Fact]
+        public void SyntheticCurveSampleHoldsGpellValueAtTheProgramsFrequency()
+        {
+            Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture;
+            cHV hv = DueStrati(25, 200, 0.35, 1.8, 800, 0.3, 2.1);
+            cLayer[] s = hv.Stratigrafia.Strati;
+            Assert.True(hv.Ellitticita());
+
+            // gpell on the program's own grid: 96 points from 0.5 Hz every 0.15 Hz.
+            Process p = new Process();
+            p.StartInfo = new ProcessStartInfo("gpell.exe", "-min 0.5 -max 14.75 -s frequency -n 96 -R 1")
+            { UseShellExecute = false, RedirectStandardInput = true, RedirectStandardOutput = true };
+            p.Start();
+            p.StandardInput.WriteLine(2);
+            for (int i = 0; i < 2; i++)
+                p.StandardInput.WriteLine("{0:0.0} {1:0.0000} {2:0.0000} {3:0.0000}", s[i].H, Vp(new[] { s[i].Vs }, s[i].v)[0], s[i].Vs, s[i].Rho * 1000);
+            p.StandardInput.Close();
+            string line;
+            int checkedSamples = 0;
+            while ((line = p.StandardOutput.ReadLine()) != null)
+            {
+                if (line.StartsWith("#")) continue;
+                string[] f = line.Split(' ');
+                int j = (int)Math.Round((double.Parse(f[0]) - 0.5) / 0.15);
+                Assert.Equal(double.Parse(f[1]), hv.Stratigrafia._Ellitticita[0, j], 6);
+                checkedSamples++;
+            }
+            p.WaitForExit();
+            Assert.Equal(96, hv.Stratigrafia._Ellitticita.GetLength(1));
+            Assert.True(checkedSamples > 90);
         }
     }
 }

@@ -1285,7 +1285,7 @@ namespace HVInversion
 
 			// The stored ellipticity is the one returned by gpell. The Rayleigh engine supplies the
 			// slowness used for _Modi.
-			_el = getEllipticity(StatoOggetto.f_min, StatoOggetto.f_max, _cnt, _md, _d, _vp, _vs, _rho);
+			_el = getEllipticity(StatoOggetto.f_min, StatoOggetto.f_min + (_cnt - 1) * StatoOggetto.f_delta, _cnt, _md, _d, _vp, _vs, _rho);
 			//HV
 			for (int i = 0; i < _md; i++)
 			{
@@ -1342,8 +1342,8 @@ namespace HVInversion
 			sw.Close();
 
 			StreamReader sr = p.StandardOutput;
-			// Grid step matching gpell's sampling. For example, 0.5–15 Hz with 96 points gives
-			// about 0.1526 Hz.
+			// Grid step matching gpell's sampling: the program's f_delta, e.g. 0.5–14.75 Hz with 96
+			// points gives 0.15 Hz.
 			double _d = (f_max - f_min) / (count - 1);
 			double[] _res = new double[count * modes];
 			int _numModo = 0;

@@ -223,8 +223,9 @@ namespace EasyHVSR.Tests
         [Fact]
         public void RicercaAutomatica_AvvicinaLaCurvaMisurataERiproducibileDaLoStessoModello()
         {
-            // The synthetic curve of the start model and its misfit.
-            ModelloDiPartenza(300, 500);
+            // The synthetic curve of the start model and its misfit; the start lies in the basin
+            // of the measured model (from 300/500 the search settles on a model peaking at 8 Hz).
+            ModelloDiPartenza(250, 700);
             Clic("inputButton6_Click");
             double misfitIniziale = Buffer.Stratigrafia.MisFit;
             Assert.True(misfitIniziale > 0);
@@ -242,7 +243,7 @@ namespace EasyHVSR.Tests
             Assert.Equal(Math.Round(misfit, 4).ToString(), Campo<C1.Win.InputPanel.InputLabel>("inputLabelMisfit").Text);
 
             // Reproducible: the same start gives the same model.
-            ModelloDiPartenza(300, 500);
+            ModelloDiPartenza(250, 700);
             RicercaAutomatica(30);
             Assert.Equal(prima, Velocita());
             Assert.Equal(misfit, Buffer.Stratigrafia.MisFit);
