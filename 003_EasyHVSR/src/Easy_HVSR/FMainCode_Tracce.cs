@@ -164,6 +164,7 @@ namespace Easy_HVSR
                 // TempoRegistrazione and before the controls and charts are redrawn.
                 this.GeneraVettoreTempiTracce();
                 xp._selezione_finale = Buffer._TracceInput._Registrazioni[0].TempoRegistrazione;
+                this.AggiornaZoomTracce();
                 this.AggiornaContenutoControlli(true);
                 this.AggiornaGraficiTracce(false);
             }

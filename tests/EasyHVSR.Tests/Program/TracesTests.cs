@@ -68,10 +68,10 @@ namespace EasyHVSR.Tests
         /// <summary>
         /// Runs azione while each modal window it opens is answered: the file window gets
         /// fileName, the channel order window the 1-based traces ordine (NS, EO, V), the
-        /// frequency window freq, the import window is handed to importa, a question is answered No.
-        /// The windows seen are listed in finestre.
+        /// frequency window freq, the import window is handed to importa, a question is answered
+        /// risposta (No unless given). The windows seen are listed in finestre.
         /// </summary>
-        private void Rispondendo(Action azione, string fileName, int[] ordine = null, decimal freq = 0, Action<ImportaDialog> importa = null)
+        private void Rispondendo(Action azione, string fileName, int[] ordine = null, decimal freq = 0, Action<ImportaDialog> importa = null, DialogResult risposta = DialogResult.No)
         {
             HashSet<Form> visti = new HashSet<Form>();
             Timer timer = new Timer { Interval = 50 };
@@ -103,7 +103,7 @@ namespace EasyHVSR.Tests
                 }
                 else
                 {
-                    Button no = Controlli(f).OfType<Button>().FirstOrDefault(b => b.DialogResult == DialogResult.No || b.Text == "No");
+                    Button no = Controlli(f).OfType<Button>().FirstOrDefault(b => b.DialogResult == risposta || b.Text == risposta.ToString());
                     if (no != null) no.PerformClick();
                     else f.Close();
                 }
@@ -318,6 +318,30 @@ namespace EasyHVSR.Tests
             }
         }
 
+        /// <summary>A SAF file of 300 samples at 50 Hz, channels V, N, E; valore(k, i) as Traccia (NS, EO, V).</summary>
+        private string Saf(Func<int, int, double> valore, string nome = "prova.saf")
+        {
+            StringBuilder saf = new StringBuilder();
+            saf.Append("SESAME ASCII data format (saf) v. 1   (this line must not be modified)\n");
+            saf.Append("STA_CODE = PROVA\nSTART_TIME = 2020 01 02 10 00 00.000\nSAMP_FREQ = 50\nNDAT = 300\n");
+            saf.Append("CH0_ID = V\nCH1_ID = N\nCH2_ID = E\nUNITS = counts\n####--------------------------------------------\n");
+            for (int i = 0; i < 300; i++)
+                saf.Append(string.Format(CultureInfo.InvariantCulture, "{0} {1} {2}\n", valore(2, i), valore(0, i), valore(1, i)));
+            string fn = Path.Combine(cartella, nome);
+            File.WriteAllText(fn, saf.ToString());
+            return fn;
+        }
+
+        /// <summary>Reads a file through the button, "Estrai" and OK in the import window; a question gets risposta.</summary>
+        private void ImportaSaf(FMain f, string fn, DialogResult risposta = DialogResult.No)
+        {
+            Rispondendo(f.CaricaTracce, fn, importa: d =>
+            {
+                Premi(d, "c1Button3");
+                Premi(d, "c1Button1");
+            }, risposta: risposta);
+        }
+
         /// <summary>
         /// A SAF file through the button: ImportaDialog finds the first data row, the SAMP_FREQ
         /// line and the channel order V, N, E; "Estrai" and OK give the three traces.
@@ -325,21 +349,10 @@ namespace EasyHVSR.Tests
         [Fact]
         public void Saf_ImportaDialog_TracceOrdineEFrequenza()
         {
-            StringBuilder saf = new StringBuilder();
-            saf.Append("SESAME ASCII data format (saf) v. 1   (this line must not be modified)\n");
-            saf.Append("STA_CODE = PROVA\nSTART_TIME = 2020 01 02 10 00 00.000\nSAMP_FREQ = 50\nNDAT = 300\n");
-            saf.Append("CH0_ID = V\nCH1_ID = N\nCH2_ID = E\nUNITS = counts\n####--------------------------------------------\n");
-            for (int i = 0; i < 300; i++)
-                saf.Append(string.Format(CultureInfo.InvariantCulture, "{0} {1} {2}\n", Campione(2, i) + 0.5, Campione(0, i) + 0.25, Campione(1, i)));
-            string fn = Path.Combine(cartella, "prova.saf");
-            File.WriteAllText(fn, saf.ToString());
+            string fn = Saf((k, i) => Campione(k, i) + (k == 0 ? 0.25 : k == 2 ? 0.5 : 0));
             using (FMain f = Principale())
             {
-                Rispondendo(f.CaricaTracce, fn, importa: d =>
-                {
-                    Premi(d, "c1Button3");
-                    Premi(d, "c1Button1");
-                });
+                ImportaSaf(f, fn);
 
                 Assert.Equal(new[] { "DialogForm", "ImportaDialog" }, finestre);
                 sTraccia[] r = Registrazioni(f);
@@ -348,6 +361,28 @@ namespace EasyHVSR.Tests
                 Assert.Equal(Traccia(2, 300).Select(v => v + 0.5), r[2].Traccia);
                 Assert.All(r, t => Assert.Equal(50, t.FrequenzaCampionamento));
                 Assert.Equal(r[2].Traccia, Disegnata(f, "ChartUD"));
+            }
+        }
+
+        /// <summary>
+        /// After a recording of thousands of counts, a text recording of a few units in a .dat
+        /// file, which the SEG-2 reader rejects and the user imports as text: the trace charts'
+        /// vertical axis fits the new traces, as after every other way traces come in.
+        /// </summary>
+        [Fact]
+        public void TestoComeSeg2_DopoUnaRegistrazioneAmpia_AsseVerticaleSulleNuoveTracce()
+        {
+            string seg2 = Scrivi("prova.sg2", Seg2(3, 200));
+            string testo = Saf((k, i) => Campione(k, i) / 1000, "prova.dat");
+            using (FMain f = Principale())
+            {
+                Rispondendo(f.CaricaTracce, seg2, new[] { 1, 2, 3 }, 200);
+                finestre.Clear();
+                ImportaSaf(f, testo, DialogResult.Yes);
+
+                Assert.Equal(new[] { "DialogForm", "MessageBoxForm", "ImportaDialog" }, finestre);
+                double massimo = Registrazioni(f).Max(t => t.Traccia.Max(Math.Abs));
+                Assert.Equal(massimo, ((Chart2D)Campo(f, "ChartNS")).ChartArea.AxisY.Max, 6);
             }
         }
 
