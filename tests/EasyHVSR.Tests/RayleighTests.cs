@@ -5,6 +5,7 @@ using System.Threading;
 using Dormeto.Geophysics;
 using HVInversion;
 using Xunit;
+using static EasyHVSR.Tests.Strumenti;
 
 namespace EasyHVSR.Tests
 {
@@ -80,11 +81,7 @@ namespace EasyHVSR.Tests
         [Fact]
         public void SyntheticCurveOfSoftLayerPeaksAtTheQuarterWavelengthFrequency()
         {
-            // The program's own number format (FMain_Load): Italian with a decimal point.
-            CultureInfo ci = (CultureInfo)new CultureInfo("it-IT").Clone();
-            ci.NumberFormat.NumberDecimalSeparator = ".";
-            ci.NumberFormat.NumberGroupSeparator = ",";
-            Thread.CurrentThread.CurrentCulture = ci;
+            CulturaDelProgramma();
 
             cHV hv = DueStrati(20, 200, 0.4, 1.8, 1000, 0.25, 2.2);
 

@@ -13,6 +13,7 @@ using Dormeto.Translation;
 using Easy_HVSR;
 using HVInversion;
 using Xunit;
+using static EasyHVSR.Tests.Strumenti;
 
 namespace EasyHVSR.Tests
 {
@@ -23,17 +24,12 @@ namespace EasyHVSR.Tests
     [Collection("FMain")]
     public class ExportTests : IDisposable
     {
-        internal const BindingFlags Tutti = BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public;
         private readonly string cartella = Path.Combine(Path.GetTempPath(), "exp_" + Guid.NewGuid().ToString("N"));
         private readonly string xdg = Environment.GetEnvironmentVariable("XDG_DATA_HOME");
 
         public ExportTests()
         {
-            CultureInfo ci = new CultureInfo("it-IT");
-            // The decimal separator FMain_Load sets.
-            ci.NumberFormat.NumberDecimalSeparator = ".";
-            ci.NumberFormat.NumberGroupSeparator = ",";
-            Thread.CurrentThread.CurrentCulture = ci;
+            CulturaDelProgramma();
             Directory.CreateDirectory(cartella);
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(cartella, "dati"));
         }
@@ -42,25 +38,6 @@ namespace EasyHVSR.Tests
         {
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", xdg);
             Directory.Delete(cartella, true);
-        }
-
-        internal static object Chiama(FMain f, string nome, params object[] argomenti)
-        {
-            MethodInfo m = typeof(FMain).GetMethods(Tutti).Single(x => x.Name == nome && x.GetParameters().Length == argomenti.Length
-                && x.GetParameters().Select((p, i) => argomenti[i] == null || p.ParameterType.IsInstanceOfType(argomenti[i])).All(b => b));
-            return m.Invoke(f, argomenti);
-        }
-
-        internal static T Campo<T>(object o, string nome)
-        {
-            Type t = o.GetType();
-            while (t.GetField(nome, Tutti) == null) t = t.BaseType;
-            return (T)t.GetField(nome, Tutti).GetValue(o);
-        }
-
-        internal static void Imposta(FMain f, string nome, object valore)
-        {
-            typeof(FMain).GetField(nome, Tutti).SetValue(f, valore);
         }
 
         /// <summary>The main window with the example project opened by name, as DEMO does at start.</summary>

@@ -4,17 +4,13 @@ using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using Easy_HVSR;
 using Xunit;
+using static EasyHVSR.Tests.Strumenti;
 
 namespace EasyHVSR.Tests
 {
     [Collection("FMain")]
     public class MainWindowTests
     {
-        private static T Campo<T>(FMain f, string nome)
-        {
-            return (T)typeof(FMain).GetField(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(f);
-        }
-
         [Fact]
         public void MainWindowHoldsTheChartAreaAndNoDesignerIds()
         {

@@ -9,6 +9,7 @@ using System.Xml;
 using Easy_HVSR;
 using HVInversion;
 using Xunit;
+using static EasyHVSR.Tests.Strumenti;
 
 namespace EasyHVSR.Tests
 {
@@ -19,18 +20,13 @@ namespace EasyHVSR.Tests
     /// </summary>
     public class ModelTests : IDisposable
     {
-        private const BindingFlags Tutti = BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public;
         private readonly string cartella = Path.Combine(Path.GetTempPath(), "mod_" + Guid.NewGuid().ToString("N"));
         private readonly FMain f;
         private readonly System.Collections.Generic.List<string> messaggi = new System.Collections.Generic.List<string>();
 
         public ModelTests()
         {
-            // The program's own number format (FMain_Load): Italian with a decimal point.
-            CultureInfo ci = (CultureInfo)new CultureInfo("it-IT").Clone();
-            ci.NumberFormat.NumberDecimalSeparator = ".";
-            ci.NumberFormat.NumberGroupSeparator = ",";
-            Thread.CurrentThread.CurrentCulture = ci;
+            CulturaDelProgramma();
             Directory.CreateDirectory(cartella);
 
             f = new FMain(new string[0]);
@@ -87,16 +83,7 @@ namespace EasyHVSR.Tests
 
         private object Chiama(string nome, params object[] argomenti)
         {
-            MethodInfo m = typeof(FMain).GetMethods(Tutti).Single(x => x.Name == nome && x.GetParameters().Length == argomenti.Length);
-            try
-            {
-                return m.Invoke(f, argomenti);
-            }
-            catch (TargetInvocationException e)
-            {
-                System.Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(e.InnerException).Throw();
-                throw;
-            }
+            return Strumenti.Chiama(f, nome, argomenti);
         }
 
         private void Clic(string gestore)

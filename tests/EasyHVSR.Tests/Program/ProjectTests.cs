@@ -10,6 +10,7 @@ using System.Windows.Forms;
 using Easy_HVSR;
 using HVInversion;
 using Xunit;
+using static EasyHVSR.Tests.Strumenti;
 
 namespace EasyHVSR.Tests
 {
@@ -26,11 +27,7 @@ namespace EasyHVSR.Tests
 
         public ProjectTests()
         {
-            CultureInfo ci = new CultureInfo("it-IT");
-            // The decimal separator FMain_Load sets.
-            ci.NumberFormat.NumberDecimalSeparator = ".";
-            ci.NumberFormat.NumberGroupSeparator = ",";
-            Thread.CurrentThread.CurrentCulture = ci;
+            CulturaDelProgramma();
             Directory.CreateDirectory(cartella);
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(cartella, "dati"));
         }
@@ -39,11 +36,6 @@ namespace EasyHVSR.Tests
         {
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", xdg);
             Directory.Delete(cartella, true);
-        }
-
-        private static object Chiama(FMain f, string nome, params object[] argomenti)
-        {
-            return typeof(FMain).GetMethod(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).Invoke(f, argomenti);
         }
 
         private static FieldInfo Campo(Type t, string nome)

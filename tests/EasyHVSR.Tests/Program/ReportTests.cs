@@ -15,6 +15,7 @@ using Easy_HVSR;
 using HVInversion;
 using TXTextControl;
 using Xunit;
+using static EasyHVSR.Tests.Strumenti;
 
 namespace EasyHVSR.Tests
 {
@@ -33,11 +34,6 @@ namespace EasyHVSR.Tests
         {
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", xdg);
             if (Directory.Exists(cartella)) Directory.Delete(cartella, true);
-        }
-
-        private static T Campo<T>(FMain f, string nome)
-        {
-            return (T)typeof(FMain).GetField(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(f);
         }
 
         [Fact]
@@ -102,21 +98,12 @@ namespace EasyHVSR.Tests
             Assert.Contains("<WORK DESCRIPTION>", tx.Text);
         }
 
-        private static void CulturaDelProgramma()
-        {
-            CultureInfo ci = new CultureInfo("it-IT");
-            // The decimal separator FMain_Load sets.
-            ci.NumberFormat.NumberDecimalSeparator = ".";
-            ci.NumberFormat.NumberGroupSeparator = ",";
-            Thread.CurrentThread.CurrentCulture = ci;
-        }
-
         /// <summary>The picture the report shows just before a caption.</summary>
         private static Bitmap ImmagineSopra(TextControl tx, string didascalia)
         {
             int i = tx.Text.LastIndexOf('\uFFFC', tx.Text.IndexOf(didascalia, StringComparison.Ordinal));
-            object elemento = ((IList)typeof(TextControl).GetField("Elements", ExportTests.Tutti).GetValue(tx))[i];
-            return ExportTests.Campo<Bitmap>(ExportTests.Campo<object>(elemento, "Picture"), "Picture");
+            object elemento = ((IList)typeof(TextControl).GetField("Elements", Tutti).GetValue(tx))[i];
+            return Campo<Bitmap>(Campo<object>(elemento, "Picture"), "Picture");
         }
 
         private static int Pixel(Bitmap b, Color c)
@@ -135,8 +122,8 @@ namespace EasyHVSR.Tests
             List<Form> prima = Application.OpenForms.Cast<Form>().ToList();
             using (FMain f = ExportTests.ApriEsempio())
             {
-                cConfigurazioneApplicazione conf = ExportTests.Campo<cConfigurazioneApplicazione>(f, "Configurazione");
-                ExportTests.Chiama(f, "ComponiRelazione");
+                cConfigurazioneApplicazione conf = Campo<cConfigurazioneApplicazione>(f, "Configurazione");
+                Chiama(f, "ComponiRelazione");
 
                 Form finestra = Application.OpenForms.Cast<Form>().Single(x => !prima.Contains(x));
                 try
@@ -145,7 +132,7 @@ namespace EasyHVSR.Tests
                     TextControl tx = (TextControl)((SplitContainer)finestra.Controls[0]).Panel2.Controls[0];
                     string testo = tx.Text;
                     ClassTranslate t = ClassTranslate.Translate();
-                    cHV hv = ExportTests.Campo<cProgetto>(f, "xp").HV;
+                    cHV hv = Campo<cProgetto>(f, "xp").HV;
 
                     Assert.StartsWith(t.Lr(501, "Dati generali"), testo.Substring(tx.DocumentTargets.First(b => b.TargetName == t.Lr(501, "Dati generali")).Start));
                     string[] sezioni = tx.DocumentTargets.Select(b => b.TargetName).ToArray();
@@ -155,7 +142,7 @@ namespace EasyHVSR.Tests
                     Assert.Contains(t.Lr(5284, "Verifiche SESAME"), sezioni);
                     Assert.Contains(t.Lr(5266, "Modello stratigrafico"), sezioni);
                     Assert.Contains(t.Lr(5556, "Quadro riassuntivo dell'analisi"), sezioni);
-                    Assert.Contains("\t" + ExportTests.Campo<cProgetto>(f, "xp").NomeProgetto + "\n", testo);
+                    Assert.Contains("\t" + Campo<cProgetto>(f, "xp").NomeProgetto + "\n", testo);
                     Assert.Contains(t.Lr(5280, "Frequenza del picco del rapporto H/V") + ":\t" + hv.f0.ToString("f2") + "\tHz", testo);
                     Table sesame = tx.Tables.GetItem(10);
                     Assert.Equal(hv.VerF0() ? t.Lr(1400, "OK") : t.Lr(5287, "Non superato"), sesame.Cells.GetItem(2, 2).Text);
@@ -187,17 +174,17 @@ namespace EasyHVSR.Tests
             using (FMain f = ExportTests.ApriEsempio())
             using (ExportTests.Dialoghi d = new ExportTests.Dialoghi())
             {
-                object schede = ExportTests.Campo<object>(f, "DockTabGlobale");
+                object schede = Campo<object>(f, "DockTabGlobale");
                 schede.GetType().GetProperty("SelectedIndex").SetValue(schede, 4);
                 // On the H/V tab the last layer is removed; then the report is asked for and the
                 // edits accepted.
-                ExportTests.Campo<cHV>(f, "Buffer").Stratigrafia.Strati = new cLayer[0];
-                ExportTests.Imposta(f, "Modifica", true);
+                Campo<cHV>(f, "Buffer").Stratigrafia.Strati = new cLayer[0];
+                Imposta(f, "Modifica", true);
                 d.Messaggi.Clear();
-                ExportTests.Chiama(f, "ComponiRelazione");
+                Chiama(f, "ComponiRelazione");
 
                 Assert.Equal(new[] { ClassTranslate.Translate().Lr(5171, "Accettare le modifiche applicate fino ad ora?"), ClassTranslate.Translate().Lr(5185, "Deve essere presente almeno uno strato.") }, d.Messaggi);
-                Assert.Equal(2, ExportTests.Campo<cProgetto>(f, "xp").HV.Stratigrafia.Strati.Length);
+                Assert.Equal(2, Campo<cProgetto>(f, "xp").HV.Stratigrafia.Strati.Length);
                 Assert.All(Application.OpenForms.Cast<Form>(), x => Assert.Contains(x, prima));
             }
         }

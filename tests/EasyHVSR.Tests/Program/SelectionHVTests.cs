@@ -8,6 +8,7 @@ using C1.Win.FlexGrid;
 using Easy_HVSR;
 using HVInversion;
 using Xunit;
+using static EasyHVSR.Tests.Strumenti;
 
 namespace EasyHVSR.Tests
 {
@@ -23,33 +24,12 @@ namespace EasyHVSR.Tests
 
         public SelectionHVTests()
         {
-            CultureInfo ci = new CultureInfo("it-IT");
-            // The decimal separator FMain_Load sets.
-            ci.NumberFormat.NumberDecimalSeparator = ".";
-            ci.NumberFormat.NumberGroupSeparator = ",";
-            Thread.CurrentThread.CurrentCulture = ci;
-        }
-
-        static object Chiama(FMain f, string nome, params object[] argomenti)
-        {
-            try
-            {
-                return typeof(FMain).GetMethod(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).Invoke(f, argomenti);
-            }
-            catch (TargetInvocationException e)
-            {
-                throw e.InnerException;
-            }
+            CulturaDelProgramma();
         }
 
         static void Clic(FMain f, string gestore)
         {
             Chiama(f, gestore, null, EventArgs.Empty);
-        }
-
-        static T Campo<T>(FMain f, string nome)
-        {
-            return (T)typeof(FMain).GetField(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(f);
         }
 
         /// <summary>The main window holding the recording as CaricaTracce leaves it, on the selection tab.</summary>

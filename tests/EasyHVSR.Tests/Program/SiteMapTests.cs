@@ -5,16 +5,12 @@ using System.Windows.Forms;
 using Dormeto.WebBrowser;
 using Easy_HVSR;
 using Xunit;
+using static EasyHVSR.Tests.Strumenti;
 
 namespace EasyHVSR.Tests
 {
     public class SiteMapTests
     {
-        private static T Campo<T>(FMain f, string nome)
-        {
-            return (T)typeof(FMain).GetField(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public).GetValue(f);
-        }
-
         [Fact]
         public void MapClickGivesTheCoordinatesOfThePointAndFillsTheSiteFields()
         {

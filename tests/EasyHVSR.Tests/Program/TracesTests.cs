@@ -4,13 +4,13 @@ using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Reflection;
-using System.Runtime.ExceptionServices;
 using System.Text;
 using System.Windows.Forms;
 using C1.Win.InputPanel;
 using Easy_HVSR;
 using HVInversion;
 using Xunit;
+using static EasyHVSR.Tests.Strumenti;
 
 namespace EasyHVSR.Tests
 {
@@ -41,19 +41,6 @@ namespace EasyHVSR.Tests
         private static object Campo(object o, string nome)
         {
             return o.GetType().GetField(nome, Membri).GetValue(o);
-        }
-
-        private static object Chiama(object o, string nome, params object[] argomenti)
-        {
-            try
-            {
-                return o.GetType().GetMethod(nome, Membri).Invoke(o, argomenti);
-            }
-            catch (TargetInvocationException e)
-            {
-                ExceptionDispatchInfo.Capture(e.InnerException).Throw();
-                throw;
-            }
         }
 
         private static IEnumerable<Control> Controlli(Control c)
