@@ -538,7 +538,7 @@ public sealed class MaswInversion {
                             double c = DELTA * _verMat[iBestV, j] + DELTA * _verMat[i, j];
                             if (c < _vMin[j - 1]) c = _vMin[j - 1];
                             if (c > _vMax[j - 1]) c = _vMax[j - 1];
-                            if (_vsIncreasing[j - 1] && c < _verMat[0, j - 1]) {
+                            if (_vsIncreasing[j - 1] && c < _verMat[i, j - 1]) {
                                 c = RandU2(_verMat[i, j - 1], _verMat[i, j]);
                             }
                             _verMat[i, j] = c;
