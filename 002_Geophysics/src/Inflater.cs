@@ -423,7 +423,16 @@ internal sealed class BlockCopier
 
         internal void ReadRaw(byte[] buffer, int offset, int count)
         {
-            int read = stream.Read(buffer, offset, count);
+            int read = 0;
+            while (read < count)
+            {
+                int n = stream.Read(buffer, offset + read, count - read);
+                if (n <= 0)
+                {
+                    throw new EndOfStreamException();
+                }
+                read += n;
+            }
             // The byte count is shifted left by 3 to convert it to bits, matching the unit of
             // position.
             position += read << 3;
