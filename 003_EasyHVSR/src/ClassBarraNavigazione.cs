@@ -165,7 +165,7 @@ public static class ClassBarraNavigazione
 
             if (A.Contains("WWW"))
             {
-                Program.ApriShell("http:\\" + A);
+                Program.ApriShell("http://" + A);
             }
             else if (A.EndsWith("?"))
             {
