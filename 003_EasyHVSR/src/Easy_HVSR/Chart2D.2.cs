@@ -226,9 +226,12 @@ namespace Easy_HVSR
 		{
 			if (src.IsLogarithmic)
 			{
-				// LogBase is only ever set, never cleared, so turning a log axis back to linear is
-				// not reflected on this FlexChart instance.
+				// LogBase is set here and reset to NaN below when the axis is linear.
 				target.LogBase = 10;                  // scala logaritmica in base 10
+			}
+			else
+			{
+				target.LogBase = double.NaN;          // scala lineare
 			}
 			target.Format = "0.######";
 			if (src.UnitMajor > 0)
