@@ -54,10 +54,12 @@ namespace Easy_HVSR
         /// </summary>
         private void C1ButtonInvia_Click(object sender, EventArgs e)
         {
+            SmtpClient mailClient = null;
+            MailMessage msgMail = null;
             try
             {
-                SmtpClient mailClient = new SmtpClient();
-                MailMessage msgMail = new MailMessage();
+                mailClient = new SmtpClient();
+                msgMail = new MailMessage();
 
                 mailClient.Credentials = new NetworkCredential("info@vendor.example", "<SMTP_PASSWORD>");
                 mailClient.Port = 25;
@@ -86,6 +88,13 @@ namespace Easy_HVSR
             catch (Exception ex)
             {
                 MessageBox.Show("Errore nell'invio della email. " + ex.Message, Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Information);
+            }
+            finally
+            {
+                if (msgMail != null)
+                    msgMail.Dispose();
+                if (mailClient != null)
+                    mailClient.Dispose();
             }
         }
 
