@@ -418,7 +418,7 @@ namespace Easy_HVSR
 			xm = new XmlDocument();
 			xm.Load(ofdXML.FileName);
 			
-			root = xm.FirstChild;
+			root = xm.DocumentElement;
 			CercaSondaggio(root);
 
 		}
@@ -682,9 +682,11 @@ namespace Easy_HVSR
 				//Setting the Request method HEAD, you can also use GET too.
 				request.Method = "HEAD";
 				//Getting the Web Response.
-				HttpWebResponse response = request.GetResponse() as HttpWebResponse;
-				//Returns TRUE if the Status code == 200
-				return (response.StatusCode == HttpStatusCode.OK);
+				using (HttpWebResponse response = request.GetResponse() as HttpWebResponse)
+				{
+					//Returns TRUE if the Status code == 200
+					return (response.StatusCode == HttpStatusCode.OK);
+				}
 			}
 			catch
 			{

@@ -290,6 +290,13 @@ namespace EasyHVSR.Tests
                 Assert.Equal(scritti[i].v, letti[i].v, 6);
                 Assert.Equal(scritti[i].Rho, letti[i].Rho, 6);
             }
+
+            // The same file opening with an XML declaration, as other programs write it.
+            File.WriteAllText(xml, "<?xml version=\"1.0\" encoding=\"utf-8\"?>\r\n" + File.ReadAllText(xml));
+            ImpostaStrati(Strato(1, 100, 0.3, 1.7));
+            Esegui(() => Clic("inputButtonImporta_Click"), xml);
+            Assert.Equal(scritti.Length, Buffer.Stratigrafia.Strati.Length);
+            Assert.Equal(scritti[0].Vs, Buffer.Stratigrafia.Strati[0].Vs, 6);
         }
 
         [Fact]
