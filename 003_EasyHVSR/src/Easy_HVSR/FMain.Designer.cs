@@ -97,7 +97,7 @@ namespace Easy_HVSR
                 {
                     Buffer = xp.HV.Clona();
                 }
-                Modifica = false;
+                if (!e.Cancel) Modifica = false;
             }
             else if (DockTabGlobale.SelectedIndex != e.NewIndex && DockTabGlobale.SelectedIndex == 2 && Modifica)
             {
@@ -124,7 +124,7 @@ namespace Easy_HVSR
                 {
                     Buffer = xp.HV.Clona();
                 }
-                Modifica = false;
+                if (!e.Cancel) Modifica = false;
             }
             else if (DockTabGlobale.SelectedIndex != e.NewIndex && DockTabGlobale.SelectedIndex == 3 && Modifica)
             {
@@ -182,7 +182,7 @@ namespace Easy_HVSR
                         Buffer = xp.HV.Clona();
                     }
                 }
-                Modifica = false;
+                if (!e.Cancel) Modifica = false;
             }
             else if (DockTabGlobale.SelectedIndex != e.NewIndex && DockTabGlobale.SelectedIndex == 4 && Modifica)
             {
@@ -205,7 +205,7 @@ namespace Easy_HVSR
                 {
                     Buffer = xp.HV.Clona();
                 }
-                Modifica = false;
+                if (!e.Cancel) Modifica = false;
             }
 
             if (e.NewIndex == 2 && xp.HV._TracceInput._Registrazioni == null)

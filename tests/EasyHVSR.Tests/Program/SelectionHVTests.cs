@@ -83,6 +83,11 @@ namespace EasyHVSR.Tests
                 Assert.Equal(15, Griglia(f, "flexGridControlHostSelezioneManuale1").Rows.Count);
                 // The trace and one rectangle a window on each trace chart.
                 Assert.Equal(15, Campo<Chart2D>(f, "ChartNS").ChartGroups.Group0.ChartData.SeriesList.Count);
+                // Cancel to "accept the changes?" stays on the tab with the changes still pending.
+                using (ExportTests.Dialoghi d = new ExportTests.Dialoghi { Risposta = DialogResult.Cancel })
+                    Scheda(f, 3);
+                Assert.Equal(2, Campo<C1.Win.Command.C1DockingTab>(f, "DockTabGlobale").SelectedIndex);
+                Assert.True(Campo<bool>(f, "Modifica"));
                 Clic(f, "inputButtonApplicaTabSelezione_Click");
 
                 // The spectral tab computes the H/V it finds missing.
