@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
+using System.Runtime.Serialization;
 using System.Runtime.Serialization.Formatters.Binary;
 using System.Collections;
 using NumeriComplessi;
@@ -279,6 +280,7 @@ namespace Easy_HVSR
                 if (file == null) return false;
 
                 BinaryFormatter formatterDeserializzazione = new BinaryFormatter();
+                formatterDeserializzazione.Binder = new BinderProgettoLegacy();
                 Istanza = getNewIstance();
                 Istanza = (cProgetto)formatterDeserializzazione.Deserialize(file);
                 Istanza.ConfigurazioneProgetto.Salvato = true;
@@ -295,6 +297,40 @@ namespace Easy_HVSR
             }
 
             return true;
+        }
+
+        // Limita i tipi leggibili dal formato binario a quelli del progetto.
+        private sealed class BinderProgettoLegacy : SerializationBinder
+        {
+            public override Type BindToType(string assemblyName, string typeName)
+            {
+                Type t = Type.GetType(typeName + ", " + assemblyName, false);
+                if (t == null || !Ammesso(t))
+                    throw new SerializationException("Tipo non ammesso: " + typeName);
+                return t;
+            }
+
+            static bool Ammesso(Type t)
+            {
+                if (t.IsArray) return Ammesso(t.GetElementType());
+                if (t.IsGenericType && !t.IsGenericTypeDefinition)
+                {
+                    foreach (Type arg in t.GetGenericArguments())
+                        if (!Ammesso(arg)) return false;
+                    t = t.GetGenericTypeDefinition();
+                }
+                if (t.IsPrimitive || t.IsEnum || t == typeof(string) || t == typeof(decimal)
+                    || t == typeof(DateTime) || t == typeof(TimeSpan)) return true;
+                var asm = t.Assembly;
+                if (asm == typeof(cProgetto).Assembly || asm == typeof(HVInversion.cHV).Assembly
+                    || asm == typeof(Complesso).Assembly) return true;
+                if (t == typeof(Bitmap) || t == typeof(ArrayList) || t == typeof(List<>)
+                    || t == typeof(Dictionary<,>) || t == typeof(KeyValuePair<,>) || t == typeof(Nullable<>)) return true;
+                string n = t.FullName;
+                return n == "System.Collections.Generic.GenericEqualityComparer`1"
+                    || n == "System.Collections.Generic.ObjectEqualityComparer`1"
+                    || n == "System.Collections.Generic.EnumEqualityComparer`1";
+            }
         }
 
         public static void setMaxUndoNumber(int n)
