@@ -93,7 +93,8 @@ namespace Easy_HVSR
                     file = System.IO.File.Open(ofdLogo.FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read);
 
                     // carico il logo nel mio controllo
-                    inputImage1.Image = Image.FromStream(file);
+                    using (Image letto = Image.FromStream(file))
+                        inputImage1.Image = new Bitmap(letto);
 
                     file.Close();
 
