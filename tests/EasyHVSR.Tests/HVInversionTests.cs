@@ -60,6 +60,21 @@ namespace EasyHVSR.Tests
             Assert.True(hv.HV());
             Assert.InRange(hv.f0, 1.85, 2.2);
             Assert.True(hv.MaxHV > 4);
+
+            // Konno-Ohmachi from 0.05 Hz: the band of the first point starts at 0 Hz.
+            hv.StatoOggetto.f_min = 0.05;
+            cPulizia.ImpostaLisciamento(eTipoLisciamento.Konno_Ohmachi);
+            try
+            {
+                Assert.True(hv.AnalisiSpettrale(15, 0.05, 0.15, 0.1));
+            }
+            finally
+            {
+                cPulizia.ImpostaLisciamento(eTipoLisciamento.Triangolare);
+            }
+            Assert.True(hv.HV());
+            Assert.DoesNotContain(hv._HVA, double.IsNaN);
+            Assert.InRange(hv.f0, 1.85, 2.2);
         }
 
         [Fact]

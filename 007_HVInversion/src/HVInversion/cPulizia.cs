@@ -510,6 +510,8 @@ namespace HVInversion
                     // Raising f1/fut to the power konno inside the log gives konno·log10(f1/fut).
                     // At f1 = fut this is 0/0 = NaN, which the check below replaces with 1.
                     peso = Math.Pow(Math.Sin(Math.Log10(Math.Pow(f1 / fut, konno))) / Math.Log10(Math.Pow(f1 / fut, konno)), 4);
+                    if (double.IsNaN(peso))
+                        peso = (f1 <= 0 && konno > 0) ? 0 : 1;
                     switch (taper == 0)
                     {
                         case true:
@@ -536,7 +538,10 @@ namespace HVInversion
                     f1 += df;
                     p++;
                 }
-                // There is no zero guard here, so an empty band gives 0/0.
+                // An empty or zero-weight band would otherwise divide by zero; the point then
+                // stays 0.
+                if (deno == 0)
+                    deno = 1;
                 L[j] /= deno;
             }
             return L;
@@ -607,6 +612,8 @@ namespace HVInversion
                     f1 += df;
                     p++;
                 }
+                if (deno == 0)
+                    deno = 1;
                 L[j] /= deno;
             }
             return L;
@@ -666,8 +673,9 @@ namespace HVInversion
                     f1 += df;
                     p++;
                 }
-                // p counts the bins summed. An empty band leaves p = 0 and the result NaN.
-                L[j] /= p;
+                // p counts the bins summed. An empty band leaves p = 0 and the point at 0.
+                if (p > 0)
+                    L[j] /= p;
             }
 
             return L;
