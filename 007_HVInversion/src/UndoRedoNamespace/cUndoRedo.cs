@@ -11,19 +11,19 @@ namespace UndoRedoNamespace
         /// <summary>
         /// Lista di oggetti clonati nella posizione di undo
         /// </summary>
-        private static List<object> UndoOggettiClonati;
+        private static List<object> UndoOggettiClonati = new List<object>();
         /// <summary>
         /// Lista di oggetti clonati nella posizione di redo
         /// </summary>
-        private static List<object> RedoOggettiClonati;
+        private static List<object> RedoOggettiClonati = new List<object>();
         /// <summary>
         /// Lista di oggetti riferimento nella posizione di undo
         /// </summary>
-        private static List<object> UndoOggettiRiferimento;
+        private static List<object> UndoOggettiRiferimento = new List<object>();
         /// <summary>
         /// Lista di oggetti riferimento nella posizione di redo
         /// </summary>
-        private static List<object> RedoOggettiRiferimento;
+        private static List<object> RedoOggettiRiferimento = new List<object>();
         /// <summary>
         /// Aggiunge una modifica, puntando l'oggetto riferimento al clone
         /// </summary>
@@ -31,15 +31,8 @@ namespace UndoRedoNamespace
         /// <param name="Clone">Clone dell'oggetto</param>
         public static void AggiungiModifica(object Oggetto, object Clone)
         {
-            // All four lists are created only here, so Undo, Redo, the properties and
-            // AzzeraModifiche throw NullReferenceException if called before the first change.
-            if (UndoOggettiClonati == null)
-            {
-                UndoOggettiClonati = new List<object>();
-                UndoOggettiRiferimento = new List<object>();
-                RedoOggettiClonati = new List<object>();
-                RedoOggettiRiferimento = new List<object>();
-            }
+            // All four lists are created with the class, so Undo, Redo, the properties and
+            // AzzeraModifiche can be called before the first change.
             // Both lists must grow together so a clone and its object keep the same index.
             UndoOggettiClonati.Add(Clone);
             UndoOggettiRiferimento.Add(Oggetto);
