@@ -372,7 +372,7 @@ public class Class_Aggiornamenti_SenzaClickOnce
         try
         {
             WebRequest request = WebRequest.Create(URL);
-            WebResponse respons = request.GetResponse();
+            request.GetResponse().Close();
         }
         catch (Exception exc)
         {
