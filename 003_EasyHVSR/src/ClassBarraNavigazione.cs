@@ -45,15 +45,15 @@ public static class ClassBarraNavigazione
         }
         try
         {
-            string A;
-            A = ((RibbonTextBox)sender).Text.Replace(Constants.vbCr, "").Replace(Constants.vbLf, "").Trim().Replace(">", "");
-            A = A.Replace("<", "");
-            A = A.Trim();
-            A = A.Replace("http://", "");
-            A = A.ToUpper();
-            // A non-empty A left after the switch falls through to the generic WWW/?/single-letter
-            // handling below. Recognised commands clear A to stop that.
-            switch (A ?? "")
+            string comando;
+            comando = ((RibbonTextBox)sender).Text.Replace(Constants.vbCr, "").Replace(Constants.vbLf, "").Trim().Replace(">", "");
+            comando = comando.Replace("<", "");
+            comando = comando.Trim();
+            comando = comando.Replace("http://", "");
+            comando = comando.ToUpper();
+            // A non-empty comando left after the switch falls through to the generic WWW/?/single-letter
+            // handling below. Recognised commands clear comando to stop that.
+            switch (comando ?? "")
             {
                 case "EXCEL":
                 case "NOTEPAD":
@@ -62,8 +62,8 @@ public static class ClassBarraNavigazione
                 case "MSPAINT":
                 case "WORD":
                     {
-                        Program.ApriShell(A);
-                        A = "";
+                        Program.ApriShell(comando);
+                        comando = "";
                         break;
                     }
 
@@ -71,21 +71,21 @@ public static class ClassBarraNavigazione
                 case "HELP":
                     {
                         Program.ApriShell(HelpFile);
-                        A = "";
+                        comando = "";
                         break;
                     }
 
                 case "F1":
                     {
                         SendKeys.Send("{F1}");
-                        A = "";
+                        comando = "";
                         break;
                     }
 
                 case "ONLINE":
                 case "FAQ":
                     {
-                        // A is not cleared here, so "ONLINE" and "FAQ" also reach the checks after
+                        // comando is not cleared here, so "ONLINE" and "FAQ" also reach the checks after
                         // the switch. Neither contains WWW or ends in "?", so nothing more
                         // happens.
                         Program.ApriShell("http://www.vendor.example/");
@@ -111,11 +111,11 @@ public static class ClassBarraNavigazione
                 case "TRISPACE":
                 case "STRATIGRAPHER":
                     {
-                        // A is cleared only when a sibling program was found and launched.
+                        // comando is cleared only when a sibling program was found and launched.
                         // Otherwise the name goes through the generic checks below.
-                        if (BarraStato_ExcuteProgramm(A) == 1)
+                        if (BarraStato_ExcuteProgramm(comando) == 1)
                         {
-                            A = "";
+                            comando = "";
                         }
 
                         break;
@@ -133,8 +133,8 @@ public static class ClassBarraNavigazione
                             I += 1;
                         }
 
-                        Easy_HVSR.FMain CVTYPE = (Easy_HVSR.FMain)Application.OpenForms[I];
-                        CVTYPE.ApriProgetto("", "");
+                        Easy_HVSR.FMain principale = (Easy_HVSR.FMain)Application.OpenForms[I];
+                        principale.ApriProgetto("", "");
 
                         break;
                     }
@@ -150,30 +150,30 @@ public static class ClassBarraNavigazione
                             I += 1;
                         }
 
-                        Easy_HVSR.FMain CVTYPE = (Easy_HVSR.FMain)Application.OpenForms[I];
-                        CVTYPE.SalvaProgetto("");
+                        Easy_HVSR.FMain principale = (Easy_HVSR.FMain)Application.OpenForms[I];
+                        principale.SalvaProgetto("");
 
                         break;
                     }
 
             }
 
-            if (A == "")
+            if (comando == "")
             {
                 return;
             }
 
-            if (A.Contains("WWW"))
+            if (comando.Contains("WWW"))
             {
-                Program.ApriShell("http://" + A);
+                Program.ApriShell("http://" + comando);
             }
-            else if (A.EndsWith("?"))
+            else if (comando.EndsWith("?"))
             {
                 Program.ApriShell(HelpFile);
             }
-            else if (A.Length == 1)
+            else if (comando.Length == 1)
             {
-                SendKeys.Send("^" + A.ToLower());
+                SendKeys.Send("^" + comando.ToLower());
             }
 
         }
@@ -196,82 +196,82 @@ public static class ClassBarraNavigazione
             return;
         }
 
-        string A = "";
-        var B = ((RibbonTextBox)sender).Text.Trim();
+        string completamento = "";
+        var digitato = ((RibbonTextBox)sender).Text.Trim();
         // Matching is case-sensitive on the trimmed text. Uppercase fragments such as "LOAD" are
         // not completed.
-        if (B.Contains("www.vend"))
+        if (digitato.Contains("www.vend"))
         {
-            A = "www.vendor.example?";
+            completamento = "www.vendor.example?";
         }
-        else if (B.Contains("www.goog"))
+        else if (digitato.Contains("www.goog"))
         {
-            A = "www.google.com";
+            completamento = "www.google.com";
         }
-        else if (B.Contains("spl"))
+        else if (digitato.Contains("spl"))
         {
-            A = "Splash";
+            completamento = "Splash";
         }
-        else if (B.Contains("@"))
+        else if (digitato.Contains("@"))
         {
-            A = "info@vendor.example?";
+            completamento = "info@vendor.example?";
         }
-        else if (B.Contains("vendor p"))
+        else if (digitato.Contains("vendor p"))
         {
-            A = "vendor ps";
+            completamento = "vendor ps";
         }
-        else if (B.Contains("tri"))
+        else if (digitato.Contains("tri"))
         {
-            A = "TRISPACE";
+            completamento = "TRISPACE";
         }
-        else if (B.Contains("load"))
+        else if (digitato.Contains("load"))
         {
-            A = "LOADCAP";
+            completamento = "LOADCAP";
         }
-        else if (B.Contains("md"))
+        else if (digitato.Contains("md"))
         {
-            A = "MDC";
+            completamento = "MDC";
         }
-        else if (B.Contains("sl"))
+        else if (digitato.Contains("sl"))
         {
-            A = "SLOPE";
+            completamento = "SLOPE";
         }
-        else if (B.Contains("spw"))
+        else if (digitato.Contains("spw"))
         {
-            A = "SPW";
+            completamento = "SPW";
         }
-        else if (B.Contains("srt"))
+        else if (digitato.Contains("srt"))
         {
-            A = "SRTM";
+            completamento = "SRTM";
         }
-        else if (B.Contains("online"))
+        else if (digitato.Contains("online"))
         {
-            A = "VENDOR ONLINE";
+            completamento = "VENDOR ONLINE";
         }
-        else if (B.Contains("gfa"))
+        else if (digitato.Contains("gfa"))
         {
-            A = "GFAS";
+            completamento = "GFAS";
         }
-        else if (B.Contains("cv"))
+        else if (digitato.Contains("cv"))
         {
-            A = "CVSOIL";
+            completamento = "CVSOIL";
         }
 
         // Setting Text raises TextChanged again. The completed value either matches its own
         // fragment again or matches nothing, so the text settles.
-        if (Strings.Len(A) > 0)
+        if (Strings.Len(completamento) > 0)
         {
-            ((RibbonTextBox)sender).Text = A;
+            ((RibbonTextBox)sender).Text = completamento;
         }
 
     }
 
     /// <summary>
-    /// Returns 1 when a registered program whose file name (without extension) equals A, ignoring
+    /// Returns 1 when a registered program whose file name (without extension) equals programma, ignoring
     /// case, was found and launched. Otherwise it returns 0, including when nothing matched and the
     /// path is empty.
     /// </summary>
-    public static int BarraStato_ExcuteProgramm(string A)
+    public static int BarraStato_ExcuteProgramm(string programma)
     {
         try
         {
@@ -279,7 +279,7 @@ public static class ClassBarraNavigazione
             ClassBarraNavigazioneSetup S = ClassBarraNavigazioneSetup.getInstance();
             for (int I = 0; I < S.getProgrammi().Count; I++)
             {
-                if (S.getProgrammi()[I].Nome.ToUpper() == A.ToUpper())
+                if (S.getProgrammi()[I].Nome.ToUpper() == programma.ToUpper())
                 {
                     prog_Path = S.getProgrammi()[I].path;
                     break;
