@@ -107,7 +107,6 @@ internal static class Program
             smtpClient.Credentials = new NetworkCredential("<SMTP_USER>", "<SMTP_PASSWORD>");
             smtpClient.Port = 587;
             smtpClient.Host = "203.0.113.10";
-            mail = new MailMessage();
             mail.From = new MailAddress(mailFrom);
             mail.To.Add(mailTo);
             mail.Subject = mailSubject;

@@ -65,7 +65,6 @@ namespace Easy_HVSR
                 mailClient.Port = 25;
                 mailClient.Host = "mail.vendor.example";
 
-                msgMail = new MailMessage();
                 // MailAddress throws on an empty or malformed sender. C1TextBoxDa is read-only
                 // with no default, so the caller must fill it before showing the dialog.
                 msgMail.From = new MailAddress(C1TextBoxDa.Text);
