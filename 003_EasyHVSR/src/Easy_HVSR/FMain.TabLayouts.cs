@@ -131,7 +131,6 @@ namespace Easy_HVSR
                             Buffer.buffer = null;
                             cHV.Interrompi = false;
                         }
-                //MOD06
                 if (Buffer.Stratigrafia != null && Buffer.Stratigrafia.Strati != null && Buffer.Stratigrafia.Strati.Length > 0)
                 {
                     ConfigurazioneSpettroHV();
@@ -378,7 +377,6 @@ namespace Easy_HVSR
             tableLayoutPanel1.RowStyles[0].Height = 0;
             tableLayoutPanel1.RowStyles[1].Height = 0;
             tableLayoutPanel1.RowStyles[2].Height = 0;
-            //MOD06
             tableLayoutPanel1.RowStyles[3].Height = Buffer.Stratigrafia.Strati != null && Buffer.Stratigrafia.Strati.Length > 0 ? 33 : 0;
             tableLayoutPanel1.RowStyles[4].Height = 35;
             tableLayoutPanel1.RowStyles[5].Height = Buffer.Stratigrafia.Strati != null && Buffer.Stratigrafia.Strati.Length > 0 ? 0 : 33;
