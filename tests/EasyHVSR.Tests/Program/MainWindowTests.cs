@@ -1,5 +1,4 @@
 using System.Linq;
-using System.Reflection;
 using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using Easy_HVSR;
@@ -28,7 +27,7 @@ namespace EasyHVSR.Tests
                 Assert.True(Campo<Control>(f, "PannelloGrafici").Contains(t));
 
                 Regex id = new Regex(@"^\d{3,5}\D");
-                var testi = typeof(FMain).GetFields(BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public)
+                var testi = typeof(FMain).GetFields(Tutti)
                     .Where(c => typeof(C1.Win.Ribbon.RibbonItem).IsAssignableFrom(c.FieldType))
                     .Select(c => (C1.Win.Ribbon.RibbonItem)c.GetValue(f))
                     .Where(i => i != null && i.Text != null)

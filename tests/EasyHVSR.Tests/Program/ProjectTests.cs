@@ -4,7 +4,6 @@ using System.Drawing;
 using System.Globalization;
 using System.IO;
 using System.Linq;
-using System.Reflection;
 using System.Threading;
 using System.Windows.Forms;
 using Easy_HVSR;
@@ -36,11 +35,6 @@ namespace EasyHVSR.Tests
         {
             Environment.SetEnvironmentVariable("XDG_DATA_HOME", xdg);
             Directory.Delete(cartella, true);
-        }
-
-        private static FieldInfo Campo(Type t, string nome)
-        {
-            return t.GetField(nome, BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public);
         }
 
         [Fact]
@@ -122,14 +116,14 @@ namespace EasyHVSR.Tests
             }
             using (FMain f = new FMain(new string[0]))
             {
-                cConfigurazioneApplicazione conf = (cConfigurazioneApplicazione)Campo(typeof(FMain), "Configurazione").GetValue(f);
+                cConfigurazioneApplicazione conf = Campo<cConfigurazioneApplicazione>(f, "Configurazione");
                 conf.MaxNumeroFilesRecenti = 3;
                 f.ModificaCofigurazione(conf);
                 for (int i = 0; i < 3; i++) Chiama(f, "AggiungiFileRecente", file[i]);
 
                 // The list of the application menu: pin the oldest file.
                 Chiama(f, "RibbonBottone_DropDown", null, EventArgs.Empty);
-                C1.Win.Ribbon.RibbonApplicationMenu menu = (C1.Win.Ribbon.RibbonApplicationMenu)Campo(typeof(FMain), "RibbonBottone").GetValue(f);
+                C1.Win.Ribbon.RibbonApplicationMenu menu = Campo<C1.Win.Ribbon.RibbonApplicationMenu>(f, "RibbonBottone");
                 C1.Win.Ribbon.RibbonToggleButton pin = menu.RightPaneItems.OfType<C1.Win.Ribbon.RibbonListItem>()
                     .Where(x => x.ToolTip == file[0]).SelectMany(x => x.Items.OfType<C1.Win.Ribbon.RibbonToggleButton>()).Single();
                 pin.Pressed = true;
@@ -139,8 +133,8 @@ namespace EasyHVSR.Tests
             }
             using (FMain f = new FMain(new string[0]))
             {
-                Assert.Equal(new List<string> { file[3], file[2], file[0] }, (List<string>)Campo(typeof(FMain), "Recenti").GetValue(f));
-                Assert.Equal(new List<bool> { false, false, true }, (List<bool>)Campo(typeof(FMain), "RecentiPinned").GetValue(f));
+                Assert.Equal(new List<string> { file[3], file[2], file[0] }, Campo<List<string>>(f, "Recenti"));
+                Assert.Equal(new List<bool> { false, false, true }, Campo<List<bool>>(f, "RecentiPinned"));
             }
         }
 
@@ -150,17 +144,16 @@ namespace EasyHVSR.Tests
             using (FMain f = new FMain(new string[0]))
             using (fOpzioni o = new fOpzioni(f))
             {
-                Type t = typeof(fOpzioni);
-                ((C1.Win.InputPanel.InputComboBox)Campo(t, "inputComboBoxStaz").GetValue(o)).SelectedIndex = 4;
-                ((C1.Win.InputPanel.InputNumericBox)Campo(t, "inputNumericBoxUndo").GetValue(o)).Value = 25;
-                t.GetMethod("inputNumericBoxUndo_Validated", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(o, new object[] { null, EventArgs.Empty });
+                Campo<C1.Win.InputPanel.InputComboBox>(o, "inputComboBoxStaz").SelectedIndex = 4;
+                Campo<C1.Win.InputPanel.InputNumericBox>(o, "inputNumericBoxUndo").Value = 25;
+                Chiama(o, "inputNumericBoxUndo_Validated", null, EventArgs.Empty);
                 // The swatch of the H/V curve, as the colour dialog leaves it.
-                t.GetMethod("setColore", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(o, new object[] { Campo(t, "panelControlHost10").GetValue(o), Color.Lime });
-                t.GetMethod("c1ButtonOK_Click", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(o, new object[] { null, EventArgs.Empty });
+                Chiama(o, "setColore", Campo<object>(o, "panelControlHost10"), Color.Lime);
+                Chiama(o, "c1ButtonOK_Click", null, EventArgs.Empty);
             }
             using (FMain f = new FMain(new string[0]))
             {
-                cConfigurazioneApplicazione conf = (cConfigurazioneApplicazione)Campo(typeof(FMain), "Configurazione").GetValue(f);
+                cConfigurazioneApplicazione conf = Campo<cConfigurazioneApplicazione>(f, "Configurazione");
                 Assert.Equal((ColorSetEnum)5, conf.ColoriMappaStazionarieta);
                 Assert.Equal(25, conf.MaxUndoNumber);
                 Assert.Equal(Color.Lime.ToArgb(), conf.ColoreHV.ToArgb());
@@ -174,8 +167,8 @@ namespace EasyHVSR.Tests
             using (FMain f = new FMain(new string[0]))
             {
                 cProgetto xp = cProgetto.getNewIstance();
-                Campo(typeof(FMain), "xp").SetValue(f, xp);
-                Campo(typeof(FMain), "Modifica").SetValue(f, true);
+                Imposta(f, "xp", xp);
+                Imposta(f, "Modifica", true);
                 List<Form> prima = Application.OpenForms.Cast<Form>().ToList();
 
                 // Answers "Salvare i dati prima di chiudere l'applicazione?" with Yes.

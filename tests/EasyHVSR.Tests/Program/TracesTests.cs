@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.Globalization;
 using System.IO;
 using System.Linq;
-using System.Reflection;
 using System.Text;
 using System.Windows.Forms;
 using C1.Win.InputPanel;
@@ -23,7 +22,6 @@ namespace EasyHVSR.Tests
     /// </summary>
     public class TracesTests : IDisposable
     {
-        private const BindingFlags Membri = BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public;
         private readonly string cartella = Path.Combine(Path.GetTempPath(), "tracce_" + Guid.NewGuid().ToString("N"));
         private readonly List<string> finestre = new List<string>();
 
@@ -36,11 +34,6 @@ namespace EasyHVSR.Tests
         public void Dispose()
         {
             Directory.Delete(cartella, true);
-        }
-
-        private static object Campo(object o, string nome)
-        {
-            return o.GetType().GetField(nome, Membri).GetValue(o);
         }
 
         private static IEnumerable<Control> Controlli(Control c)
@@ -90,8 +83,8 @@ namespace EasyHVSR.Tests
                 }
                 else
                 {
-                    Button no = Controlli(f).OfType<Button>().FirstOrDefault(b => b.DialogResult == risposta || b.Text == risposta.ToString());
-                    if (no != null) no.PerformClick();
+                    Button bottone = Controlli(f).OfType<Button>().FirstOrDefault(b => b.DialogResult == risposta || b.Text == risposta.ToString());
+                    if (bottone != null) bottone.PerformClick();
                     else f.Close();
                 }
             };
@@ -110,11 +103,11 @@ namespace EasyHVSR.Tests
         private FMain Principale()
         {
             FMain f = new FMain(new string[0]);
-            typeof(FMain).GetField("xp", Membri).SetValue(f, cProgetto.getIstance());
+            typeof(FMain).GetField("xp", Tutti).SetValue(f, cProgetto.getIstance());
             Rispondendo(() =>
             {
                 Chiama(f, "NuovoProgetto");
-                ((C1.Win.Command.C1DockingTab)Campo(f, "DockTabGlobale")).SelectedIndex = 1;
+                Campo<C1.Win.Command.C1DockingTab>(f, "DockTabGlobale").SelectedIndex = 1;
             }, null);
             finestre.Clear();
             return f;
@@ -123,17 +116,17 @@ namespace EasyHVSR.Tests
         /// <summary>Presses a button of the import window.</summary>
         private static void Premi(ImportaDialog d, string bottone)
         {
-            ((Button)Campo(d, bottone)).PerformClick();
+            Campo<Button>(d, bottone).PerformClick();
         }
 
         /// <summary>Enters a numeric box of the import window, types text in it and leaves it.</summary>
         private static void Digita(ImportaDialog d, string box, string testo)
         {
-            TextBox t = (TextBox)typeof(InputComponent).GetField("View", Membri).GetValue(Campo(d, box));
-            typeof(Control).GetMethod("OnEnter", Membri).Invoke(t, new object[] { EventArgs.Empty });
+            TextBox t = (TextBox)typeof(InputComponent).GetField("View", Tutti).GetValue(Campo<object>(d, box));
+            typeof(Control).GetMethod("OnEnter", Tutti).Invoke(t, new object[] { EventArgs.Empty });
             t.Text = testo;
-            typeof(Control).GetMethod("OnValidating", Membri).Invoke(t, new object[] { new System.ComponentModel.CancelEventArgs() });
-            typeof(Control).GetMethod("OnValidated", Membri).Invoke(t, new object[] { EventArgs.Empty });
+            typeof(Control).GetMethod("OnValidating", Tutti).Invoke(t, new object[] { new System.ComponentModel.CancelEventArgs() });
+            typeof(Control).GetMethod("OnValidated", Tutti).Invoke(t, new object[] { EventArgs.Empty });
         }
 
         private static sTraccia[] Registrazioni(FMain f)
@@ -144,7 +137,7 @@ namespace EasyHVSR.Tests
         /// <summary>The samples drawn on a trace chart.</summary>
         private static double[] Disegnata(FMain f, string grafico)
         {
-            DataArray2D y = ((Chart2D)Campo(f, grafico)).ChartGroups.Group0.ChartData.SeriesList[0].Y;
+            DataArray2D y = Campo<Chart2D>(f, grafico).ChartGroups.Group0.ChartData.SeriesList[0].Y;
             return Enumerable.Range(0, y.Count).Select(i => y[i]).ToArray();
         }
 
@@ -273,14 +266,14 @@ namespace EasyHVSR.Tests
                 Assert.Equal(Traccia(0, 200), r[1].Traccia);
                 Assert.Equal(Traccia(1, 200), r[2].Traccia);
                 Assert.All(r, t => Assert.Equal(200, t.FrequenzaCampionamento));
-                Assert.Equal(200m, ((InputNumericBox)Campo(f, "inputNumericBoxFrequenzaCampionamento")).Value);
+                Assert.Equal(200m, Campo<InputNumericBox>(f, "inputNumericBoxFrequenzaCampionamento").Value);
                 Assert.Equal(r[0].Traccia, Disegnata(f, "ChartNS"));
                 Assert.Equal(r[2].Traccia, Disegnata(f, "ChartUD"));
                 // The three charts share the chart area.
-                TableLayoutPanel t = (TableLayoutPanel)Campo(f, "tableLayoutPanel1");
+                TableLayoutPanel t = Campo<TableLayoutPanel>(f, "tableLayoutPanel1");
                 t.PerformLayout();
-                Assert.All(new[] { "ChartNS", "ChartEO", "ChartUD" }, c => Assert.InRange(((Control)Campo(f, c)).Parent.Height, t.Height / 4, t.Height / 3 + 1));
-                C1.Win.FlexGrid.C1FlexGrid grid = (C1.Win.FlexGrid.C1FlexGrid)((InputControlHost)Campo(f, "flexGridControlHostDatiGenerali1")).Control;
+                Assert.All(new[] { "ChartNS", "ChartEO", "ChartUD" }, c => Assert.InRange(Campo<Control>(f, c).Parent.Height, t.Height / 4, t.Height / 3 + 1));
+                C1.Win.FlexGrid.C1FlexGrid grid = (C1.Win.FlexGrid.C1FlexGrid)Campo<InputControlHost>(f, "flexGridControlHostDatiGenerali1").Control;
                 Assert.Equal(201, grid.Rows.Count);
                 Assert.Equal(Campione(2, 199), Convert.ToDouble(grid[200, 1]));
             }
@@ -300,7 +293,7 @@ namespace EasyHVSR.Tests
 
                 Rispondendo(f.CaricaTracce, fn, new[] { 1, 2, 3 }, 100);
 
-                Assert.Same(((cProgetto)Campo(f, "xp")).HV, f.Buffer);
+                Assert.Same(Campo<cProgetto>(f, "xp").HV, f.Buffer);
                 Assert.Equal(Traccia(0, 50), Registrazioni(f)[0].Traccia);
             }
         }
@@ -369,7 +362,7 @@ namespace EasyHVSR.Tests
 
                 Assert.Equal(new[] { "DialogForm", "MessageBoxForm", "ImportaDialog" }, finestre);
                 double massimo = Registrazioni(f).Max(t => t.Traccia.Max(Math.Abs));
-                Assert.Equal(massimo, ((Chart2D)Campo(f, "ChartNS")).ChartArea.AxisY.Max, 6);
+                Assert.Equal(massimo, Campo<Chart2D>(f, "ChartNS").ChartArea.AxisY.Max, 6);
             }
         }
 
@@ -388,9 +381,9 @@ namespace EasyHVSR.Tests
             {
                 Rispondendo(() => dialogo.FinstraDialogo(fn, ref tracce, ref unita, ref freq), null, importa: d =>
                 {
-                    ((InputNumericBox)Campo(d, "inputNumericBoxPrimaRiga")).Value = 2;
-                    ((InputNumericBox)Campo(d, "inputNumericBox2")).Value = 2;
-                    InputComboBox sep = (InputComboBox)Campo(d, "inputComboBox1");
+                    Campo<InputNumericBox>(d, "inputNumericBoxPrimaRiga").Value = 2;
+                    Campo<InputNumericBox>(d, "inputNumericBox2").Value = 2;
+                    InputComboBox sep = Campo<InputComboBox>(d, "inputComboBox1");
                     sep.SelectedIndex = sep.Items.ToList().FindIndex(o => o.Text == separatore);
                     Premi(d, "c1Button3");
                     Digita(d, "inputNumericBox7", "50");
@@ -430,7 +423,7 @@ namespace EasyHVSR.Tests
         private FMain Gated(string metodo, string fn, int[] ordine)
         {
             FMain f = Principale();
-            ((OpenFileDialog)Campo(f, "ofdTracce")).FileName = fn;
+            Campo<OpenFileDialog>(f, "ofdTracce").FileName = fn;
             Rispondendo(() => Assert.True((bool)Chiama(f, metodo, Cursors.Default)), fn, ordine);
             return f;
         }
@@ -522,11 +515,11 @@ namespace EasyHVSR.Tests
         {
             using (FMain f = Principale())
             {
-                Button b = (Button)Campo(f, "CollapseButton");
-                SplitContainer s = (SplitContainer)Campo(f, "ContenitoreSplitGlobale");
-                for (Control c = b; c != null; c = c.Parent) Assert.NotSame(Campo(f, "panel1"), c);
+                Button b = Campo<Button>(f, "CollapseButton");
+                SplitContainer s = Campo<SplitContainer>(f, "ContenitoreSplitGlobale");
+                for (Control c = b; c != null; c = c.Parent) Assert.NotSame(Campo<object>(f, "panel1"), c);
 
-                typeof(Button).GetMethod("OnClick", Membri).Invoke(b, new object[] { EventArgs.Empty });
+                typeof(Button).GetMethod("OnClick", Tutti).Invoke(b, new object[] { EventArgs.Empty });
                 Assert.Equal(25, s.SplitterDistance);
             }
         }
