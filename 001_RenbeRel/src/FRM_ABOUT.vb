@@ -55,6 +55,7 @@ Friend Class FRM_ABOUT
         s(6) = ACTIVATIONCODE_RES & sep & licenzaGPA_WP.ActivationCode
         s(7) = ACTIVATION_DATE_RES & sep & licenzaGPA_WP.Activationdate
 
+        FlatEdit1.Text = ""
         For i = 0 To 7
             If Len(s(i)) > 0 Then
                 FlatEdit1.Text = FlatEdit1.Text & s(i) & vbCrLf
@@ -154,10 +155,19 @@ Friend Class FRM_ABOUT
         ' modelessly.
         If modal_Renamed = 1 Then
             frm.ShowDialog()
+            frm.Dispose()
         Else
+            AddHandler frm.VisibleChanged, AddressOf AboutForm_VisibleChanged
             frm.Show()
         End If
 
+    End Sub
+
+    Private Sub AboutForm_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim f As System.Windows.Forms.Form = DirectCast(sender, System.Windows.Forms.Form)
+        If Not f.Visible AndAlso Not f.IsDisposed Then
+            f.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf f.Dispose))
+        End If
     End Sub
 
     Private Sub FRM_ABOUT_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
