@@ -108,7 +108,7 @@ Namespace Fenritix
     Sub estrai(ByVal Fname As String)
         ' A missing file returns silently and leaves every field at its constructor default.
         If Not IO.File.Exists(Fname) Then Exit Sub
-        Dim StreamR As New IO.StreamReader(Fname)
+        Using StreamR As New IO.StreamReader(Fname)
         ' The company line is kept verbatim, without removing "=".
         _nomeCompagnia = StreamR.ReadLine
         _nStrumento = GetLine(StreamR.ReadLine)
@@ -148,7 +148,7 @@ Namespace Fenritix
                 Tracce(k).Samples(j) = Utility.ClassUtility.ValR(StreamR.ReadLine)
             Next
         Next
-        StreamR.Close()
+        End Using
     End Sub
 
 
