@@ -9,7 +9,7 @@ Friend NotInheritable Class Fnv1aHasher
         If s IsNot Nothing Then
             For i As Integer = 0 To s.Length - 1
                 ' XOR each UTF-16 unit before multiplying; this order is FNV-1a.
-                hash = (CUInt(AscW(s(i))) Xor hash) * p
+                hash = CUInt((CULng(CUInt(AscW(s(i))) Xor hash) * CULng(p)) And &HFFFFFFFFUL)
             Next
         End If
         Return hash
