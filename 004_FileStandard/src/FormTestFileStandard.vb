@@ -83,7 +83,7 @@ Public Class FormTestFileStandard
 
         TraceChart.ChartGroups(0).ChartType = Chart2DTypeEnum.XYPlot
 
-        Dim fnt = New Font("Tahoma", 10, FontStyle.Bold)
+        Static fnt As New Font("Tahoma", 10, FontStyle.Bold)
         TraceChart.ChartArea.Style.ForeColor = Color.DarkGray
         TraceChart.ChartArea.AxisX.Font = fnt
         ' Label matches the millisecond X arrays every caller passes.
@@ -112,7 +112,7 @@ Public Class FormTestFileStandard
     Private Sub SaveSegyButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveSegyButton.Click
         Dim Sfd As New SaveFileDialog
         Sfd.Filter = "All files|*.*"
-        If Sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If SegyFile IsNot Nothing AndAlso Sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Saves whatever the Segy button last loaded; the field is Nothing until then.
             SegyFile.ToFile(Sfd.FileName)
 
@@ -143,7 +143,7 @@ Public Class FormTestFileStandard
     Private Sub SaveSeg2Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveSeg2Button.Click
         Dim Sfd As New SaveFileDialog
         Sfd.Filter = "Seg2|*.SEG2"
-        If Sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If Seg2File IsNot Nothing AndAlso Sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Saves whatever the Seg2 button last loaded; the field is Nothing until then.
             Seg2File.ToFile(Sfd.FileName)
         End If
