@@ -37,7 +37,7 @@ Namespace SEG1
 		''' every field read after it.
 		''' </summary>
 		Public Sub Estrai(ByVal fname As String)
-			Dim reader As New BinaryReader(File.Open(fname, FileMode.Open, FileAccess.Read))
+			Using reader As New BinaryReader(File.Open(fname, FileMode.Open, FileAccess.Read))
 			Dim imonth As Integer = 0
 			Dim iday As Integer = 0
 			Dim iyear As Integer = 0
@@ -53,7 +53,7 @@ Namespace SEG1
 			' gives month 3, day 15, 14:30. A shorter record or an out-of-range value throws.
 			imonth = CInt(DateS(0) & DateS(1))
 			iday = CInt(DateS(2) & DateS(3))
-			iyear = CInt(DateS(4) & DateS(5))
+			iyear = System.Globalization.CultureInfo.InvariantCulture.Calendar.ToFourDigitYear(CInt(DateS(4) & DateS(5)))
 			ihr = CInt(DateS(6) & DateS(7))
 			imin = CInt(DateS(8) & DateS(9))
 			DateD = New Date(iyear, imonth, iday, ihr, imin, 0)
@@ -107,9 +107,9 @@ Namespace SEG1
 			Next
 			For J = 1 To NumberOcChannels
 				Dim ts As New ClassTracciaSeg2
-				' SampleRate goes back through ConvertFloat and is divided by 1000, so 500 becomes
+				' SampleRate is divided by 1000, so 500 becomes
 				' 0.5.
-				ts.SAMPLE_INTERVAL = ConvertFloat(SampleRate) / 1000
+				ts.SAMPLE_INTERVAL = SampleRate / 1000
 				ReDim ts.Samples(NumberOfSamples - 1)
 				' Samples come in groups of four, so NumberOfSamples must be a multiple of 4, or
 				' the last group indexes past the array.
@@ -118,7 +118,7 @@ Namespace SEG1
 				Next
 				Tracce.Add(ts)
 			Next
-			reader.Close()
+			End Using
 		End Sub
 
 		''' <summary>
@@ -205,6 +205,7 @@ Namespace SEG1
 				If c = "$" Then
 					c = Reader.ReadChar
 					If c = "$" Then Exit For
+					ret = ret & "$" & c
 				Else
 					ret = ret & c
 				End If
