@@ -139,7 +139,8 @@ Public Class ClassDRMSara
         Dim buff As Byte
 
         'get basic info
-        Dim b As New IO.BinaryReader(File.Open(fname, IO.FileMode.Open))
+        Dim b As New IO.BinaryReader(File.Open(fname, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read))
+        Try
         Dim UsefulInfo As String = ""
         Tracce = New List(Of ClassTracciaSeg2)
 
@@ -171,8 +172,11 @@ Public Class ClassDRMSara
                 Next
 
             Next
+            Exit While
         End While
+        Finally
         b.Close()
+        End Try
 
     End Sub
 End Class
