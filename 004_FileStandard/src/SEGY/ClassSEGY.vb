@@ -14,6 +14,7 @@ Public Class ClassSEGY
     ''' </summary>
     Public Sub Estrai(Fname As String)
         Dim Fs As FileStream = File.Open(Fname, FileMode.Open, FileAccess.Read)
+        Try
         Dim Br As BinaryReader
         Dim Buffer() As Byte
         Dim TextualFileHeaderTMP As String
@@ -53,7 +54,9 @@ Public Class ClassSEGY
             Dim TMP As New ClassTracciaSEGY(Br, Header.DataSampleFormatCode)
             Tracce.Add(TMP)
         Loop
+        Finally
         Fs.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -62,6 +65,7 @@ Public Class ClassSEGY
     ''' </summary>
     Public Sub ToFile(Fname As String)
         Dim Fs As FileStream = File.Open(Fname, FileMode.Create)
+        Try
         Dim Br As BinaryWriter
         Dim encoding As System.Text.ASCIIEncoding
         Dim idx As Int32
@@ -81,7 +85,9 @@ Public Class ClassSEGY
         For idy = 0 To Tracce.Count - 1
             Tracce(idy).ToFile(Br)
         Next
+        Finally
         Fs.Close()
+        End Try
     End Sub
 
 End Class
