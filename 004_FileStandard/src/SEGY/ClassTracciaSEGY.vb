@@ -159,9 +159,7 @@ Public Class ClassTracciaSEGY
     ''' or resizing any line shifts every field after it.
     ''' </summary>
     Public Sub Estrai(ByVal reader As BinaryReader, ByVal DataSampleFormatCode As Integer)
-        ' A failing read skips only that statement. The field keeps its earlier value and no error
-        ' reaches the caller.
-        On Error Resume Next
+        ' A failing read stops the extraction and the error reaches the caller.
 
         Me.DataSampleFormatCode = DataSampleFormatCode
 
