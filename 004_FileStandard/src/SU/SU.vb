@@ -15,6 +15,7 @@ Public Class ClassSU
 
     Public Sub New(ByVal Fname As String)
         Dim f1 As FileStream = File.Open(Fname, FileMode.Open, FileAccess.Read)
+        Try
         Tracce = New List(Of ClassTracciaSU)
 
         Dim reader As BinaryReader = New BinaryReader(f1)
@@ -26,8 +27,10 @@ Public Class ClassSU
             Tracce.Add(Traccia)
         End While
 
+        Finally
         ' Closing the stream also ends the reader built on it.
         f1.Close()
+        End Try
 
     End Sub
 End Class
