@@ -63,7 +63,7 @@ Public Class ClassDolang
         Dim ACQ_TIME_d As String = ""
         Dim sp_int As Single = 0
         Dim ch_int As Single = 0
-        Dim sr As StreamReader = New StreamReader(fname)
+        Using sr As StreamReader = New StreamReader(fname)
         Tracce = New List(Of ClassTracciaSeg2)
         Dim line As String
 
@@ -148,7 +148,7 @@ Public Class ClassDolang
 
 
         Loop
-        sr.Close()
+        End Using
         ' When a line matches more than once, the last match wins.
         ACQUISITION_DATE = ACQ_DATE_d
         ACQUISITION_TIME = ACQ_TIME_d
