@@ -98,6 +98,7 @@ Namespace SEG2
 
         Public Function Estrai(ByVal Fname As String) As Boolean
             Dim br As New BinaryReader(File.Open(Fname, FileMode.Open, FileAccess.Read))
+            Try
             Dim offset As Long = 0
             Me.byte0 = br.ReadByte
             Me.byte1 = br.ReadByte()
@@ -327,11 +328,14 @@ Namespace SEG2
                 Next
                 Me.Tracce.Add(ct)
             Next
+            Finally
             br.Close()
+            End Try
         End Function
 
         Public Function ToFile(ByVal Fname As String) As Boolean
             Dim bw As New BinaryWriter(File.Open(Fname, FileMode.Create))
+            Try
             bw.Write(Me.byte0)
             bw.Write(Me.byte1)
             bw.Write(Me.version)
@@ -364,7 +368,9 @@ Namespace SEG2
             For k = 0 To tracesInfobytes.Count - 1
                 bw.Write(tracesInfobytes(k))
             Next
+            Finally
             bw.Close()
+            End Try
         End Function
 
         Private Overloads Sub AddBytesToInfo(ByRef ar As Byte())
