@@ -170,9 +170,13 @@ Public Class ActivationTests
         Assert.NotNull(f)
         Try
             ' Xvfb has no window manager to activate the window: raise its Activated as one would.
-            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+            ' Raised twice, as when the user comes back to the window: the licence lines are not repeated.
+            For volta = 1 To 2
+                GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+            Next
             Assert.Contains("Versione disponibile: 2026.2.0", Controllo(Of TextBox)(f, "FlatEdit2").Text)
-            Assert.Contains("Stato licenza: False", Controllo(Of TextBox)(f, "FlatEdit1").Text)
+            Dim licenza As String = Controllo(Of TextBox)(f, "FlatEdit1").Text
+            Assert.Single(licenza.Split({"Stato licenza: False"}, StringSplitOptions.None).Skip(1))
         Finally
             f.Close()
         End Try

@@ -214,6 +214,8 @@ Public Class FileStandardTests
                 bw.Write((k + 1) * 100 - i)
             Next
         Next
+        ' Data after the last trace is left unread.
+        bw.Write(-1)
         Dim fn = Scrivi("t.drm", ms.ToArray())
 
         Dim drm As New ClassDRMSara()
@@ -228,9 +230,27 @@ Public Class FileStandardTests
 
     <Fact>
     Public Sub Seg1_LeggeCampioniEIntervallo()
+        Dim seg = LeggiSeg1("500")
+
+        Assert.Equal(3, seg.Tracce.Count)
+        Assert.Equal(0.5, Double.Parse(seg.Tracce(0).SAMPLE_INTERVAL))
+        For k = 1 To 3
+            Assert.Equal(New Double() {500 * k, -2000 * k, 200 * k, 3.5 * k}, seg.Tracce(k - 1).Samples)
+        Next
+
+        ' With a decimal comma the fractional rate keeps its fraction.
+        CultureInfo.CurrentCulture = New CultureInfo("it-IT")
+        Try
+            Assert.Equal(0.0625, Double.Parse(LeggiSeg1("62.5").Tracce(0).SAMPLE_INTERVAL))
+        Finally
+            CultureInfo.CurrentCulture = CultureInfo.InvariantCulture
+        End Try
+    End Sub
+
+    Private Function LeggiSeg1(intervallo As String) As ClassSeg1
         Dim ms As New MemoryStream, bw As New BinaryWriter(ms)
         Dim record = {"1", "2", "0315981430", "OP", "MC", "REC", "HT", "DF", "IM", "IS", "O1", "O2", "O3", "O4",
-                      "3", "N", "4", "500", "0", "HP", "LP", "NF", "SL", "SO", "GN"}.ToList()
+                      "3", "N", "4", intervallo, "0", "HP", "LP", "NF", "SL", "SO", "GN"}.ToList()
         record.AddRange(Enumerable.Repeat("CH", 3 * 7))
         bw.Write(Encoding.ASCII.GetBytes(String.Join("", record.Select(Function(r) r & "$$"))))
         bw.Write(New Byte() {3, 3})
@@ -239,17 +259,12 @@ Public Class FileStandardTests
             bw.Write(CShort(1000 * k)) : bw.Write(CShort(-1000 * k)) : bw.Write(CShort(200 * k)) : bw.Write(CShort(7 * k))
             bw.Write(New Byte() {&H21, &H2})
         Next
-        Dim fn = Scrivi("t.seg1", ms.ToArray())
+        Dim fn = Scrivi("t" & intervallo & ".seg1", ms.ToArray())
 
         Dim seg As New ClassSeg1()
         seg.Estrai(fn)
-
-        Assert.Equal(3, seg.Tracce.Count)
-        Assert.Equal(0.5, Double.Parse(seg.Tracce(0).SAMPLE_INTERVAL))
-        For k = 1 To 3
-            Assert.Equal(New Double() {500 * k, -2000 * k, 200 * k, 3.5 * k}, seg.Tracce(k - 1).Samples)
-        Next
-    End Sub
+        Return seg
+    End Function
 
     <Fact>
     Public Sub Dolang_LeggeICampioniDiOgniCanale()
