@@ -126,65 +126,65 @@ Namespace SEG1
 		''' Results come back through the ByRef arguments, and the return value is always 0.
 		''' </summary>
 		Private Function ConvertSamples4(ByVal Reader As BinaryReader, ByRef b As Single, ByRef b2 As Single, ByRef b3 As Single, ByRef b4 As Single) As Single
-			Dim integer16 As Short = Reader.ReadInt16
-			Dim integer7 As Short
-			Dim integer8 As Short
-			Dim integer9 As Short
+			Dim mantissa1 As Short = Reader.ReadInt16
+			Dim mantissa2 As Short
+			Dim mantissa3 As Short
+			Dim mantissa4 As Short
 
-			Dim bitsLittleEndian As System.Collections.BitArray
-			Dim bitsLittleEndian2 As System.Collections.BitArray
+			Dim bits2And1 As System.Collections.BitArray
+			Dim bits4And3 As System.Collections.BitArray
 
-			Dim integer10 As Byte
-			Dim integer1 As Byte
+			Dim exponents4And3 As Byte
+			Dim exponents2And1 As Byte
 
-			Dim integer13 As Double
-			Dim integer14 As Double
-			Dim integer15 As Double
-			Dim integer5 As Double
+			Dim factor1 As Double
+			Dim factor2 As Double
+			Dim factor3 As Double
+			Dim factor4 As Double
 
-			integer7 = Reader.ReadInt16
-			integer8 = Reader.ReadInt16
-			integer9 = Reader.ReadInt16
-			integer10 = Reader.ReadByte
-			integer1 = Reader.ReadByte
+			mantissa2 = Reader.ReadInt16
+			mantissa3 = Reader.ReadInt16
+			mantissa4 = Reader.ReadInt16
+			exponents4And3 = Reader.ReadByte
+			exponents2And1 = Reader.ReadByte
 			' The ninth byte holds the exponents of the fourth sample (high nibble) and third
 			' sample (low nibble). The tenth byte holds those of the second and first.
-			bitsLittleEndian2 = New System.Collections.BitArray(New Byte() {integer10})
-			bitsLittleEndian = New System.Collections.BitArray(New Byte() {integer1})
+			bits4And3 = New System.Collections.BitArray(New Byte() {exponents4And3})
+			bits2And1 = New System.Collections.BitArray(New Byte() {exponents2And1})
 
 			' In VB True converts to -1, so each power is 2 raised to minus the nibble value.
 			' Nibble 3 gives 0.125.
-			integer5 = Math.Pow(2, ((True = bitsLittleEndian2(7)) * 8) + ((True = bitsLittleEndian2(6)) * 4) + ((True = bitsLittleEndian2(5)) * 2) _
-			+ ((True = bitsLittleEndian2(4)) * 1))
-			integer15 = Math.Pow(2, ((True = bitsLittleEndian2(3)) * 8) + ((True = bitsLittleEndian2(2)) * 4) + ((True = bitsLittleEndian2(1)) * 2) _
-			 + ((True = bitsLittleEndian2(0)) * 1))
-			integer14 = Math.Pow(2, ((True = bitsLittleEndian(7)) * 8) + ((True = bitsLittleEndian(6)) * 4) + ((True = bitsLittleEndian(5)) * 2) _
-			 + ((True = bitsLittleEndian(4)) * 1))
-			integer13 = Math.Pow(2, ((True = bitsLittleEndian(3)) * 8) + ((True = bitsLittleEndian(2)) * 4) + ((True = bitsLittleEndian(1)) * 2) _
-					  + ((True = bitsLittleEndian(0)) * 1))
+			factor4 = Math.Pow(2, ((True = bits4And3(7)) * 8) + ((True = bits4And3(6)) * 4) + ((True = bits4And3(5)) * 2) _
+			+ ((True = bits4And3(4)) * 1))
+			factor3 = Math.Pow(2, ((True = bits4And3(3)) * 8) + ((True = bits4And3(2)) * 4) + ((True = bits4And3(1)) * 2) _
+			 + ((True = bits4And3(0)) * 1))
+			factor2 = Math.Pow(2, ((True = bits2And1(7)) * 8) + ((True = bits2And1(6)) * 4) + ((True = bits2And1(5)) * 2) _
+			 + ((True = bits2And1(4)) * 1))
+			factor1 = Math.Pow(2, ((True = bits2And1(3)) * 8) + ((True = bits2And1(2)) * 4) + ((True = bits2And1(1)) * 2) _
+					  + ((True = bits2And1(0)) * 1))
 
 			' A nibble of 15 is forced to a factor of 1, the same as nibble 0.
-			If True = bitsLittleEndian(3) And True = bitsLittleEndian(2) And True = bitsLittleEndian(1) And True = bitsLittleEndian(0) Then
-				integer13 = 1
+			If True = bits2And1(3) And True = bits2And1(2) And True = bits2And1(1) And True = bits2And1(0) Then
+				factor1 = 1
 			End If
 
-			If True = bitsLittleEndian(7) And True = bitsLittleEndian(6) And True = bitsLittleEndian(5) And True = bitsLittleEndian(4) Then
-				integer14 = 1
+			If True = bits2And1(7) And True = bits2And1(6) And True = bits2And1(5) And True = bits2And1(4) Then
+				factor2 = 1
 			End If
 
-			If True = bitsLittleEndian2(3) And True = bitsLittleEndian2(2) And True = bitsLittleEndian2(1) And True = bitsLittleEndian2(0) Then
-				integer15 = 1
+			If True = bits4And3(3) And True = bits4And3(2) And True = bits4And3(1) And True = bits4And3(0) Then
+				factor3 = 1
 			End If
 
-			If True = bitsLittleEndian2(7) And True = bitsLittleEndian2(6) And True = bitsLittleEndian2(5) And True = bitsLittleEndian2(4) Then
-				integer5 = 1
+			If True = bits4And3(7) And True = bits4And3(6) And True = bits4And3(5) And True = bits4And3(4) Then
+				factor4 = 1
 			End If
 
 			' Mantissa 1000 with nibble 2 gives 1000 × 0.25 × 2 = 500.
-			b = integer16 * integer13 * 2
-			b2 = integer7 * integer14 * 2
-			b3 = integer8 * integer15 * 2
-			b4 = integer9 * integer5 * 2
+			b = mantissa1 * factor1 * 2
+			b2 = mantissa2 * factor2 * 2
+			b3 = mantissa3 * factor3 * 2
+			b4 = mantissa4 * factor4 * 2
 			Return Nothing
 		End Function
 
