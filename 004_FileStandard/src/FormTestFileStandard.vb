@@ -217,32 +217,32 @@ Public Class FormTestFileStandard
     End Sub
 
     Private Sub ExportButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportButton.Click
-        Dim A As String = ""
-        Dim B As String = ""
-        Dim C As String = ""
+        Dim programma As String = ""
+        Dim fileSeg2 As String = ""
+        Dim fileSeg1 As String = ""
         Dim Ofd As New Windows.Forms.OpenFileDialog
         Ofd.Filter = "All files|*.*"
         If Ofd.ShowDialog = Windows.Forms.DialogResult.OK Then
-            A = Ofd.FileName
+            programma = Ofd.FileName
         End If
-        ' The same dialog is reused; A was already read before the filter changes.
+        ' The same dialog is reused; programma was already read before the filter changes.
         Ofd.Filter = "Seg2|*.seg2"
 
         If Ofd.ShowDialog = Windows.Forms.DialogResult.OK Then
-            B = Ofd.FileName
+            fileSeg2 = Ofd.FileName
         End If
 
         Dim sfd As New Windows.Forms.SaveFileDialog
         sfd.Filter = "Seg1|*.seg1"
         If sfd.ShowDialog = Windows.Forms.DialogResult.OK Then
-            C = sfd.FileName
+            fileSeg1 = sfd.FileName
         End If
 
         ' Cancelling any of the three dialogs leaves its path empty and nothing is started. The
         ' first file is run with both paths quoted so spaces survive, e.g. "C:\a b\in.seg2"
         ' "out.seg1" -Usichar.
-        If A.Length > 0 AndAlso B.Length > 0 AndAlso C.Length > 0 Then
-            Process.Start(A, ControlChars.Quote & B & ControlChars.Quote & " " & ControlChars.Quote & C & ControlChars.Quote & " -Usichar")
+        If programma.Length > 0 AndAlso fileSeg2.Length > 0 AndAlso fileSeg1.Length > 0 Then
+            Process.Start(programma, ControlChars.Quote & fileSeg2 & ControlChars.Quote & " " & ControlChars.Quote & fileSeg1 & ControlChars.Quote & " -Usichar")
 
         End If
 
