@@ -107,7 +107,6 @@ Namespace SEG2
             Dim hx2 As String = Hex(Me.byte1)
 
             If (hx1 & hx2 <> "553A" AndAlso hx1 & hx2 <> "3A55") Then
-                br.Close()
                 Return False
             End If
 
@@ -123,7 +122,6 @@ Namespace SEG2
             Me.LineTerminator = br.ReadBytes(2)
             Me.reserver = br.ReadBytes(reserver.Count)
             If Me.numeroTracce < 0 OrElse 32L + 4L * Me.numeroTracce > br.BaseStream.Length Then
-                br.Close()
                 Return False
             End If
             ReDim PointersSubblock(Me.numeroTracce - 1)
@@ -131,7 +129,6 @@ Namespace SEG2
             For i = 0 To Me.numeroTracce - 1
                 Me.PointersSubblock(i) = br.ReadInt32()
                 If Me.PointersSubblock(i) < 0 OrElse Me.PointersSubblock(i) > br.BaseStream.Length Then
-                    br.Close()
                     Return False
                 End If
                 offset += 4
@@ -185,7 +182,6 @@ Namespace SEG2
                 ct.SizeOfDataBlock = br.ReadInt32
                 ct.NumberOfSamples = br.ReadInt32
                 If ct.NumberOfSamples < 0 OrElse CLng(ct.NumberOfSamples) > br.BaseStream.Length Then
-                    br.Close()
                     Return False
                 End If
                 ct.DataFormatCode = br.ReadByte
