@@ -132,7 +132,7 @@ Public Class ClassDRMSara
 
     ''' <summary>
     ''' The header is read byte by byte up to position 50000. After that come little-endian Int32
-    ''' samples, trace after trace. The outer loop then makes no further header pass.
+    ''' samples, trace after trace. Data after the last trace is not read.
     ''' </summary>
     Public Sub Estrai(ByVal fname As String)
         Dim i, j As Integer
@@ -144,7 +144,7 @@ Public Class ClassDRMSara
         Dim UsefulInfo As String = ""
         Tracce = New List(Of ClassTracciaSeg2)
 
-        While b.BaseStream.Position <> b.BaseStream.Length
+        If b.BaseStream.Position <> b.BaseStream.Length Then
 
             UsefulInfo = ""
 
@@ -172,8 +172,7 @@ Public Class ClassDRMSara
                 Next
 
             Next
-            Exit While
-        End While
+        End If
         Finally
         b.Close()
         End Try
