@@ -55,7 +55,7 @@ Public Class FileStandardTests
     ''' <summary>Standard little-endian SEG-2: trace k holds Valore(k, i) in format code codici(k).</summary>
     Private Shared Function Seg2(codici As Byte(), ns As Integer) As Byte()
         Dim n = codici.Length
-        Dim info = Seg2Stringhe("ACQUISITION_DATE 01/02/2020", "INSTRUMENT TEST")
+        Dim info = Seg2Stringhe("ACQUISITION_DATE 01/02/2020", "INSTRUMENT TEST", "NOTE rilievo di prova")
         Dim blocchi As New List(Of Byte())
         For k = 0 To n - 1
             Dim tinfo = Seg2Stringhe("CHANNEL_NUMBER " & (k + 1), "SAMPLE_INTERVAL 0.002", "DESCALING_FACTOR 1", "DELAY 0")
@@ -138,8 +138,9 @@ Public Class FileStandardTests
         Dim fn = Scrivi("t.seg2", Seg2(New Byte() {1, 2, 4}, 8))
 
         Dim seg As New ClassSeg2()
-        seg.Estrai(fn)
+        Assert.True(seg.Estrai(fn))
 
+        Assert.Equal("rilievo di prova", seg.NOTE)
         Assert.NotNull(seg.Tracce)
         Assert.Equal(3, seg.Tracce.Count)
         For k = 0 To 2
@@ -293,8 +294,9 @@ Public Class FileStandardTests
         Dim seg As New ClassSeg2()
         seg.Estrai(Scrivi("t.seg2", Seg2(New Byte() {1, 2, 5}, 8)))
         Dim copia = Path.Combine(Cartella, "copia.seg2")
+        seg.Tracce(0).NOTE = "canale 1"
 
-        seg.ToFile(copia)
+        Assert.True(seg.ToFile(copia))
         Dim riletto As New ClassSeg2()
         riletto.Estrai(copia)
 
@@ -303,7 +305,22 @@ Public Class FileStandardTests
         For k = 0 To 2
             Assert.Equal(seg.Tracce(k).Samples, riletto.Tracce(k).Samples)
         Next
+        Assert.Equal("rilievo di prova", riletto.NOTE)
+        ' As a reader that follows each string's offset: the file's strings, then the first trace's.
+        Dim b = File.ReadAllBytes(copia)
+        Assert.Equal({"ACQUISITION_DATE 01/02/2020", "INSTRUMENT TEST", "NOTE rilievo di prova"}, Stringhe(b, 32 + 4 * 3))
+        Assert.Equal({"NOTE canale 1"}, Stringhe(b, BitConverter.ToInt32(b, 32) + 32))
     End Sub
+
+    ''' <summary>The SEG-2 strings from p on: each is [Int16 offset to next][text][one terminator byte], up to a 0 offset.</summary>
+    Private Shared Function Stringhe(b As Byte(), p As Integer) As List(Of String)
+        Dim testi As New List(Of String)
+        Do While BitConverter.ToInt16(b, p) <> 0
+            testi.Add(Encoding.ASCII.GetString(b, p + 2, BitConverter.ToInt16(b, p) - 3))
+            p += BitConverter.ToInt16(b, p)
+        Loop
+        Return testi
+    End Function
 
     <Fact>
     Public Sub Segy_ToFile_SiRileggeConGliStessiCampioni()

@@ -48,7 +48,7 @@ Namespace SEG2
             Try
                 If UBound(Key_Value.Split(" ")) < 1 Then Exit Sub
                 Dim Key As String = Key_Value.Split(" ")(0)
-                Value = Key_Value.Split(" ")(1)
+                Value = Key_Value.Substring(Key.Length).Trim(" "c, ChrW(0))
                 Select Case Key
                     Case "ACQUISITION_DATE"
                         ACQUISITION_DATE = Value
@@ -324,6 +324,7 @@ Namespace SEG2
                 Next
                 Me.Tracce.Add(ct)
             Next
+            Return True
             Finally
             br.Close()
             End Try
@@ -364,21 +365,22 @@ Namespace SEG2
             For k = 0 To tracesInfobytes.Count - 1
                 bw.Write(tracesInfobytes(k))
             Next
+            Return True
             Finally
             bw.Close()
             End Try
         End Function
 
         Private Overloads Sub AddBytesToInfo(ByRef ar As Byte())
+            ReDim Preserve ar(UBound(ar) + Me.SizeOfStringTerminator)
+            Array.Copy(Me.StringTerminator, 0, ar, UBound(ar) + 1 - Me.SizeOfStringTerminator, Me.SizeOfStringTerminator)
             ReDim Preserve ar(1 + UBound(ar) + 1)
-            ar(UBound(ar) - 1) = Me.StringTerminator(0)
-            ar(UBound(ar)) = Me.StringTerminator(1)
-            ReDim Preserve ar(1 + UBound(ar) + 1)
-            ar(UBound(ar) - 1) = 32
-            ar(UBound(ar)) = 32
+            ar(UBound(ar) - 1) = 0
+            ar(UBound(ar)) = 0
         End Sub
         Private Overloads Sub AddBytesToInfo(ByRef ar As Byte(), ByVal info As String)
             Dim a = ASCIIEncoding.ASCII.GetBytes(info)
+            BitConverter.GetBytes(CShort(2 + a.Length + Me.SizeOfStringTerminator)).CopyTo(ar, UBound(ar) - 1)
             For j As Integer = 0 To UBound(a)
                 ReDim Preserve ar(1 + UBound(ar))
                 ar(UBound(ar)) = a(j)

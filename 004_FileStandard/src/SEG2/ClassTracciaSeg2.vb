@@ -83,10 +83,9 @@ Namespace SEG2
         ' Lines with fewer than two space-separated tokens carry no value and are skipped.
         If UBound(key_value.Split(" "c)) < 1 Then Exit Sub
         Dim chiave As String = key_value.Split(" "c)(0)
-        ' Only the second token is kept, so a value containing spaces keeps only its first word.
-        ' Two spaces after the key leave an empty value, because Split yields an empty token
-        ' between them.
-        Dim valore As String = key_value.Split(" "c)(1)
+        ' The value is the rest of the line after the key, spaces included, without the 0 that
+        ' ends the string in the file.
+        Dim valore As String = key_value.Substring(chiave.Length).Trim(" "c, ChrW(0))
         ' Keys are compared by exact, case-sensitive equality with the resource strings.
         Select Case chiave
           Case ResourceStrings.GetString(24047)
@@ -224,24 +223,24 @@ Namespace SEG2
     Public LineTerminator() As Byte
 
     ''' <summary>
-    ''' Ends one keyword entry with both terminator bytes followed by two spaces. Each entry
-    ''' therefore grows by 4 bytes beyond its text.
+    ''' Ends one keyword entry with its SizeOfStringTerminator terminator bytes, followed by the
+    ''' next entry's two-byte offset, 0 until CreateByte fills it, so 0 ends the list.
     ''' </summary>
     Private Sub SetBytStringTerminator(ByRef _byte() As Byte)
+      ReDim Preserve _byte(UBound(_byte) + SizeOfStringTerminator)
+      Array.Copy(StringTerminator, 0, _byte, UBound(_byte) + 1 - SizeOfStringTerminator, SizeOfStringTerminator)
       ReDim Preserve _byte(UBound(_byte) + 2)
-      _byte(UBound(_byte) - 1) = StringTerminator(0)
-      _byte(UBound(_byte)) = StringTerminator(1)
-      ReDim Preserve _byte(UBound(_byte) + 2)
-      _byte(UBound(_byte) - 1) = 32
-      _byte(UBound(_byte)) = 32
+      _byte(UBound(_byte) - 1) = 0
+      _byte(UBound(_byte)) = 0
     End Sub
 
     ''' <summary>
-    ''' Appends the ASCII bytes of str. Characters outside ASCII are encoded as "?". An empty string
-    ''' appends nothing.
+    ''' Appends the ASCII bytes of str, after writing the entry's length (offset, text and
+    ''' terminator) into the two bytes before it. Characters outside ASCII are encoded as "?".
     ''' </summary>
     Private Sub CreateByte(ByRef _Byte() As Byte, ByVal str As String)
       Dim tb() As Byte = System.Text.Encoding.ASCII.GetBytes(str)
+      BitConverter.GetBytes(CShort(2 + tb.Length + SizeOfStringTerminator)).CopyTo(_Byte, UBound(_Byte) - 1)
 
       For j As Integer = 0 To UBound(tb)
 
@@ -253,9 +252,9 @@ Namespace SEG2
     End Sub
 
     ''' <summary>
-    ''' Builds the keyword block. It starts with the two terminator bytes, then has one entry per
-    ''' non-Nothing field in the fixed order below, with NOTE last, and is zero-padded to a multiple
-    ''' of 4.
+    ''' Builds the keyword block. It starts with the first entry's two-byte offset, then has one
+    ''' entry per non-Nothing field in the fixed order below, with NOTE last, and is zero-padded to a
+    ''' multiple of 4.
     ''' </summary>
     Private Function CreateFullByteT() As Byte()
 
@@ -458,8 +457,8 @@ Namespace SEG2
         SetBytStringTerminator(_byte)
       End If
 
-      ' Worked example: 2 leading bytes + "DELAY 0" (7) + 4 terminator/space bytes = 13, which is
-      ' padded to 16.
+      ' Worked example: 2 offset bytes + "DELAY 0" (7) + 1 terminator + 2 end-of-list bytes = 12,
+      ' already a multiple of 4.
       While _byte.Count Mod 4 <> 0
         ReDim Preserve _byte(UBound(_byte) + 1)
         _byte(UBound(_byte)) = 0
