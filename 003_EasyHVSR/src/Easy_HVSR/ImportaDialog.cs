@@ -302,9 +302,10 @@ namespace Easy_HVSR
             // PROVO A CERCARE LA CADENZA DI CAMPIONAMENTO
             bool continua = false;
             I = 0;
-            // The SAMP_FREQ line is split with the chosen separator. With a space separator,
-            // "SAMP_FREQ = 100" gives the tokens SAMP_FREQ, = and 100, so A[2] is the value.
-            A = ParseString(this.richTextBox1.Lines[(int)inputNumericBoxFrequenzaCampionamento.Value - 1], Separatore);
+            // The SAMP_FREQ line is split with the chosen separator, with spaces put around its
+            // '='. With a space separator, "SAMP_FREQ = 100" and "SAMP_FREQ=100" give the tokens
+            // SAMP_FREQ, = and 100, so A[2] is the value.
+            A = ParseString(this.richTextBox1.Lines[(int)inputNumericBoxFrequenzaCampionamento.Value - 1].Replace("=", " = "), Separatore);
             while (!continua && I < A.Length)
             {
                 if (A[0].ToUpper() == "SAMP_FREQ")

@@ -299,11 +299,11 @@ namespace EasyHVSR.Tests
         }
 
         /// <summary>A SAF file of 300 samples at 50 Hz, channels V, N, E; valore(k, i) as Traccia (NS, EO, V).</summary>
-        private string Saf(Func<int, int, double> valore, string nome = "prova.saf")
+        private string Saf(Func<int, int, double> valore, string nome = "prova.saf", string campionamento = "SAMP_FREQ = 50")
         {
             StringBuilder saf = new StringBuilder();
             saf.Append("SESAME ASCII data format (saf) v. 1   (this line must not be modified)\n");
-            saf.Append("STA_CODE = PROVA\nSTART_TIME = 2020 01 02 10 00 00.000\nSAMP_FREQ = 50\nNDAT = 300\n");
+            saf.Append("STA_CODE = PROVA\nSTART_TIME = 2020 01 02 10 00 00.000\n" + campionamento + "\nNDAT = 300\n");
             saf.Append("CH0_ID = V\nCH1_ID = N\nCH2_ID = E\nUNITS = counts\n####--------------------------------------------\n");
             for (int i = 0; i < 300; i++)
                 saf.Append(string.Format(CultureInfo.InvariantCulture, "{0} {1} {2}\n", valore(2, i), valore(0, i), valore(1, i)));
@@ -341,6 +341,10 @@ namespace EasyHVSR.Tests
                 Assert.Equal(Traccia(2, 300).Select(v => v + 0.5), r[2].Traccia);
                 Assert.All(r, t => Assert.Equal(50, t.FrequenzaCampionamento));
                 Assert.Equal(r[2].Traccia, Disegnata(f, "ChartUD"));
+
+                // The same frequency written with no spaces around '='.
+                ImportaSaf(f, Saf(Campione, "prova2.saf", "SAMP_FREQ=50"));
+                Assert.All(Registrazioni(f), t => Assert.Equal(50, t.FrequenzaCampionamento));
             }
         }
 
