@@ -81,21 +81,25 @@ namespace EasyHVSR.Tests
         [Fact]
         public void SyntheticCurveOfSoftLayerPeaksAtTheQuarterWavelengthFrequency()
         {
-            CulturaDelProgramma();
-
-            cHV hv = DueStrati(20, 200, 0.4, 1.8, 1000, 0.25, 2.2);
-
-            // Phase velocities come from MaswEngine, the ellipticity from gpell.exe.
-            Assert.True(hv.Ellitticita());
-
-            int nf = hv.Stratigrafia._Ellitticita.GetLength(1), peak = 0;
-            for (int i = 1; i < nf; i++)
+            // The program's culture, then a plain comma-decimal one: gpell reads and writes points.
+            foreach (Action cultura in new Action[] { CulturaDelProgramma, () => Thread.CurrentThread.CurrentCulture = new CultureInfo("it-IT") })
             {
-                Assert.InRange(hv.Stratigrafia._Modi[0, i], 0.9 * 200, 1000);
-                if (hv.Stratigrafia._Ellitticita[0, i] > hv.Stratigrafia._Ellitticita[0, peak]) peak = i;
-            }
+                cultura();
 
-            Assert.InRange(hv.StatoOggetto.f_min + peak * hv.StatoOggetto.f_delta, 2.2, 2.8);
+                cHV hv = DueStrati(20, 200, 0.4, 1.8, 1000, 0.25, 2.2);
+
+                // Phase velocities come from MaswEngine, the ellipticity from gpell.exe.
+                Assert.True(hv.Ellitticita());
+
+                int nf = hv.Stratigrafia._Ellitticita.GetLength(1), peak = 0;
+                for (int i = 1; i < nf; i++)
+                {
+                    Assert.InRange(hv.Stratigrafia._Modi[0, i], 0.9 * 200, 1000);
+                    if (hv.Stratigrafia._Ellitticita[0, i] > hv.Stratigrafia._Ellitticita[0, peak]) peak = i;
+                }
+
+                Assert.InRange(hv.StatoOggetto.f_min + peak * hv.StatoOggetto.f_delta, 2.2, 2.8);
+            }
         }
 
         [Fact]

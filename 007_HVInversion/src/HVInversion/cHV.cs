@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.Diagnostics;
+using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Runtime.InteropServices;
@@ -1318,9 +1319,9 @@ namespace HVInversion
 			p.StartInfo.CreateNoWindow = true;
 			p.StartInfo.RedirectStandardInput = true;
 			// gpell is run with a frequency scale of count points from f_min to f_max, for the
-			// given number of Rayleigh modes. The numbers in the arguments are formatted with the
-			// current culture.
-			p.StartInfo.Arguments = "-min " + f_min.ToString() + " -max " + f_max.ToString() + " -s frequency -n " + count.ToString() + " -R "
+			// given number of Rayleigh modes. The numbers in the arguments are written with a
+			// decimal point, as gpell reads them.
+			p.StartInfo.Arguments = "-min " + f_min.ToString(CultureInfo.InvariantCulture) + " -max " + f_max.ToString(CultureInfo.InvariantCulture) + " -s frequency -n " + count.ToString() + " -R "
 				+ modes.ToString();
 			p.StartInfo.RedirectStandardOutput = true;
 			p.StartInfo.WindowStyle = ProcessWindowStyle.Hidden;
@@ -1371,8 +1372,8 @@ namespace HVInversion
 				double _freq;
 				// Unparsable fields are read as 0. Each value goes to the bin nearest its
 				// frequency.
-				Double.TryParse(_linea[0], out _freq);
-				Double.TryParse(_linea[1], out _valore);
+				Double.TryParse(_linea[0], NumberStyles.Float, CultureInfo.InvariantCulture, out _freq);
+				Double.TryParse(_linea[1], NumberStyles.Float, CultureInfo.InvariantCulture, out _valore);
 				int j = (int)Math.Round((_freq - f_min) / _d);
 				_res[j + _numModo * count] = _valore;
 			}
