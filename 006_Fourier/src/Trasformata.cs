@@ -418,7 +418,7 @@ namespace Fourier
 
             Complesso Ret = 0;
             for (int i = 0; i < trasf.n_t; i++)
-                Ret += trasf.e_FT[i] / Complesso.Exp(2 * Math.PI * i * t * Complesso.i);
+                Ret += trasf.e_FT[i] / Complesso.Exp(2 * Math.PI * i * trasf.d_f * t * Complesso.i);
 
             return Ret * trasf.d_f;
         }
@@ -527,7 +527,8 @@ namespace Fourier
 
         /// <summary>
         /// Here the weights are used as complex values and not by magnitude. Tempo indexes them by
-        /// output sample k, and the other kind by spectrum bin i.
+        /// output sample k, and the other kind by spectrum bin i. W needs an entry for each index it
+        /// is read at, or the call returns null.
         /// </summary>
         public static Complesso[] IDFT(double df, ref Trasformata trasf, ref Complesso[] W, TipoPeso tipo, double t_min, double t_max, double t_passo)
         {
@@ -536,6 +537,8 @@ namespace Fourier
             if (t_max <= t_min || t_passo > t_max - t_min)
                 return null;
             if (W.Length < trasf.n_t)
+                return null;
+            if (tipo == TipoPeso.Tempo && W.Length < (int)((t_max - t_min) / t_passo))
                 return null;
 
             trasf.d_f = df;

@@ -33,5 +33,24 @@ namespace EasyHVSR.Tests
             Trasformata.IFFT(t.d_f, ref t);
             Assert.Equal(dt, t.d_t, 12);
         }
+
+        [Fact]
+        public void IdftAtOneTimeGivesTheSampleThere()
+        {
+            double dt = 0.01;
+            double[] x = { 1, 2, 3, 4, 5, 6, 7, 8 };
+            Trasformata t = new Trasformata(x, dt);
+            Trasformata.DFT(dt, ref t);
+            Assert.Equal(x[3], Trasformata.IDFT(t.d_f, ref t, 3 * dt).Re, 9);
+        }
+
+        [Fact]
+        public void IdftOverATimeRangeNeedsATimeWeightForEachOutputSample()
+        {
+            Trasformata t = new Trasformata(new double[] { 1, 2, 3, 4 }, 0.01);
+            Trasformata.DFT(0.01, ref t);
+            Complesso[] w = { 1, 1, 1, 1 };
+            Assert.Null(Trasformata.IDFT(t.d_f, ref t, ref w, TipoPeso.Tempo, 0, 1, 0.125));
+        }
     }
 }
