@@ -2,6 +2,7 @@ using System;
 using System.Globalization;
 using System.Xml;
 using HVInversion;
+using UndoRedoNamespace;
 using Xunit;
 
 namespace EasyHVSR.Tests
@@ -148,6 +149,20 @@ namespace EasyHVSR.Tests
             Assert.Equal(20 / (10 / 200.0 + 10 / 400.0), s.Vseq, 6);
             s.Strati[2].Vs = 500;
             Assert.Equal(30 / (10 / 200.0 + 10 / 400.0 + 10 / 500.0), s.Vseq, 6);
+        }
+
+        [Fact]
+        public void UndoRestoresTheLayerAndRedoReappliesTheChange()
+        {
+            cUndoRedo.AzzeraModifiche();
+            cLayer s = new cLayer { Vs = 200 };
+            cUndoRedo.AggiungiModifica(s, s.Clona());
+            s.Vs = 300;
+
+            cUndoRedo.Undo();
+            Assert.Equal(200, s.Vs);
+            cUndoRedo.Redo();
+            Assert.Equal(300, s.Vs);
         }
 
         [Fact]

@@ -1,4 +1,6 @@
+using System;
 using System.Collections.Generic;
+using System.Reflection;
 
 namespace UndoRedoNamespace
 {
@@ -53,7 +55,7 @@ namespace UndoRedoNamespace
             // The newest pair moves to the redo lists, so undo and redo behave as two stacks.
             RedoOggettiClonati.Add(UndoOggettiClonati[n]);
             RedoOggettiRiferimento.Add(UndoOggettiRiferimento[n]);
-            UndoOggettiRiferimento[n] = UndoOggettiClonati[n];
+            Scambia(UndoOggettiRiferimento[n], UndoOggettiClonati[n]);
             UndoOggettiClonati.RemoveAt(n);
             UndoOggettiRiferimento.RemoveAt(n);
         }
@@ -64,9 +66,23 @@ namespace UndoRedoNamespace
                 return;
             UndoOggettiClonati.Add(RedoOggettiClonati[n]);
             UndoOggettiRiferimento.Add(RedoOggettiRiferimento[n]);
-            RedoOggettiRiferimento[n] = RedoOggettiClonati[n];
+            Scambia(RedoOggettiRiferimento[n], RedoOggettiClonati[n]);
             RedoOggettiClonati.RemoveAt(n);
             RedoOggettiRiferimento.RemoveAt(n);
+        }
+        /// <summary>
+        /// Swaps the fields of the object and its clone, so the object takes the saved state and the
+        /// clone keeps the one it leaves, for the opposite step.
+        /// </summary>
+        private static void Scambia(object Oggetto, object Clone)
+        {
+            for (Type t = Oggetto.GetType(); t != null; t = t.BaseType)
+                foreach (FieldInfo f in t.GetFields(BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic | BindingFlags.DeclaredOnly))
+                {
+                    object v = f.GetValue(Oggetto);
+                    f.SetValue(Oggetto, f.GetValue(Clone));
+                    f.SetValue(Clone, v);
+                }
         }
         public static bool UndoPossibile
         {
