@@ -161,6 +161,7 @@ Public Class Form1
          If (finfo.Length = 0) Then
             Label1.Text = Lr(106, "Errore: Impossibile completare l'aggiornamento a caura di un errore imprevisto.")
             WriteError(New Exception("Finfo error: " + fname))
+            Return False
          End If
 
          Application.DoEvents()
@@ -270,9 +271,10 @@ Public Class Form1
       For Each fiSource As FileInfo In di.GetFiles
          If fiSource.Extension.ToLower() = ".dll" Then
             Try
-               If File.Exists(percorso & fiSource.Name) Then
-                  p.StartInfo.Arguments = "/s /u """ & percorso & fiSource.Name & """"
+               If File.Exists(dest & fiSource.Name) Then
+                  p.StartInfo.Arguments = "/s /u """ & dest & fiSource.Name & """"
                   p.Start()
+                  p.WaitForExit()
                   p.Close()
                End If
             Catch ex As Exception
@@ -282,8 +284,8 @@ Public Class Form1
          fiSource.CopyTo(dest & fiSource.Name, True)
 
          Try
-            If File.Exists(percorso & fiSource.Name) Then
-               p.StartInfo.Arguments = "/s """ & percorso & fiSource.Name & """"
+            If fiSource.Extension.ToLower() = ".dll" AndAlso File.Exists(dest & fiSource.Name) Then
+               p.StartInfo.Arguments = "/s """ & dest & fiSource.Name & """"
                p.Start()
                p.Close()
             End If

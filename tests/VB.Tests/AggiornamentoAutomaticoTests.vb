@@ -95,6 +95,12 @@ Public Class AggiornamentoAutomaticoTests
       Assert.Null(Leggi(f, "FileDaAprire"))
       Assert.StartsWith("Errore ", Messaggio(f))
       Assert.DoesNotContain("completato", Messaggio(f))
+
+      ' A download that left an empty file is not offered to run either.
+      File.WriteAllBytes(fname, New Byte() {})
+      Assert.False(CBool(Esegui(f, "EstraiEdEsegui")))
+      Assert.Null(Leggi(f, "FileDaAprire"))
+      Assert.DoesNotContain("completato", Messaggio(f))
    End Sub
 
    <Fact>
