@@ -104,9 +104,10 @@ internal static class Program
         {
             var smtpClient = new SmtpClient();
             var mail = new MailMessage();
-            smtpClient.Credentials = new NetworkCredential("<SMTP_USER>", "<SMTP_PASSWORD>");
+            smtpClient.Credentials = new NetworkCredential(Environment.GetEnvironmentVariable("EASYHVSR_SMTP_USER"), Environment.GetEnvironmentVariable("EASYHVSR_SMTP_PASSWORD"));
             smtpClient.Port = 587;
             smtpClient.Host = "203.0.113.10";
+            smtpClient.EnableSsl = true;
             mail.From = new MailAddress(mailFrom);
             mail.To.Add(mailTo);
             mail.Subject = mailSubject;

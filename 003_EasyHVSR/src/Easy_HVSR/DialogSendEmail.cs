@@ -61,9 +61,11 @@ namespace Easy_HVSR
                 mailClient = new SmtpClient();
                 msgMail = new MailMessage();
 
-                mailClient.Credentials = new NetworkCredential("info@vendor.example", "<SMTP_PASSWORD>");
+                // The account comes from the environment, not from the program, and goes over TLS.
+                mailClient.Credentials = new NetworkCredential(Environment.GetEnvironmentVariable("EASYHVSR_SMTP_USER"), Environment.GetEnvironmentVariable("EASYHVSR_SMTP_PASSWORD"));
                 mailClient.Port = 25;
                 mailClient.Host = "mail.vendor.example";
+                mailClient.EnableSsl = true;
 
                 // MailAddress throws on an empty or malformed sender. C1TextBoxDa is read-only
                 // with no default, so the caller must fill it before showing the dialog.
