@@ -315,9 +315,11 @@ Public Class FileStandardTests
     ''' <summary>The SEG-2 strings from p on: each is [Int16 offset to next][text][one terminator byte], up to a 0 offset.</summary>
     Private Shared Function Stringhe(b As Byte(), p As Integer) As List(Of String)
         Dim testi As New List(Of String)
-        Do While BitConverter.ToInt16(b, p) <> 0
-            testi.Add(Encoding.ASCII.GetString(b, p + 2, BitConverter.ToInt16(b, p) - 3))
-            p += BitConverter.ToInt16(b, p)
+        Dim n As Short = BitConverter.ToInt16(b, p)
+        Do While n <> 0
+            testi.Add(Encoding.ASCII.GetString(b, p + 2, n - 3))
+            p += n
+            n = BitConverter.ToInt16(b, p)
         Loop
         Return testi
     End Function
