@@ -128,10 +128,9 @@ namespace EasyHVSR.Tests
 
         /// <summary>
         /// Runs a command of the window, answering its dialogs as a user does: the file dialog
-        /// gets the name file, message boxes "No" (to "lock the first layer?") or OK; ferma, when
-        /// given, says when to press Stop.
+        /// gets the name file, message boxes "No" (to "lock the first layer?") or OK.
         /// </summary>
-        private void Esegui(Action comando, string file = null, Func<bool> ferma = null)
+        private void Esegui(Action comando, string file = null)
         {
             System.Windows.Forms.Timer t = new System.Windows.Forms.Timer { Interval = 10 };
             t.Tick += (s, e) =>
@@ -149,11 +148,6 @@ namespace EasyHVSR.Tests
                     }
                     r = r ?? b.FirstOrDefault(x => x.Text == "No") ?? b.FirstOrDefault(x => x.Text == "OK");
                     if (r != null) r.PerformClick(); else m.Close();
-                }
-                if (ferma != null && ferma())
-                {
-                    ferma = null;
-                    Clic("rbHomeInterrompi_Click");
                 }
             };
             t.Start();
@@ -256,7 +250,17 @@ namespace EasyHVSR.Tests
             Campo<C1.Win.InputPanel.InputNumericBox>("inputNumericBoxMaxIter").Value = 30;
             Clic("inputNumericBoxMaxIter_Validated");
             C1.Win.Ribbon.RibbonProgressBar barra = Campo<C1.Win.Ribbon.RibbonProgressBar>("ribbonProgressBar1");
-            Esegui(() => Clic("inputButtonAnalisi_Click"), null, () => barra.Maximum == 3 && barra.Value >= 1);
+            // Stop is pressed as soon as the bar shows the first start point done, whatever the
+            // machine's speed.
+            EventHandler ferma = null;
+            ferma = (s, e) =>
+            {
+                if (barra.Maximum != 3 || barra.Value < 1) return;
+                barra.ValueChanged -= ferma;
+                Clic("rbHomeInterrompi_Click");
+            };
+            barra.ValueChanged += ferma;
+            Esegui(() => Clic("inputButtonAnalisi_Click"));
             Assert.Equal(new double[] { 300, 500 }, Velocita());
             Assert.Equal(20, Buffer.Stratigrafia.Strati[0].H);
         }
