@@ -538,7 +538,8 @@ namespace Fourier
                 return null;
             if (W.Length < trasf.n_t)
                 return null;
-            if (tipo == TipoPeso.Tempo && W.Length < (int)((t_max - t_min) / t_passo))
+            int campioni = (int)((t_max - t_min) / t_passo);
+            if (tipo == TipoPeso.Tempo && W.Length < campioni)
                 return null;
 
             trasf.d_f = df;
@@ -546,7 +547,7 @@ namespace Fourier
             if (trasf.n_t < 0)
                 trasf.n_t = trasf.e_FT.Length;
 
-            trasf.e_IFT = new Complesso[(int)((t_max - t_min) / t_passo)];
+            trasf.e_IFT = new Complesso[campioni];
 
             if (tipo == TipoPeso.Tempo)
             {
